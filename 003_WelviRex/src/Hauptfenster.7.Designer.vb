@@ -1,0 +1,55 @@
+Partial Class Hauptfenster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RdbtnTage As RadioButton
+    Friend WithEvents GbxTage As GroupBox
+    Friend WithEvents TbxZahlungsziel As TextBox
+    Friend WithEvents Label154 As Label
+    Friend WithEvents Label153 As Label
+    Friend WithEvents LblZahlungszielTage As Label
+    Friend WithEvents BtnRechnen As Button
+    Friend WithEvents Rg_Beitragsjahr_drucken As TabPage
+    Friend WithEvents Beiträge_Beitragsjahr_ansehen As TabPage
+    Friend WithEvents DgvBeitraegeLaufendesJahr As DataGridView
+    Friend WithEvents Zahlungseingänge_Beitragsjahr As TabPage
+    Friend WithEvents DgvZahlung1 As DataGridView
+    Friend WithEvents Gbx3 As GroupBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents TbxZahlung As TextBox
+    Friend WithEvents CbxZahlung As ComboBox
+    Friend WithEvents Label155 As Label
+    Friend WithEvents BtnSave As Button
+    Friend WithEvents Gbx2 As GroupBox
+    Friend WithEvents Dtp As DateTimePicker
+    Friend WithEvents Gbx1 As GroupBox
+    Friend WithEvents LblVereinsnummer As Label
+    Friend WithEvents CbxMitglied As ComboBox
+    Friend WithEvents Buchhaltung As TabPage
+    Friend WithEvents TabCtlBuchhaltung As TabControl
+    Friend WithEvents Konten_verwalten As TabPage
+    Friend WithEvents Button34 As Button
+    Friend WithEvents Label127 As Label
+    Friend WithEvents BtnUmschlüsselungAufwand As Button
+    Friend WithEvents BtnUmschlüsselungErtrag As Button
+    Friend WithEvents BtnUmschlüsselungBestandSpeichern As Button
+    Friend WithEvents MyGroupBox3 As myGroupBox
+    Friend WithEvents DgvUmschlüsselungAufwand As DataGridView
+    Friend WithEvents MyGroupBox2 As myGroupBox
+    Friend WithEvents DgvUmschlüsselungErtrag As DataGridView
+    Friend WithEvents MyGroupBox1 As myGroupBox
+    Friend WithEvents DgvUmschlüsselungBestand As DataGridView
+    Friend WithEvents TpBelegbuchung As TabPage
+    Friend WithEvents BtnBuchungenLfdJahrLaden As Button
+    Friend WithEvents BtnAlleBuchungenLaden As Button
+    Friend WithEvents GbxArtRadioBtn As GroupBox
+    Friend WithEvents RdbtnAuswahlAufheben As RadioButton
+    Friend WithEvents RdBtnStorno As RadioButton
+    Friend WithEvents RdBtnTausch As RadioButton
+    Friend WithEvents RdBtnAusgabe As RadioButton
+    Friend WithEvents RdBtnEinnahme As RadioButton
+    Friend WithEvents DgvErtrag As DataGridView
+    Friend WithEvents DgvBestand As DataGridView
+    Friend WithEvents DgvAufwand As DataGridView
+    Friend WithEvents GbxBelege As GroupBox
+    Friend WithEvents Label100 As Label
+End Class
