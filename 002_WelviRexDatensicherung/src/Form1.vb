@@ -16,7 +16,7 @@ Imports System.Text
 ''' </summary>
 Public Class Form1
 
-    Private ReadOnly strSalt As String = "ENCRYPTION_SALT_PLACEHOLDER"
+    Private ReadOnly strSalt As String = "<LICENSE_SALT>"
     Dim KeyName As String
     Dim BasisKey As RegistryKey
     Dim key As String
@@ -95,7 +95,7 @@ Public Class Form1
         ' Both backups use the same yyyy_MM_dd stamp; their file names differ only by the "Fibu_"
         ' part.
         filename = Format(Today, "yyyy_MM_dd")
-        backupPath = path & "\" & "WelviRex_" & filename & "_Schd.fbk"
+        backupPath = path & IO.Path.DirectorySeparatorChar & "WelviRex_" & filename & "_Schd.fbk"
 
         Dim BackupService As FbBackup = New FbBackup()
 
@@ -180,7 +180,7 @@ Public Class Form1
     Private Sub Back_up_Fibu(ByVal path As String)
         Dim filename As String = ""
         filename = Format(Today, "yyyy_MM_dd")
-        backupPath = path & "\" & "WelviRex_Fibu_" & filename & "_Schd.fbk"
+        backupPath = path & IO.Path.DirectorySeparatorChar & "WelviRex_Fibu_" & filename & "_Schd.fbk"
 
         Dim BackupService As FbBackup = New FbBackup()
         BackupService.BackupFiles.Add(New FbBackupFile(backupPath, 4096))

@@ -109,21 +109,21 @@ Public Class ClsFirebird
         Dim verzFirebirdServer() As IO.DirectoryInfo = Nothing
         Dim Laufwerk As String
 
-        Laufwerk = IO.Directory.GetDirectoryRoot(_appStartPath)
+        Laufwerk = IO.Directory.GetDirectoryRoot(_appStartPath).TrimEnd("\"c, "/"c)
         Try
             verzFirebird = (New IO.DirectoryInfo(Laufwerk & "\Program files")).GetDirectories("*.*")
             For i = 0 To verzFirebird.Length - 1
-                If verzFirebird(i).ToString.Trim.ToLower.StartsWith("firebird") Then
+                If verzFirebird(i).Name.Trim.ToLower.StartsWith("firebird") Then
                     'Auf Vorhandensein und Version des Firebird Servers prüfen
-                    verzFirebirdServer = (New IO.DirectoryInfo(Laufwerk & "\Program files\" & verzFirebird(i).ToString)).GetDirectories("*.*")
+                    verzFirebirdServer = (New IO.DirectoryInfo(Laufwerk & "\Program files\" & verzFirebird(i).Name)).GetDirectories("*.*")
                     For y = 0 To verzFirebirdServer.Length - 1
                         If verzFirebirdServer(y).Name.ToString.Trim.ToLower.StartsWith("firebird_2") Then
-                            If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).ToString & "\" & verzFirebirdServer(y).ToString & "\bin\fbserver.exe") Then Return 2
+                            If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).Name & "\" & verzFirebirdServer(y).Name & "\bin\fbserver.exe") Then Return 2
                         End If
                         If verzFirebirdServer(y).Name.ToString.Trim.ToLower.StartsWith("firebird_3") Then
                             For x = 0 To verzFirebirdServer.Length - 1
                                 If verzFirebirdServer(x).Name.ToString.Trim.ToLower.StartsWith("firebird_2") Then
-                                    If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).ToString & "\" & verzFirebirdServer(y).ToString & "\bin\fbserver.exe") Then Return 2
+                                    If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).Name & "\" & verzFirebirdServer(y).Name & "\bin\fbserver.exe") Then Return 2
                                 End If
                             Next
                             Return 3

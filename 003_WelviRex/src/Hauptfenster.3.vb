@@ -86,7 +86,7 @@ Partial Public Class Hauptfenster
         End With
     End Sub
 
-    Private Sub TbxNeuBLZ_TextChanged(sender As Object, e As EventArgs) Handles TbxNeuBLZ.TextChanged
+    Private Sub TbxNeuBLZ_TextChanged(sender As Object, e As EventArgs) Handles TbxNeuBLZ.TextChanged, Buchungsbetrag.TextChanged
 
         ' An empty field is allowed so that clearing it raises no message. TextChanged fires on
         ' every keystroke, so each non-numeric entry raises the message at once.

@@ -340,7 +340,7 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub TbxBeitragsparameter_TextChanged(ByVal sender As Object, _
-            ByVal e As System.EventArgs) Handles TbxBeitragsparameter.TextChanged
+            ByVal e As System.EventArgs) Handles TbxBeitragsparameter.TextChanged, TbxBeitragsparameterText.TextChanged
 
         If sender.Text.Length > 0 Then
             If LbxBeitragsParameter.Visible = True And LbxBeitragsParameter.SelectedIndices.Count > 0 Then
@@ -517,12 +517,11 @@ Partial Public Class Hauptfenster
         ' TbxBeitragsparameter Eingabenfeld ggf. hinzufügen den vorhandenen WEert anzeigen
         foundrows = BeitragsparameterTable.Select("Jahr = '" & intBeitragsjahr & "'")
 
-        ' A new year row is created with JAHR and BEITRAG_ERWACHSENE only. The first value entered
-        ' for a new year always goes into BEITRAG_ERWACHSENE, whatever parameter is selected.
+        ' A new year row is created with JAHR and the selected parameter only.
         If foundrows.Length = 0 Then 'Rechnungsjahr neu anlegen
 
             Feld1 = "JAHR"
-            feld2 = "BEITRAG_ERWACHSENE"
+            feld2 = txt
             Col1 = intBeitragsjahr
 
             sql = "INSERT INTO " & strBeitragsparameterFb & " ( " & Feld1 & " , " & feld2 & " ) VALUES ( " & Col1 & ",  " & WertSaveString & " ) "
@@ -655,12 +654,11 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub TbxZahlungsziel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbxZahlungsziel.TextChanged
-        If sender.text.ToString.trim.length < 1 Then
+        If Not IsNumeric(sender.text.ToString.trim) Then
             BtnRechnen.Enabled = False
             LblZahlungszielTage.Hide()
         Else
-            ' The term in days is added to today, so 14 gives today plus 14 days. Input that CDbl
-            ' cannot read throws here.
+            ' The term in days is added to today, so 14 gives today plus 14 days.
             LblZahlungszielTage.Text = "Rechnung wird fällig am: " & Today.AddDays(CDbl(TbxZahlungsziel.Text.ToString.Trim))
             LblZahlungszielTage.Show()
             BtnRechnen.Enabled = True

@@ -320,16 +320,15 @@ Module ModuleDefinition
     ''' With one As clause for a list, every name gets that type. All of these are String, including
     ''' the wert fields.
     ''' </summary>
-    Public col1, col2, col3, col5, col9, col15, wert4, wert5, wert9, wert14 As String
-    Public col4 As Integer
+    Public col1, col2, col3, col4, col5, col9, col15, col16, wert4, wert5, wert9, wert14 As String
     ''' <summary>
     ''' All fourteen names here are Double.
     ''' </summary>
     Public col6, col7, col8, col10, col11, col12, col13, wert6, wert7, wert8, wert10, wert11, wert12, wert13 As Double
     ''' <summary>
-    ''' All three are DateTime and start as DateTime.MinValue until assigned.
+    ''' Both are DateTime and start as DateTime.MinValue until assigned.
     ''' </summary>
-    Public col14, col16, col17 As DateTime
+    Public col14, col17 As DateTime
     Public counter1 As Integer = 0
 
     Public RegistrationKey As Integer = 0

@@ -525,7 +525,8 @@ Module ModuleFunctions
 
         backpfile = strStartPfad & "Resources\Datensicherung\BackupsVerein\" & "EVMERA_VEREIN_Fbk" & zeitstempel & ".fbk"
         backup = New FbBackup
-        backup.BackupFiles.Add(New FbBackupFile(backpfile, 4096))
+        ' The server writes the file itself, so it gets the path with its own separator.
+        backup.BackupFiles.Add(New FbBackupFile(backpfile.Replace("\", Path.DirectorySeparatorChar), 4096))
         backup.Verbose = True
         backup.Options = FbBackupFlags.IgnoreLimbo
         backup.ConnectionString = Verbindungsstring_feststellen(1)
@@ -563,7 +564,8 @@ Module ModuleFunctions
 
         backpfile = strStartPfad & "Resources\Datensicherung\BackupsFibu\" & "EVMERA_FIBU_Fbk" & zeitstempel & ".fbk"
         backup = New FbBackup
-        backup.BackupFiles.Add(New FbBackupFile(backpfile, 4096))
+        ' The server writes the file itself, so it gets the path with its own separator.
+        backup.BackupFiles.Add(New FbBackupFile(backpfile.Replace("\", Path.DirectorySeparatorChar), 4096))
         backup.Verbose = True
         backup.Options = FbBackupFlags.IgnoreLimbo
         backup.ConnectionString = Verbindungsstring_feststellen(2)

@@ -244,6 +244,7 @@ Module ModuleFunctionsFb
         FbCreate_Tabelle_Anfangsbestand(strAnfangsBestandFb)
         FbCreate_Tabelle_Kassenprüfung(strKassenprüfungFb)
         FbCreate_Tabelle_Buchhaltungskonten(strBuchhaltungskontenFb)
+        FbCreate_Table_PLZ()
 
     End Sub
     ''' <summary>
@@ -1320,9 +1321,9 @@ Module ModuleFunctionsFb
         Dim rg As Object = New FrmMeldungZeigen(Meldung, 10, 10, False) With {.TopMost = True}
         ' ShowDialog blocks, so the download begins only after the user closes this notice.
         rg.ShowDialog()
-        FrmPLZ_Migrieren.Show()
-        FrmPLZ_Migrieren.Refresh()
-        FrmPLZ_Migrieren.TopMost = True
+        FormPLZ_Migration.Show()
+        FormPLZ_Migration.Refresh()
+        FormPLZ_Migration.TopMost = True
 
         If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
             'Die Datei ist bereits vorhanden
@@ -1335,7 +1336,7 @@ Module ModuleFunctionsFb
             If My.Computer.FileSystem.DirectoryExists(strTest & "ResourcesPLZ") = False Then
                 My.Computer.FileSystem.CreateDirectory(strTest & "ResourcesPLZ")
             End If
-            Dim sftp = New Sftp_Download_File(sftp_host1und1, strFtpUser, strFtpPassword, 22)
+            Dim sftp = New Sftp(sftp_host1und1, strFtpUser, strFtpPassword, 22)
             sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strTest & "ResourcesPLZ\PLZ.FDB")
             ' Whether the download worked is judged only by the file being present afterwards.
             If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") = False Then
@@ -1376,10 +1377,10 @@ Module ModuleFunctionsFb
         FbCmd = New FbCommand
         With FbCmd
             .Connection = FbCn
-            FrmPLZ_Migrieren.Label1.Refresh()
-            FrmPLZ_Migrieren.Pgbar.Value = 0
-            FrmPLZ_Migrieren.Pgbar.Maximum = dat.Rows.Count
-            FrmPLZ_Migrieren.Pgbar.Step = 1
+            FormPLZ_Migration.Label1.Refresh()
+            FormPLZ_Migration.Pgbar.Value = 0
+            FormPLZ_Migration.Pgbar.Maximum = dat.Rows.Count
+            FormPLZ_Migration.Pgbar.Step = 1
             ' Rows inserted before a failing insert stay in the target table. The target is not
             ' emptied beforehand, so a repeated run adds all rows again unless FbCreate_Table_PLZ
             ' recreated the table first.
@@ -1387,11 +1388,11 @@ Module ModuleFunctionsFb
                 Try
                     ' i starts at 0, so the label shows one less than the number of rows
                     ' processed.
-                    FrmPLZ_Migrieren.Label2.Text = "Datensatz " & i & " von " & dat.Rows.Count & " migriert"
-                    FrmPLZ_Migrieren.Label2.Refresh()
+                    FormPLZ_Migration.Label2.Text = "Datensatz " & i & " von " & dat.Rows.Count & " migriert"
+                    FormPLZ_Migration.Label2.Refresh()
 
-                    FrmPLZ_Migrieren.Pgbar.PerformStep()
-                    FrmPLZ_Migrieren.Pgbar.Refresh()
+                    FormPLZ_Migration.Pgbar.PerformStep()
+                    FormPLZ_Migration.Pgbar.Refresh()
                 Catch ex As Exception
                 End Try
                 .CommandText = "INSERT INTO Postleitzahlen (PLZ,Ort) VALUES (@plz,@ort)"
@@ -1407,7 +1408,7 @@ Module ModuleFunctionsFb
             Next
         End With
         dat = Nothing
-        FrmPLZ_Migrieren.Dispose()
+        FormPLZ_Migration.Dispose()
         If tmp = True Then
             If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
                 Try

@@ -70,9 +70,10 @@ Namespace My
                         BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(strRegKeyVerValKeys)  'Wege suchen
                         KeyName = BasisKey.Name
                         key = "StartPath"
-                        ' The trailing backslash lets file names be appended directly, as with
-                        ' strXmlLizenzDateiName below.
-                        My.Computer.Registry.SetValue(KeyName, key, Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\")
+                        ' The trailing separator lets file names be appended directly, as with
+                        ' strXmlLizenzDateiName below. This start uses the path it writes.
+                        strStartPfad = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & Path.DirectorySeparatorChar
+                        My.Computer.Registry.SetValue(KeyName, key, strStartPfad)
                         BasisKey.Close()
                     Catch ex As Exception
                     End Try
@@ -475,6 +476,35 @@ Namespace My
 
             End Select
 
+            ' ###################### Warten bis Thread beendet ist
+            ' The loads share FbCn, FbCnFibu and sql with the steps below, so they finish first.
+
+            Select Case frmLadeModusAbfragen.Modus
+
+                ' The wait cases must match the start cases above. Each waits only on threads that
+                ' case created, because calling IsAlive on a thread that was never created throws.
+                ' Any other Modus value starts nothing and waits for nothing.
+                Case 0
+                    ' This loop checks IsAlive without pausing, so startup does not continue until
+                    ' the member load has finished.
+                    Do Until MitgliederThread.IsAlive = False
+                    Loop
+                Case 1
+                    Do Until BuchhaltungsThread.IsAlive = False
+                    Loop
+                Case 2
+                    Do Until MitgliederThread.IsAlive = False
+                    Loop
+
+                    Do Until BuchhaltungsThread.IsAlive = False
+                    Loop
+
+                Case 3
+                    Do Until BuchhaltungsThread.IsAlive = False
+                    Loop
+
+            End Select
+
             strLiKey = ""
             Try
                 BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(strRegKeyVerValKeys)        'Lizenzkey
@@ -484,10 +514,6 @@ Namespace My
                 BasisKey.Close()
             Catch ex As Exception
             End Try
-
-            Dim thrPLZ As Thread
-            thrPLZ = New Thread(New ThreadStart(AddressOf PLZ_laden_Thread))
-            thrPLZ.Start()
 
             'Anfangsbestände vorhanden ? ###########################################
             '---------------- Firebird ----------------
@@ -529,33 +555,10 @@ Namespace My
 
             UmschlüsselungsTabellen_laden()
 
-            ' ###################### Warten bis Thread beendet ist
-
-            Select Case frmLadeModusAbfragen.Modus
-
-                ' The wait cases must match the start cases above. Each waits only on threads that
-                ' case created, because calling IsAlive on a thread that was never created throws.
-                ' Any other Modus value starts nothing and waits for nothing.
-                Case 0
-                    ' This loop checks IsAlive without pausing, so startup does not continue until
-                    ' the member load has finished.
-                    Do Until MitgliederThread.IsAlive = False
-                    Loop
-                Case 1
-                    Do Until BuchhaltungsThread.IsAlive = False
-                    Loop
-                Case 2
-                    Do Until MitgliederThread.IsAlive = False
-                    Loop
-
-                    Do Until BuchhaltungsThread.IsAlive = False
-                    Loop
-
-                Case 3
-                    Do Until BuchhaltungsThread.IsAlive = False
-                    Loop
-
-            End Select
+            ' The postcode load starts only now, as it shares FbCn with the steps above.
+            Dim thrPLZ As Thread
+            thrPLZ = New Thread(New ThreadStart(AddressOf PLZ_laden_Thread))
+            thrPLZ.Start()
 
             ' ########################## Druckerdaten auslesen ########################
 
@@ -712,7 +715,7 @@ Namespace My
             BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
         End Sub
 
-        Private Sub Mitgliederdaten_laden_Thread()
+        Friend Shared Sub Mitgliederdaten_laden_Thread()
 
 
             sql = "SELECT * FROM " & strVereinsverzeichnisFb & " ORDER BY NAME ASC"

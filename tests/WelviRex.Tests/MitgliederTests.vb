@@ -1,0 +1,193 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Member jobs M1–M5 and the tool jobs T1, T6 through the main window's own handlers.
+''' </summary>
+Public Class MitgliederTests
+
+    Private Shared Sub Rufe(f As Hauptfenster, name As String, ParamArray args() As Object)
+        GetType(Hauptfenster).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
+    End Sub
+
+    Private Shared Sub Verein(tabelle As String, name As String)
+        Dim cmd As New FbCommand("INSERT INTO " & tabelle & " (NAME, ZV, STRASSE, PLZ, ORT, ANZAHL_ERWACHSENE, ANZAHL_JUGENDLICHE, ANZAHL_KINDER, BANKNAME, BLZ, KONTO_NR, IBAN, BIC, NEUAUFNAHME, EMAIL, DEAKTIVIERUNGSDATUM, REAKTIVIERUNGSDATUM, VEREINS_NR) " &
+                                 "VALUES (@n, 'Vors', 'Weg 1', '35390', 'Lahnau', 20, 5, 3, 'Bank', 1, 2, 3, 4, @d, 'unbekannt', @t, @d, '7')", FbCn)
+        cmd.Parameters.AddWithValue("@n", name)
+        cmd.Parameters.AddWithValue("@d", Today)
+        ' In GELOE_DATENSAETZE ist das Deaktivierungsdatum Text.
+        cmd.Parameters.AddWithValue("@t", Format(Today, "Short Date"))
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Prepared databases with the clubs A and B, member data loaded, main window shown.</summary>
+    Private Shared Function Fenster() As Hauptfenster
+        TestDb.Prepare()
+        Verein(strVereinsverzeichnisFb, "A-Chor")
+        Verein(strVereinsverzeichnisFb, "B-Chor")
+        tblVereinsdaten = Nothing
+        GelöschteDatensätze = Nothing
+        WelviRex.My.MyApplication.Mitgliederdaten_laden_Thread()
+        Dim f As New Hauptfenster
+        f.Show()
+        Return f
+    End Function
+
+    Private Shared Function Neuaufnahme(name As String, email As String) As Hauptfenster
+        Dim f As Hauptfenster = Fenster()
+        f.TbxNeuName.Text = name
+        f.TbxNeuVertreter.Text = "Vors"
+        f.TbxNeuStrasse.Text = "Weg 2"
+        f.CbxNeuPLZ.Text = "35390"
+        f.TbxNeuOrt.Text = "Lahnau"
+        f.TbxNeuAnzahlE.Text = "10"
+        f.TbxNeuAnzahlJ.Text = "2"
+        f.TbxNeuAnzahlK.Text = "1"
+        f.TbxNeuVereinsnummer.Text = "12"
+        f.TbxNeuEMail.Text = email
+        f.ChBxBV.CheckState = CheckState.Checked
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(f, "BtnSaveMember_Click", f, EventArgs.Empty)
+        Return f
+    End Function
+
+    <Fact> Public Sub M1_Mitgliederbestand()
+        Dim f As Hauptfenster = Fenster()
+        f.TabCtl.SelectedTab = f.Mitgliederbestand
+        Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
+        AssertEqual(2, f.DgvMitglieder.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), "zwei Vereine in der Liste")
+        AssertEqual("B-Chor", f.DgvMitglieder.Rows(1).Cells("NAME").Value.ToString, "nach Namen sortiert")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M2_Mitgliedsdaten_aendern()
+        Dim f As Hauptfenster = Fenster()
+        f.TabCtl.SelectedTab = f.Mitgliedsdaten_ändern
+        Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
+        f.CBxM.SelectedIndex = 1
+        AssertEqual("B-Chor", f.TbxVereinsName.Text, "gewählter Verein angezeigt")
+        f.TbxVereinsOrt.Text = "Wetzlar"
+        f.TbxVereinsOrt.Modified = True
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(f, "TbxVereins_LostFocus", f.TbxVereinsOrt, EventArgs.Empty)
+        AssertEqual("Wetzlar", TestDb.Wert("SELECT ORT FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "Ort gespeichert")
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(f, "BtnBVDelete_Click", f, EventArgs.Empty)
+        AssertEqual("keine BV", TestDb.Wert("SELECT BANKNAME FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "Bankverbindung entfernt")
+        AssertEqual(0, TestDb.Wert("SELECT IBAN FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "IBAN entfernt")
+        AssertEqual("0", f.TbxVereinsIBAN.Text, "Anzeige zeigt die Platzhalter")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M2_falsche_EMail_wird_nicht_gespeichert()
+        Dim f As Hauptfenster = Fenster()
+        f.CBxM.SelectedIndex = 0
+        f.TbxVereinsEMail.Text = "kein-at-zeichen"
+        f.TbxVereinsEMail.Modified = True
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(f, "TbxVereins_LostFocus", f.TbxVereinsEMail, EventArgs.Empty)
+        Assert(TestDb.Meldungen.Exists(Function(m) m.Contains("kein gültiges Format")), "Meldung zur E-Mail")
+        AssertEqual("unbekannt", TestDb.Wert("SELECT EMAIL FROM Vereinsverzeichnis WHERE NAME = 'A-Chor'"), "nichts gespeichert")
+        AssertEqual("unbekannt", f.TbxVereinsEMail.Text, "gespeicherter Wert wieder angezeigt")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M3_Neuaufnahme()
+        Dim f As Hauptfenster = Neuaufnahme("C-Chor", "info@c-chor.de")
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'C-Chor' AND BANKNAME = 'keine BV' AND EMAIL = 'info@c-chor.de'")), "neuer Verein gespeichert")
+        AssertEqual(3, tblVereinsdaten.Rows.Count, "Mitgliederdaten neu geladen")
+        AssertEqual("", f.TbxNeuName.Text, "Eingabe geleert")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M3_leeres_Feld_wird_abgewiesen()
+        Dim f As Hauptfenster = Neuaufnahme("", "")
+        Assert(TestDb.Meldungen.Contains("Das Textfeld ist noch leer"), "Meldung zum leeren Feld")
+        AssertEqual(2, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis")), "nichts gespeichert")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M3_falsche_EMail_wird_abgewiesen()
+        Dim f As Hauptfenster = Neuaufnahme("C-Chor", "c-chor.de")
+        Assert(TestDb.Meldungen.Contains("Die E-Mail Adresse hat kein gültiges Format"), "Meldung zur E-Mail")
+        AssertEqual(2, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis")), "nichts gespeichert")
+        AssertEqual("C-Chor", f.TbxNeuName.Text, "Eingabe bleibt zum Korrigieren")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M3_Postleitzahl_fuellt_Ort()
+        Dim f As Hauptfenster = Fenster()
+        Dim cmd As New FbCommand("INSERT INTO POSTLEITZAHLEN (PLZ, ORT) VALUES ('35394', 'Lahnau')", FbCn)
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "INSERT INTO POSTLEITZAHLEN (PLZ, ORT) VALUES ('35444', 'Biebertal')"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "INSERT INTO POSTLEITZAHLEN (PLZ, ORT) VALUES ('35444', 'Heuchelheim')"
+        cmd.ExecuteNonQuery()
+        PLZ_laden()
+        f.CbxNeuPLZ.Text = "35394"
+        AssertEqual("Lahnau", f.TbxNeuOrt.Text, "ein Ort kommt gleich ins Feld")
+        f.CbxNeuPLZ.Text = "35444"
+        AssertEqual(2, f.LbxPLZOrte.Items.Count, "zwei Orte zur Auswahl")
+        f.LbxPLZOrte.SelectedIndex = 1
+        AssertEqual("Heuchelheim", f.TbxNeuOrt.Text, "gewählter Ort übernommen")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M4_Mitglied_deaktivieren()
+        Dim f As Hauptfenster = Fenster()
+        f.TabCtl.SelectedTab = f.Mitglied_löschen
+        Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
+        f.CbxMlö.SelectedIndex = 1
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(f, "BtnMLö_Click", f, EventArgs.Empty)
+        AssertEqual(0, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'")), "aus dem Bestand entfernt")
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM GELOE_DATENSAETZE WHERE NAME = 'B-Chor'")), "im passiven Bestand")
+        AssertEqual(1, tblVereinsdaten.Rows.Count, "Mitgliederdaten neu geladen")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub M5_Mitglied_reaktivieren()
+        Dim f As Hauptfenster = Fenster()
+        Verein(strGelöschteDatensätzeFb, "C-Chor")
+        Verein(strGelöschteDatensätzeFb, "D-Chor")
+        f.TabCtl.SelectedTab = f.Gelöschte_Mitglieder
+        Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
+        f.CbxMgelö.SelectedIndex = 1
+        Rufe(f, "BtnRestore_Click", f, EventArgs.Empty)
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'D-Chor' AND REAKTIVIERUNGSDATUM = CURRENT_DATE")), "wieder im Bestand")
+        AssertEqual(0, CInt(TestDb.Wert("SELECT COUNT(*) FROM GELOE_DATENSAETZE WHERE NAME = 'D-Chor'")), "aus dem passiven Bestand entfernt")
+        AssertEqual("C-Chor", f.TbxMgelöName.Text, "verbleibender passiver Verein angezeigt")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub T1_Datensicherung_jetzt()
+        Dim f As Hauptfenster = Fenster()
+        ' Der Firebird-Server (Benutzer firebird) schreibt die Sicherung selbst in den Ordner.
+        IO.Directory.CreateDirectory(TestDb.InstallPfad & "Resources/Datensicherung/BackupsVerein")
+        IO.Directory.CreateDirectory(TestDb.InstallPfad & "Resources/Datensicherung/BackupsFibu")
+        Process.Start("chmod", "-R 777 " & TestDb.InstallPfad & "Resources").WaitForExit()
+        ' Der Zeitstempel der Sicherungsdatei folgt dem deutschen Datumsformat.
+        Dim kultur As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Rufe(f, "TSBDatensicherung_jetzt_Click", f, EventArgs.Empty)
+        Finally
+            Thread.CurrentThread.CurrentCulture = kultur
+        End Try
+        For Each strArt As String In {"Verein", "Fibu"}
+            AssertEqual(1, IO.Directory.GetFiles(TestDb.InstallPfad & "Resources/Datensicherung/Backups" & strArt, "*.fbk").Length, "Sicherung " & strArt)
+        Next
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Buchhaltungsdaten war erfolgreich")), "Meldung")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub T6_Schliessen_beendet_sauber()
+        Dim f As Hauptfenster = Fenster()
+        pingThread = New Thread(Sub() Thread.Sleep(Timeout.Infinite))
+        pingThread.Start()
+        f.Close()
+        Assert(pingThread.IsBackground, "Ping-Thread hält den Prozess nicht mehr")
+        AssertEqual(ConnectionState.Closed, FbCn.State, "Verbindung geschlossen")
+    End Sub
+
+End Class
