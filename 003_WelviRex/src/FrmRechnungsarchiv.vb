@@ -16,10 +16,10 @@ Public Class FrmRechnungsarchiv
         Dim strJahr As String = strTabellenname.Replace("BEITRAEGE_", "")
         Dim blVorhanden As Boolean = tblArchiv.Rows.Count > 0
         Me.Text = "Rechnungsarchiv " & strJahr
+        If blVorhanden Then tblArchiv.Columns.Remove("ID")
         DgvArchiv.DataSource = tblArchiv
         DgvArchiv.Visible = blVorhanden
         LblHinweis.Text = If(blVorhanden, tblArchiv.Rows.Count & " Rechnungen " & strJahr, "Für " & strJahr & " sind keine Rechnungen vorhanden")
-        If blVorhanden Then DgvArchiv.Columns("ID").Visible = False
 
     End Sub
 

@@ -49,8 +49,8 @@ Partial Public Class Hauptfenster
         If FbCn IsNot Nothing Then FbCn.Close()
         If FbCnFibu IsNot Nothing Then FbCnFibu.Close()
 
-        ' Der Ping-Thread endet nie; als Hintergrund-Thread hält er den Prozess nicht mehr am Leben.
-        If pingThread IsNot Nothing Then pingThread.IsBackground = True
+        ' Der Ping-Thread endet nie, deshalb wird der Prozess beendet.
+        End
 
     End Sub
 

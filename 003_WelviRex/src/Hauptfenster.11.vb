@@ -145,6 +145,7 @@ Partial Public Class Hauptfenster
         Catch ex As Exception
         End Try
         DgvZahlung1.DataSource = tblZahlungen
+        DgvZahlung1.ReadOnly = True
         If tblZahlungen.Columns.Count > 0 Then DgvZahlung1.Columns("ID").Visible = False
         DgvZahlung1.Width = Gbx3.Right - DgvZahlung1.Left
         CbxMitglied.Width = Gbx1.Width - 2 * CbxMitglied.Left
@@ -207,8 +208,8 @@ Partial Public Class Hauptfenster
     Private Sub TSMI_Rechnungsarchiv_Click(sender As Object, e As EventArgs) Handles TSMI2009.Click, TSMI2010.Click, TSMI2011.Click, TSMI2012.Click,
             TSMI2013.Click, TSMI2014.Click, TSMI2015.Click, TSMI2016.Click, TSMI2017.Click, TSMI2018.Click, TSMI2019.Click, TSMI2020.Click
         If _FrmRechnungsarchiv Is Nothing OrElse _FrmRechnungsarchiv.IsDisposed Then _FrmRechnungsarchiv = New FrmRechnungsarchiv
-        _FrmRechnungsarchiv.Rechnungen_laden("BEITRAEGE_" & sender.Name.Replace("TSMI", ""))
         _FrmRechnungsarchiv.Show()
+        _FrmRechnungsarchiv.Rechnungen_laden("BEITRAEGE_" & sender.Name.Replace("TSMI", ""))
         _FrmRechnungsarchiv.BringToFront()
     End Sub
 

@@ -177,9 +177,10 @@ Partial Public Class Hauptfenster
                 DgvErtrag.DataSource = dvE
                 Label_show(LblOberesGrid, "Ausgaben (links) und Aktivtausch (rechts) - zu stornierende Buchung anklicken")
                 Label_show(LblUnteresGrid, "Einnahmen")
+                ' Mono erzeugt die Spalten beim Einblenden neu, daher erst einblenden
                 For Each dgv As DataGridView In {DgvAufwand, DgvBestand, DgvErtrag}
-                    Spalten_benennen(dgv)
                     dgv.Show()
+                    Spalten_benennen(dgv)
                 Next
             Case Else
                 Buchungsbetrag.Clear()
@@ -326,20 +327,21 @@ Partial Public Class Hauptfenster
         End If
 
         Lbl120.Hide()
+        DgvAlle.Show()
         DgvAlle.DataSource = BestandskontenTable
         Spalten_benennen(DgvAlle)
-        DgvAlle.Show()
 
     End Sub
 
     Private Sub DgvAlle_Click(sender As Object, e As EventArgs) Handles DgvAlle.Click
 
         If DgvAlle.CurrentRow Is Nothing Then Exit Sub
+        LblVorschau.Show()
+        DgvZoom.Show()
         DgvZoom.DataSource = New DataView(DgvAlle.DataSource, "ID = " & DgvAlle.CurrentRow.Cells("ID").Value, "", DataViewRowState.CurrentRows)
         DgvZoom.DefaultCellStyle.Font = LblVorschau.Font
         Spalten_benennen(DgvZoom)
-        LblVorschau.Show()
-        DgvZoom.Show()
+        DgvZoom.AutoResizeRows()
 
     End Sub
 

@@ -97,8 +97,11 @@ Public Class BuchhaltungTests
         Rufe(frm, "Belegbuchung_fill")
         Buchen(frm, frm.RdBtnEinnahme, "50")
         Buchen(frm, frm.RdBtnAusgabe, "20")
+        frm.TabCtl.SelectedTab = frm.Buchhaltung
+        frm.TabCtlBuchhaltung.SelectedTab = frm.Buchungsüberblick
         Rufe(frm, "Buchungsüberblick_fill")
         AssertEqual(2, frm.DgvAlle.Rows.Count, "beide Buchungen")
+        AssertEqual(strHeadertextBelegdatum, frm.DgvAlle.Columns("BELEGDATUM").HeaderText, "Spalten benannt")
 
         frm.DgvAlle.CurrentCell = frm.DgvAlle.Rows(1).Cells("BU_TEXT")
         Ereignis(frm.DgvAlle, "OnClick", EventArgs.Empty)

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' Member jobs M1–M5 and the tool jobs T1, T6 through the main window's own handlers.
+''' Member jobs M1–M5 and the backup job T1 through the main window's own handlers.
 ''' </summary>
 Public Class MitgliederTests
 
@@ -179,15 +179,6 @@ Public Class MitgliederTests
         Next
         Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Buchhaltungsdaten war erfolgreich")), "Meldung")
         f.Dispose()
-    End Sub
-
-    <Fact> Public Sub T6_Schliessen_beendet_sauber()
-        Dim f As Hauptfenster = Fenster()
-        pingThread = New Thread(Sub() Thread.Sleep(Timeout.Infinite))
-        pingThread.Start()
-        f.Close()
-        Assert(pingThread.IsBackground, "Ping-Thread hält den Prozess nicht mehr")
-        AssertEqual(ConnectionState.Closed, FbCn.State, "Verbindung geschlossen")
     End Sub
 
 End Class

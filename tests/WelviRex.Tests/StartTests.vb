@@ -11,12 +11,18 @@ Imports Microsoft.Win32
 Public Class StartTests
 
     ''' <summary>
-    ''' Runs the program's Startup handler as the application framework does at start; its ping
+    ''' Runs the program's Startup handler as the application framework does at start and waits
+    ''' for the postcode load it leaves running (its windows are answered meanwhile); the ping
     ''' thread, which never ends, is let go with the test process.
     ''' </summary>
     Private Shared Sub Programmstart()
+        tblPLZ = Nothing
         Try
             GetType(Global.WelviRex.My.MyApplication).GetMethod("MyApplication_Startup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New Global.WelviRex.My.MyApplication, {Nothing, Nothing})
+            Do While tblPLZ Is Nothing
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
         Finally
             If pingThread IsNot Nothing Then pingThread.IsBackground = True
         End Try
@@ -30,7 +36,7 @@ Public Class StartTests
     Public Sub W1_Erster_Start_legt_Datenbanken_an_und_laedt()
         TestDb.Installieren()
         Programmstart()
-        Assert(TestDb.Fenster.Contains("frmAnmeldung") AndAlso TestDb.Fenster.Contains("frmLadeModusAbfragen"), "Anmeldung und Lademodus gefragt: " & String.Join(",", TestDb.Fenster))
+        Assert(TestDb.Fenster.Contains("frmAnmeldung") AndAlso TestDb.Fenster.Contains("frmLadeModusAbfragen") AndAlso TestDb.Fenster.Contains("FrmMeldungZeigen"), "Anmeldung, Lademodus, Postleitzahlen: " & String.Join(",", TestDb.Fenster))
         Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datenbanken wurden erfolgreich erstellt")), "Datenbanken erstellt: " & String.Join("|", TestDb.Meldungen))
         AssertEqual(TestDb.InstallPfad & "SKO.FDB", New FbConnectionStringBuilder(Decrypt(Wert(strRegKeyDB, "NETCn"))).Database, "NETCn verschlüsselt gespeichert")
         AssertEqual(TestDb.InstallPfad & "SKO_FIBU.FDB", New FbConnectionStringBuilder(Decrypt(Wert(strRegKeyDB, "NETCnFIBU"))).Database, "NETCnFIBU verschlüsselt gespeichert")
@@ -69,12 +75,13 @@ Public Class StartTests
             WebRequest.DefaultWebProxy = Nothing
             web.Kill()
         End Try
+        Dim aufrufe As String() = web.StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
         AssertEqual(1, TestDb.Fenster.FindAll(Function(n) n = "frmAnmeldung").Count, "Anmeldung beim nächsten Start erneut, danach nicht mehr")
         Dim strGuid As String = Decrypt(Wert(strRegKeyVerValKeys, "LiKey"))
         AssertEqual(1, Wert(strRegKeyVerValKeys, "Registration"), "Registration gesetzt")
-        Dim aufrufe As String() = File.ReadAllLines(Path.Combine(daten, "anmeldungen.txt"))
-        Assert(aufrufe(0).StartsWith("insertanm.php?") AndAlso aufrufe(0).Contains(strGuid), "insertanm mit der GUID: " & aufrufe(0))
-        Assert(aufrufe.Any(Function(a) a.StartsWith("updateanm.php?") AndAlso a.Contains("field=verein") AndAlso a.Contains("Chor+%26+Co") AndAlso a.Contains(strGuid)), "updateanm je Feld")
+        AssertEqual(8, File.ReadAllLines(Path.Combine(daten, "anmeldungen.txt")).Length, "insertanm und updateanm je Feld aufgezeichnet")
+        Assert(aufrufe.Any(Function(a) a.Contains("insertanm.php?table=Anmeldungen&field=guid&value=" & strGuid)), "insertanm mit der GUID")
+        Assert(aufrufe.Any(Function(a) a.Contains("updateanm.php?table=Anmeldungen&field=verein&value=Chor") AndAlso a.EndsWith("idfield=guid&idvalue=" & strGuid)), "updateanm je Feld")
         Assert(Wert(strRegKeyVerValKeys, "TV") Is Nothing AndAlso Not Vollversion, "Anmeldung gewährt keine Lizenz")
     End Sub
 

@@ -62,23 +62,23 @@ Public Class TestDb
     End Function
 
     ''' <summary>
-    ''' Answers each modal window once per showing. Other windows than message boxes are handled
-    ''' after the tick, so that the windows they open in turn are answered too.
+    ''' Answers each modal window once per showing, on the window's own thread and after the tick,
+    ''' so that the windows it opens in turn are answered too.
     ''' </summary>
     Private Shared Sub Beantworten(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not f.Modal OrElse Not f.Visible OrElse InArbeit.Contains(f) Then Continue For
-            If f.GetType.Name = "MessageBoxForm" Then
-                If f.DialogResult <> DialogResult.None Then Continue For
-                Meldungen.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                f.DialogResult = If(Antworten.Count > 0, Antworten.Dequeue, DialogResult.OK)
-                Continue For
-            End If
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult <> DialogResult.None Then Continue For
             InArbeit.Add(f)
-            Fenster.Add(f.Name)
             f.BeginInvoke(New MethodInvoker(Sub()
-                                                If Dialog IsNot Nothing Then Dialog(f)
-                                                If f.Visible Then f.Close()
+                                                If f.GetType.Name = "MessageBoxForm" Then
+                                                    Meldungen.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                    f.DialogResult = If(Antworten.Count > 0, Antworten.Dequeue, DialogResult.OK)
+                                                Else
+                                                    Fenster.Add(f.Name)
+                                                    If Dialog IsNot Nothing Then Dialog(f)
+                                                    If f.Visible Then f.Close()
+                                                End If
                                                 InArbeit.Remove(f)
                                             End Sub))
         Next
