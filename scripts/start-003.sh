@@ -13,14 +13,13 @@ if [ ! -f $bin/WelviRex.exe ] || [ ! -f $setup ]; then
   flock /tmp/build.lock dotnet build stubs/Installer/Installer.vbproj -nologo -v q
 fi
 reg=$HOME/.mono/registry/CurrentUser/software/norsania/welvirex/vervalkeys/values.xml
-dir=$(tr '\n' ' ' < "$reg" 2>/dev/null | grep -o 'name="StartPath"[^>]*>[^<]*' | sed 's/.*>//' || true)
+dir=$(tr '\n' ' ' 2>/dev/null < "$reg" | grep -o 'name="StartPath"[^>]*>[^<]*' | sed 's/.*>//' || true)
 if [ -z "$dir" ]; then
   dir=${WELVIREX_DIR:-/opt/WelviRex}
   mono $setup "$dir"
-  sleep 1
 fi
 bash scripts/services.sh
-cp -u $bin/* "$dir"
+cp -ru $bin/* "$dir"
 export DISPLAY=${DISPLAY:-:99} MONO_IOMAP=all
 if (exec 3<>/dev/tcp/127.0.0.1/${WEB_PORT:-8089}) 2>/dev/null; then
   export http_proxy=http://localhost:${WEB_PORT:-8089}/

@@ -53,4 +53,12 @@ Partial Class DruckCenter
 
     End Sub
 
+    ''' <summary>
+    ''' E-mail to all members: the mail program opens with every stored address.
+    ''' </summary>
+    Private Sub EMailTSMI_Click(sender As Object, e As EventArgs) Handles EMailTSMI.Click
+        Emailsuche()
+        EMail_Generieren()
+    End Sub
+
 End Class

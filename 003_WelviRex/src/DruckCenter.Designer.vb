@@ -35,6 +35,7 @@ Partial Class DruckCenter
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.SchliessenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FormulardruckereiTSMI = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EMailTSMI = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.BtnAbschluss = New System.Windows.Forms.Button()
         CType(Me.DgvPrint, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -182,7 +183,7 @@ Partial Class DruckCenter
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.MenuStrip1.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SchliessenToolStripMenuItem, Me.FormulardruckereiTSMI})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SchliessenToolStripMenuItem, Me.FormulardruckereiTSMI, Me.EMailTSMI})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1028, 24)
@@ -201,6 +202,13 @@ Partial Class DruckCenter
         Me.FormulardruckereiTSMI.Size = New System.Drawing.Size(126, 20)
         Me.FormulardruckereiTSMI.Text = "&Formulardruckerei"
         Me.FormulardruckereiTSMI.ToolTipText = "Öffnen der Formularvorlagen"
+        '
+        'EMailTSMI
+        '
+        Me.EMailTSMI.Name = "EMailTSMI"
+        Me.EMailTSMI.Size = New System.Drawing.Size(110, 20)
+        Me.EMailTSMI.Text = "&E-Mail an alle"
+        Me.EMailTSMI.ToolTipText = "E-Mail an alle Mitglieder"
         '
         'BtnAbschluss
         '
@@ -263,6 +271,7 @@ Partial Class DruckCenter
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents SchliessenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FormulardruckereiTSMI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EMailTSMI As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents BtnAbschluss As System.Windows.Forms.Button
 End Class

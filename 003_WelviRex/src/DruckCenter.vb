@@ -95,12 +95,14 @@ Public Class DruckCenter
         DgvPrint.Hide()
         Lbl10.Hide()
         Dgv_fill_Fb(True, strMandantendatenFb)
-        ' Column indexes 0 and 11 depend on the column order of the client data table.
-        DgvPrint.Columns(0).Visible = False      'id
-        DgvPrint.Columns(11).Visible = False     ''Datum Jahresabschluss
 
         i = BestandskontenTable.Rows.Count
         If i > 0 Then
+            ' Column indexes 0 and 11 depend on the column order of the client data table.
+            DgvPrint.Columns(0).Visible = False      'id
+            DgvPrint.Columns(11).Visible = False     ''Datum Jahresabschluss
+            ' A bound grid can't hide its current row, so the last row becomes current first.
+            DgvPrint.CurrentCell = DgvPrint.Rows(i - 1).Cells(1)
             DgvPrint.Rows(0).Visible = False     'Mandantenname
             DgvPrint.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             DgvPrint.Show()

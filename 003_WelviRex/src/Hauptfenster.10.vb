@@ -177,6 +177,7 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub CBxM_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBxM.SelectedIndexChanged
+        LbxPLZOrte1.Hide()
         If CBxM.SelectedIndex > -1 Then Tbox_Reset(CBxM.SelectedIndex)
     End Sub
 
@@ -203,7 +204,6 @@ Partial Public Class Hauptfenster
         TbxVereinsEMail.Text = drow(15).ToString.Trim
         TbxVereinsNummer.Text = drow("VEREINS_NR").ToString.Trim
 
-        LbxPLZOrte1.Hide()
         drow = Nothing
 
     End Sub
@@ -251,18 +251,17 @@ Partial Public Class Hauptfenster
                 neu = 0
             End If
 
-            ' Was nicht gespeichert wurde, zeigt wieder den gespeicherten Wert.
-            If neu Is Nothing OrElse Not Vereinsfeld_speichern(col, neu) Then Tbox_Reset(i)
+            If neu IsNot Nothing Then Vereinsfeld_speichern(col, neu)
 
-        Else
-            Tbox_Reset(i)
         End If
 
+        ' Die Felder zeigen, was gespeichert ist.
         tbx.Modified = False
+        Tbox_Reset(i)
 
     End Sub
 
-    Private Function Vereinsfeld_speichern(ByVal strSpalte As String, ByVal wert As Object) As Boolean
+    Private Sub Vereinsfeld_speichern(ByVal strSpalte As String, ByVal wert As Object)
 
         Dim drow As DataRow = tblVereinsdaten.Rows(CBxM.SelectedIndex)
 
@@ -273,12 +272,10 @@ Partial Public Class Hauptfenster
         Try
             FbCmd.ExecuteNonQuery()
             drow(strSpalte) = wert
-            Return True
         Catch ex As Exception
-            Return False
         End Try
 
-    End Function
+    End Sub
 
     Private Sub BtnBVDelete_Click(sender As Object, e As EventArgs) Handles BtnBVDelete.Click
 
@@ -301,7 +298,7 @@ Partial Public Class Hauptfenster
 
     Private Sub TbxVereinsPLZ_TextChanged(sender As Object, e As EventArgs) Handles TbxVereinsPLZ.TextChanged
         ' Nur bei Eingabe, nicht beim Anzeigen eines Mitglieds
-        If TbxVereinsPLZ.Focused Then PLZ_Orte_suchen(TbxVereinsPLZ.Text, LbxPLZOrte1, TbxVereinsOrt)
+        If TbxVereinsPLZ.Focused And TbxVereinsPLZ.Modified Then PLZ_Orte_suchen(TbxVereinsPLZ.Text, LbxPLZOrte1, TbxVereinsOrt)
     End Sub
 
     ''' <summary>

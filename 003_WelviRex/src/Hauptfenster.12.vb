@@ -218,7 +218,6 @@ Partial Public Class Hauptfenster
             If Not IsDBNull(row(strSpalte)) Then decBetrag += Math.Abs(row(strSpalte)) / 2
         Next
         intID = row("ID")
-        strWert = decBetrag.ToString("0.00")
         strWertNegativ = (-decBetrag).ToString("0.00")
         Buchungsbetrag.Text = strWertNegativ
         CbxBuText.Text = "Storno Beleg " & row("BELEGNUMMER").ToString & ": " & row("BU_TEXT").ToString
@@ -339,9 +338,7 @@ Partial Public Class Hauptfenster
         LblVorschau.Show()
         DgvZoom.Show()
         DgvZoom.DataSource = New DataView(DgvAlle.DataSource, "ID = " & DgvAlle.CurrentRow.Cells("ID").Value, "", DataViewRowState.CurrentRows)
-        DgvZoom.DefaultCellStyle.Font = LblVorschau.Font
         Spalten_benennen(DgvZoom)
-        DgvZoom.AutoResizeRows()
 
     End Sub
 

@@ -23,7 +23,7 @@ Module ModuleDefinition
     Public request As Boolean = False
     Public mailadresses As String = String.Empty
     Public Betreff As String = String.Empty
-    Public mes As Object
+    Public mes As Object = String.Empty
     Public empfänger As Object
     Public erg() As String = Nothing
     Public sql As String

@@ -1347,8 +1347,9 @@ Module ModuleFunctionsFb
 
         Dim dat As New DataTable
         Dim conn As FbConnection = Nothing
+        ' The server opens the file itself, so it gets the path with its own separator.
         Dim csb As FbConnectionStringBuilder = New FbConnectionStringBuilder() With
-          {.Database = strTest & "ResourcesPLZ\PLZ.FDB",
+          {.Database = (strTest & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
             .DataSource = "localhost",
             .UserID = "SYSDBA",
             .Password = "masterkey"}

@@ -86,7 +86,7 @@ Public Class clsDruck
     Private Shared Function Zeilenhöhe(e As PrintPageEventArgs, texte As List(Of String), breiten As List(Of Single), f As Font) As Single
         Dim h As Single = f.GetHeight(e.Graphics)
         For k As Integer = 0 To texte.Count - 1
-            h = Math.Max(h, e.Graphics.MeasureString(texte(k), f, CInt(breiten(k))).Height)
+            h = Math.Max(h, e.Graphics.MeasureString(texte(k), f, CInt(breiten(k) - 4)).Height)
         Next
         Return h + 4
     End Function

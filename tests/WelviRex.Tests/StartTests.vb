@@ -46,6 +46,10 @@ Public Class StartTests
         Assert(tblVereinsdaten IsNot Nothing AndAlso BestandskontenTable IsNot Nothing, "Modus 2 lädt Mitglieder und Buchhaltung")
         Assert(Wert(strRegKeyVerValKeys, "TE") IsNot Nothing AndAlso Wert(strRegKeyVerValKeys, "TV") Is Nothing, "Testzeit gesetzt, keine Vollversion")
         Assert(Not Vollversion AndAlso Not TestDb.Fenster.Contains("frmDevKennwortDialog1") AndAlso Not TestDb.Fenster.Contains("AnfangsBestand"), "W5 bleibt hinter der Lizenz")
+        Dim h As New Hauptfenster
+        h.Show()
+        AssertEqual(8, h.TabCtl.TabPages.Count, "Hauptfenster mit seinen Seiten")
+        h.Dispose()
     End Sub
 
     <Fact>
