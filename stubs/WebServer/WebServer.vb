@@ -44,7 +44,7 @@ Module WebServer
                         File.AppendAllText(Path.Combine(Daten, "mails.txt"), "an: " & q("an") & vbLf & "betreff: " & q("betreff") & vbLf & "absender: " & q("absender") & vbLf & q("nachricht") & vbLf & vbLf)
                         antwort = Text("OK")
                     Case "insertanm.php", "updateanm.php"
-                        File.AppendAllText(Path.Combine(Daten, "anmeldungen.txt"), name & "?" & q.ToString & vbLf)
+                        File.AppendAllText(Path.Combine(Daten, "anmeldungen.txt"), name & Uri.UnescapeDataString(ctx.Request.Url.Query) & vbLf)
                         antwort = Text("OK")
                     Case "SwitchWelviRex.php"
                         antwort = Text("")
