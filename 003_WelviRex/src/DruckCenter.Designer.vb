@@ -150,7 +150,7 @@ Partial Class DruckCenter
         Me.BtnEinzerm.Text = "Einzerm einrichten"
         Me.ToolTip1.SetToolTip(Me.BtnEinzerm, "Erstellung einer Einzugsermächtigung")
         Me.BtnEinzerm.UseVisualStyleBackColor = False
-        Me.BtnEinzerm.Visible = False
+        Me.BtnEinzerm.Visible = True
         '
         'Lbl10
         '

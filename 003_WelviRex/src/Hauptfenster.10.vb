@@ -383,7 +383,9 @@ Partial Public Class Hauptfenster
 
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         If MsgBox("Wollen Sie die Postleitzahlen neu laden ?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
-        ' Die leere Tabelle lässt PLZ_laden die Postleitzahlen migrieren.
+        ' Die leere Tabelle lässt PLZ_laden die Postleitzahlen migrieren; DROP TABLE braucht eine
+        ' Verbindung, die die Tabelle noch nicht benutzt hat.
+        FbCn.Close() : FbCn.Open()
         FbCreate_Table_PLZ()
         PLZ_laden()
     End Sub

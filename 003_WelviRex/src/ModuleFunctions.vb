@@ -303,7 +303,7 @@ Module ModuleFunctions
         col1 = "PLZ" : col2 = "ORT" : Dim Ort As String = ""
         sql = "SELECT ORT FROM POSTLEITZAHLEN WHERE PLZ LIKE @PLZ"
         FbCmd = New FbCommand(sql, FbCn)
-        FbCmd.Parameters.AddWithValue("@PLZ", txt & "%")
+        FbCmd.Parameters.AddWithValue("@PLZ", Left(txt & "%", 5))
         Try
             Ort = FbCmd.ExecuteScalar
         Catch ex As Exception
@@ -789,12 +789,12 @@ Module ModuleFunctions
                                                     "," & Feld18 & "," & Feld19 & "," & Feld20 & "," & Feld21 & "," & Feld22 &
                                                     "," & Feld23 & "," & Feld24 & "," & Feld25 & "," & Feld26 & "," & Feld27 & "," & Feld28 &
                                                     "," & Feld29 & "," & Feld30 & "," & Feld31 & "," & Feld32 & "," & Feld33 & "," & Feld34 &
-                                                    ") VALUES (" & Wert1 & "," & Wert2 & "," & Wert3 & "," & Wert4 & "," & Wert5 &
-                                                    "," & Wert6 & "," & Wert7 & "," & Wert8 & "," & Wert9 & "," & Wert10 & "," & Wert11 & "," & Wert12 &
-                                                    "," & Wert13 & "," & Wert14 & "," & Wert15 & "," & Wert16 & "," & Wert17 &
-                                                    "," & Wert18 & "," & Wert19 & "," & Wert20 & "," & Wert21 & "," & Wert22 &
-                                                    "," & Wert23 & "," & Wert24 & "," & Wert25 & "," & Wert26 & "," & Wert27 & "," & Wert28 &
-                                                    "," & Wert29 & "," & Wert30 & "," & Wert31 & "," & Wert32 & "," & Wert33 &
+                                                    ") VALUES (" & Str(Wert1) & "," & Str(Wert2) & "," & Str(Wert3) & "," & Str(Wert4) & "," & Str(Wert5) &
+                                                    "," & Str(Wert6) & "," & Str(Wert7) & "," & Str(Wert8) & "," & Str(Wert9) & "," & Str(Wert10) & "," & Str(Wert11) & "," & Str(Wert12) &
+                                                    "," & Str(Wert13) & "," & Str(Wert14) & "," & Str(Wert15) & "," & Str(Wert16) & "," & Str(Wert17) &
+                                                    "," & Str(Wert18) & "," & Str(Wert19) & "," & Str(Wert20) & "," & Str(Wert21) & "," & Str(Wert22) &
+                                                    "," & Str(Wert23) & "," & Str(Wert24) & "," & Str(Wert25) & "," & Str(Wert26) & "," & Str(Wert27) & "," & Str(Wert28) &
+                                                    "," & Str(Wert29) & "," & Str(Wert30) & "," & Str(Wert31) & "," & Str(Wert32) & "," & Str(Wert33) &
                                                     ",'" & Wert34 & "')"
         Return sql
 

@@ -1340,6 +1340,7 @@ Module ModuleFunctionsFb
             sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strTest & "ResourcesPLZ\PLZ.FDB")
             ' Whether the download worked is judged only by the file being present afterwards.
             If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") = False Then
+                FormPLZ_Migration.Dispose()
                 MsgBox("Die Datei 'Postleitzahlen' konnte nicht gefunden werden")
                 Exit Sub
             End If

@@ -13,7 +13,10 @@ Public Class PrintForm
         For Each f As Form In Application.OpenForms
             If TypeOf f Is Protokoll_Assistent Then
                 With CType(f, Protokoll_Assistent)
-                    LblTitel.Text = "Sitzungsprotokoll vom " & Format(.Dtp.Value, "Short Date")
+                    Dim dtSitzung As Date = .Dtp.Value
+                    ' Minutes opened from the list are those of the date in their file name.
+                    If .LbxP.Visible AndAlso .LbxP.SelectedIndex <> -1 Then dtSitzung = Date.ParseExact(.LbxP.SelectedItem.ToString.Replace("_Protokoll.dat", ""), "yyyy_M_d", Nothing)
+                    LblTitel.Text = "Sitzungsprotokoll vom " & Format(dtSitzung, "Short Date")
                     TbxVorschau.Text = .Tbx1.Text
                 End With
             End If

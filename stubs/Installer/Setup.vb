@@ -1,7 +1,7 @@
 ' Stand-in for the Windows installer of 003 WelviRex, which can't be had here. It leaves what the
 ' installer leaves and nothing that a licence or a registration writes:
-' - the install folder, writable for the user firebird (the Firebird server creates the databases
-'   there);
+' - the install folder with the backup folders of 003 (Resources/Datensicherung/...) and 002 (Backups),
+'   all writable for the user firebird (the Firebird server creates the databases and backups there);
 ' - HKCU\Software\NORSANIA\WelviRex\VerValKeys with StartPath (the install folder with a trailing
 '   separator) and CKey = 1 (first run);
 ' - the folder <root>/Program files/Firebird/Firebird_3_0 that ClsFirebird.Ist_Firebird_Server_installiert
@@ -27,7 +27,10 @@ Public Module Setup
     Public Sub Installieren(ordner As String)
         ordner = Path.GetFullPath(ordner).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(ordner)
-        Process.Start(New ProcessStartInfo("chmod", "777 """ & ordner & """") With {.UseShellExecute = False}).WaitForExit()
+        For Each s As String In {"Backups", "Resources/Datensicherung/BackupsVerein", "Resources/Datensicherung/BackupsFibu"}
+            Directory.CreateDirectory(ordner & s)
+        Next
+        Process.Start(New ProcessStartInfo("chmod", "-R 777 """ & ordner & """") With {.UseShellExecute = False}).WaitForExit()
         Directory.CreateDirectory(Path.Combine(Path.GetPathRoot(ordner), "Program files", "Firebird", "Firebird_3_0"))
         Using k As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\NORSANIA\WelviRex\VerValKeys")
             k.SetValue("StartPath", ordner)

@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -9,7 +8,6 @@ Imports System.Threading
 Public Class BeitraegeTests
 
     Private Shared ReadOnly Jahr As Integer = Today.Year
-    Private Shared ReadOnly Kultur As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Private Shared Sub Rufe(f As Object, name As String, ParamArray args() As Object)
         f.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
@@ -17,7 +15,6 @@ Public Class BeitraegeTests
 
     ''' <summary>Prepared databases with A-Chor (20/5/3) and B-Chor (10/0/2), main window shown.</summary>
     Private Shared Function Fenster() As Hauptfenster
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         TestDb.Prepare()
         TestDb.Wert("INSERT INTO Vereinsverzeichnis (NAME, ZV, STRASSE, PLZ, ORT, ANZAHL_ERWACHSENE, ANZAHL_JUGENDLICHE, ANZAHL_KINDER, VEREINS_NR) VALUES ('A-Chor', 'Vors', 'Weg 1', '35390', 'Lahnau', 20, 5, 3, '7')")
         TestDb.Wert("INSERT INTO Vereinsverzeichnis (NAME, ZV, STRASSE, PLZ, ORT, ANZAHL_ERWACHSENE, ANZAHL_JUGENDLICHE, ANZAHL_KINDER, VEREINS_NR) VALUES ('B-Chor', 'Vors', 'Weg 2', '35444', 'Biebertal', 10, 0, 2, '8')")
@@ -28,10 +25,9 @@ Public Class BeitraegeTests
         Return f
     End Function
 
-    ''' <summary>The program is German (decimal comma); the culture goes back for the other tests.</summary>
+    ''' <summary>Closes the main window.</summary>
     Private Shared Sub Ende(f As Form)
         f.Dispose()
-        Thread.CurrentThread.CurrentCulture = Kultur
     End Sub
 
     Private Shared Sub Karte(f As Hauptfenster, seite As TabPage)

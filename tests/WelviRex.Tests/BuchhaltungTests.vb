@@ -141,21 +141,21 @@ Public Class BuchhaltungTests
         Dim frm = Fenster()
         Rufe(frm, "Belegbuchung_fill")
         Buchen(frm, frm.RdBtnEinnahme, "50")
-        Buchen(frm, frm.RdBtnAusgabe, "20")
+        Buchen(frm, frm.RdBtnAusgabe, "20,50")
 
         frm.RbtnAbschluss.Checked = True
         AssertEqual(intJahr, frm.LbxYears.Items(0), "das Jahr nach den Anfangsbeständen")
         TestDb.Antworten.Enqueue(DialogResult.Yes)
         frm.LbxYears.SelectedIndex = 0
         Dim strAbschluss As String = " FROM ANFANGS_BESTAND WHERE STICHTAG = '31.12." & intJahr & "'"
-        AssertEqual(130D, TestDb.Wert("SELECT BESTAND1" & strAbschluss, True), "Endbestand")
+        AssertEqual(129.5D, TestDb.Wert("SELECT BESTAND1" & strAbschluss, True), "Endbestand")
         AssertEqual(50D, TestDb.Wert("SELECT ERTRAG1" & strAbschluss, True), "Einnahmen des Jahres")
-        AssertEqual(20D, TestDb.Wert("SELECT AUFWAND1" & strAbschluss, True), "Ausgaben des Jahres")
+        AssertEqual(20.5D, TestDb.Wert("SELECT AUFWAND1" & strAbschluss, True), "Ausgaben des Jahres")
 
         frm.RbtnPrint.Checked = True
         frm.LbxYears.SelectedItem = intJahr
         Dim tbl As DataTable = frm.Dgv1.DataSource
-        AssertEqual(130D, tbl.Select("Position = 'Endbestand' AND Konto = 'BESTAND1'")(0)("Betrag"), "Nachdruck zeigt den Abschluss")
+        AssertEqual(129.5D, tbl.Select("Position = 'Endbestand' AND Konto = 'BESTAND1'")(0)("Betrag"), "Nachdruck zeigt den Abschluss")
     End Sub
 
     <Fact>

@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>
 ''' Member jobs M1–M5 and the backup job T1 through the main window's own handlers.
@@ -162,22 +161,26 @@ Public Class MitgliederTests
 
     <Fact> Public Sub T1_Datensicherung_jetzt()
         Dim f As Hauptfenster = Fenster()
-        ' Der Firebird-Server (Benutzer firebird) schreibt die Sicherung selbst in den Ordner.
-        IO.Directory.CreateDirectory(TestDb.InstallPfad & "Resources/Datensicherung/BackupsVerein")
-        IO.Directory.CreateDirectory(TestDb.InstallPfad & "Resources/Datensicherung/BackupsFibu")
-        Process.Start("chmod", "-R 777 " & TestDb.InstallPfad & "Resources").WaitForExit()
-        ' Der Zeitstempel der Sicherungsdatei folgt dem deutschen Datumsformat.
-        Dim kultur As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Rufe(f, "TSBDatensicherung_jetzt_Click", f, EventArgs.Empty)
-        Finally
-            Thread.CurrentThread.CurrentCulture = kultur
-        End Try
+        Rufe(f, "TSBDatensicherung_jetzt_Click", f, EventArgs.Empty)
         For Each strArt As String In {"Verein", "Fibu"}
             AssertEqual(1, IO.Directory.GetFiles(TestDb.InstallPfad & "Resources/Datensicherung/Backups" & strArt, "*.fbk").Length, "Sicherung " & strArt)
         Next
         Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Buchhaltungsdaten war erfolgreich")), "Meldung")
+        f.Dispose()
+    End Sub
+
+    <Fact> Public Sub T1_Datensicherung_planen()
+        Dim f As Hauptfenster = Fenster()
+        ' schtasks ist hier der Stand-in (stubs/Schtasks) als "schtasks" im PATH; er plant nach $HOME.
+        Process.Start("install", "-m 755 " & AppDomain.CurrentDomain.BaseDirectory & "schtasks.exe " & TestDb.InstallPfad & "schtasks").WaitForExit()
+        Dim strHome As String = Environment.GetEnvironmentVariable("HOME")
+        Environment.SetEnvironmentVariable("PATH", TestDb.InstallPfad & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("HOME", TestDb.InstallPfad)
+        TestDb.Dialog = Sub(d) d.AcceptButton.PerformClick()
+        Rufe(f, "TSBDatensicherung_planen_Click", f, EventArgs.Empty)
+        Environment.SetEnvironmentVariable("HOME", strHome)
+        AssertEqual("WelviRexDatensicherung|DAILY|20:00|" & TestDb.InstallPfad & "WelviRexDatensicherung.exe", IO.File.ReadAllText(TestDb.InstallPfad & "schtasks.txt").Trim, "Aufgabe eingeplant")
+        Assert(TestDb.Meldungen.Contains("Die Datensicherung wurde täglich um 20:00 Uhr eingeplant"), "Meldung")
         f.Dispose()
     End Sub
 

@@ -29,6 +29,9 @@ Public Class TestDb
             AddHandler Beantworter.Tick, AddressOf Beantworten
             Beantworter.Start()
         End If
+        ' 003 runs with LANG=de_DE.UTF-8 (scripts/start-003.sh), so Mono gives every thread de-DE.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         Registry.CurrentUser.DeleteSubKeyTree("Software\NORSANIA", False)
         Registry.CurrentUser.DeleteSubKeyTree(RKeyAKS, False)
         FbConnection.ClearAllPools()
