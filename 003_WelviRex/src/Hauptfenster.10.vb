@@ -255,9 +255,9 @@ Partial Public Class Hauptfenster
 
         End If
 
-        ' Die Felder zeigen, was gespeichert ist.
+        ' Das Feld zeigt, was gespeichert ist; die anderen behalten ihre Eingabe (z.B. den Ort zur PLZ).
         tbx.Modified = False
-        Tbox_Reset(i)
+        tbx.Text = tblVereinsdaten.Rows(i)(col).ToString.Trim
 
     End Sub
 
@@ -378,6 +378,7 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+        If blEndbestandVorhanden Then Exit Sub
         AnfangsBestand.ShowDialog()
     End Sub
 

@@ -93,6 +93,10 @@ Partial Public Class Hauptfenster
         If CInt(FbCmd.ExecuteScalar) = 0 Then
             FbCreate_Tabelle_Beiträge(strTabellenNameBeitragsjahr)
         Else
+            If MsgBox("Die Beiträge " & intBeitragsjahr & " werden neu berechnet, erfasste Zahlungen gehen dabei verloren. Fortfahren ?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
             FbCmd = New FbCommand("DELETE FROM " & strTabellenNameBeitragsjahr, FbCn)
             FbCmd.ExecuteNonQuery()
         End If

@@ -129,8 +129,8 @@ Partial Public Class Hauptfenster
         End If
 
         If NumInput Is Nothing Then NumInput = New ClassNumInput(Buchungsbetrag) With {.NumDecimales = 2}
-        ' Im Lademodus Mitglieder ist die Buchhaltung noch nicht geladen
-        If BestandskontenTable Is Nothing Then BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
+        ' Neu laden: im Lademodus Mitglieder fehlt die Buchhaltung, und das Druckcenter legt andere Tabellen hier ab
+        BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
 
         ' Bisherige Buchungstexte zur Auswahl
         CbxBuText.Items.Clear()
@@ -318,7 +318,7 @@ Partial Public Class Hauptfenster
 
     Private Sub Buchungsüberblick_fill()
 
-        If BestandskontenTable Is Nothing Then BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
+        BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
         If BestandskontenTable.Rows.Count = 0 Then
             DgvAlle.Hide()
             Label_show(Lbl120, "Keine Buchungen vorhanden")

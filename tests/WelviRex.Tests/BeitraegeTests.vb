@@ -93,7 +93,9 @@ Public Class BeitraegeTests
         f.RdbtnDatum.Checked = True
         f.DtpZahlungsziel.Value = New Date(Jahr, 12, 31)
         Assert(f.BtnRechnen.Enabled And f.LblZahlungszielDatum.Text.Contains("31.12." & Jahr), "Datum angezeigt")
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
         Rufe(f, "BtnRechnen_Click", f, EventArgs.Empty)
+        Assert(TestDb.Meldungen.Exists(Function(m) m.Contains("Zahlungen gehen dabei verloren")), "fragt vor dem Neuberechnen")
         AssertEqual(New Date(Jahr, 12, 31), Beitrag("ZAHLUNGSZIEL", "B-Chor"), "Datum statt Tage")
         AssertEqual(2, CInt(TestDb.Wert("SELECT COUNT(*) FROM BEITRAEGE_" & Jahr)), "neu berechnet, nicht angehängt")
         f.RdbtnTage.Checked = True
