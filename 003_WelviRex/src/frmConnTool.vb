@@ -8,8 +8,9 @@ Imports FirebirdSql.Data.FirebirdClient
 Public Class frmConnTool
 
     Private Sub frmConnTool_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        TbxServer.Text = Verbindung_lesen("NETCn", "SKO.FDB").DataSource
-        TbxDbVerein.Text = Verbindung_lesen("NETCn", "SKO.FDB").Database
+        Dim csbVerein As FbConnectionStringBuilder = Verbindung_lesen("NETCn", "SKO.FDB")
+        TbxServer.Text = csbVerein.DataSource
+        TbxDbVerein.Text = csbVerein.Database
         TbxDbFibu.Text = Verbindung_lesen("NETCnFIBU", "SKO_FIBU.FDB").Database
     End Sub
 

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft.Office.Interop.Word: Word is a host program that can't run here. Only the
 ' members 003_WelviRex calls. A document made from a template takes the template's text; filling
 ' a bookmark replaces its "[Name]" mark in that text, and the document is written as text to the
-' template's (or the saved) path with ".txt" added, where a run can read what was filled in.
+' template's path with ".txt" added, where a run can read what was filled in.
 Imports System.Collections.Generic
 Imports System.IO
 
@@ -12,9 +12,7 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Documents As New Documents
 
         Public Sub Quit()
-            For Each d In Documents.Offen.ToArray()
-                d.Close()
-            Next
+            Documents.Offen.Clear()
         End Sub
     End Class
 
@@ -22,13 +20,9 @@ Namespace Microsoft.Office.Interop.Word
         Friend ReadOnly Offen As New List(Of Document)
 
         Public Function Add(Optional Template As Object = Nothing) As Document
-            Return Open(Template)
-        End Function
-
-        Public Function Open(FileName As Object) As Document
-            ' Word refuses a template or file that isn't there.
-            If Not File.Exists(FileName) Then Throw New FileNotFoundException("Das Dokument wurde nicht gefunden", CStr(FileName))
-            Dim d As New Document(Me, FileName, File.ReadAllText(FileName))
+            ' Word refuses a template that isn't there.
+            If Not File.Exists(Template) Then Throw New FileNotFoundException("Das Dokument wurde nicht gefunden", CStr(Template))
+            Dim d As New Document(Template, File.ReadAllText(Template))
             Offen.Add(d)
             d.Schreiben()
             Return d
@@ -36,14 +30,12 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Document
-        Private ReadOnly docs As Documents
         Friend Inhalt As String
+        Private ReadOnly FullName As String
 
-        Public Property FullName As String
         Public ReadOnly Property Bookmarks As Bookmarks
 
-        Friend Sub New(docs As Documents, name As String, text As String)
-            Me.docs = docs
+        Friend Sub New(name As String, text As String)
             FullName = name
             Inhalt = text
             Bookmarks = New Bookmarks(Me)
@@ -51,15 +43,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Friend Sub Schreiben()
             File.WriteAllText(FullName & ".txt", Inhalt)
-        End Sub
-
-        Public Sub SaveAs(FileName As Object)
-            FullName = FileName
-            Schreiben()
-        End Sub
-
-        Public Sub Close(Optional SaveChanges As Object = Nothing)
-            docs.Offen.Remove(Me)
         End Sub
     End Class
 
@@ -70,20 +53,15 @@ Namespace Microsoft.Office.Interop.Word
             Me.doc = doc
         End Sub
 
-        Public Function Exists(Name As String) As Boolean
-            Return doc.Inhalt.Contains("[" & Name & "]")
-        End Function
-
         Default Public ReadOnly Property Item(Index As Object) As Bookmark
             Get
-                If Not Exists(Index) Then Throw New ArgumentException("Das angeforderte Element existiert nicht: " & Index)
-                Return New Bookmark With {.Name = Index, .Range = New Range(doc, Index)}
+                If Not doc.Inhalt.Contains("[" & Index & "]") Then Throw New ArgumentException("Das angeforderte Element existiert nicht: " & Index)
+                Return New Bookmark With {.Range = New Range(doc, Index)}
             End Get
         End Property
     End Class
 
     Public Class Bookmark
-        Public Property Name As String
         Public Property Range As Range
     End Class
 
