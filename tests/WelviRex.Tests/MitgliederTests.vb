@@ -169,6 +169,31 @@ Public Class MitgliederTests
         f.Dispose()
     End Sub
 
+    <Fact> Public Sub T5_Werkzeugleiste_oeffnet_ihre_Fenster()
+        Dim f As Hauptfenster = Fenster()
+        For Each b As ToolStripButton In {f.ToolStripButton1, f.ToolStripButton3, f.ToolStripButton5, f.ToolStripButton6, f.ToolStripButton7, f.TSBtn8}
+            b.PerformClick()
+        Next
+        AssertEqual("AnfangsBestand,frmConnTool,Registrierungsdialog,DruckCenter,Protokoll_Assistent,Registrierungsinformationen",
+                    String.Join(",", TestDb.Fenster), "Fenster der Werkzeugleiste")
+        f.Dispose()
+    End Sub
+
+    ''' <summary>Closing ends the whole process (End), so the test runs it in a child run of this test program.</summary>
+    <Fact> Public Sub T6_Schliessen_beendet_das_Programm()
+        If Environment.GetEnvironmentVariable("T6_KIND") = "1" Then
+            Fenster().Close()
+            Throw New Exception("nach dem Schließen läuft das Programm weiter")
+        End If
+        Dim psi As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly.Location & """ T6_Schliessen") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables("T6_KIND") = "1"
+        Dim p As Process = Process.Start(psi)
+        Dim ausgabe As String = p.StandardOutput.ReadToEnd
+        Assert(p.WaitForExit(120000), "beendet")
+        AssertEqual(0, p.ExitCode, "ohne Fehler beendet")
+        Assert(Not ausgabe.Contains("FAIL") And Not ausgabe.Contains("passed"), "beim Schließen beendet: " & ausgabe)
+    End Sub
+
     <Fact> Public Sub T1_Datensicherung_planen()
         Dim f As Hauptfenster = Fenster()
         ' schtasks ist hier der Stand-in (stubs/Schtasks) als "schtasks" im PATH; er plant nach $HOME.
