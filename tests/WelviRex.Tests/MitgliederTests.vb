@@ -171,6 +171,7 @@ Public Class MitgliederTests
 
     <Fact> Public Sub T5_Werkzeugleiste_oeffnet_ihre_Fenster()
         Dim f As Hauptfenster = Fenster()
+        blEndbestandVorhanden = False   ' frische Datenbanken: noch keine Anfangsbestände
         For Each b As ToolStripButton In {f.ToolStripButton1, f.ToolStripButton3, f.ToolStripButton5, f.ToolStripButton6, f.ToolStripButton7, f.TSBtn8}
             b.PerformClick()
         Next
