@@ -1,8 +1,7 @@
 #!/usr/bin/env bash
 # Starts Firebird (SYSDBA / masterkey on localhost:3050), CUPS with its PDF queue as the
 # default printer, and Xvfb on :99 when no display is set.
-fbok() { echo "select 1 from rdb\$database;" | isql-fb -q -user SYSDBA -password masterkey localhost:/var/lib/firebird/3.0/system/security3.fdb >/dev/null 2>&1 \
-  || echo "CREATE DATABASE 'localhost:/tmp/fbcheck_$$.fdb' user 'SYSDBA' password 'masterkey'; DROP DATABASE;" | isql-fb -q >/dev/null 2>&1; }
+fbok() { echo "CREATE DATABASE 'localhost:/tmp/fbcheck_$$.fdb' user 'SYSDBA' password 'masterkey'; DROP DATABASE;" | isql-fb -q >/dev/null 2>&1; }
 /etc/init.d/firebird3.0 start >/dev/null 2>&1 || true
 sleep 1
 if ! fbok; then
@@ -18,7 +17,7 @@ fi
 for i in 1 2 3 4 5; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null || lpadmin -p PDF -E -v cups-pdf:/ -m raw
 lpadmin -d PDF >/dev/null 2>&1 || true
-if [ -z "$DISPLAY" ] && ! pgrep -x Xvfb >/dev/null; then
+if [ -z "$DISPLAY" ] && ! pgrep -f "Xvfb :99" >/dev/null; then
   Xvfb :99 -screen 0 1600x1000x24 >/dev/null 2>&1 &
   sleep 1
 fi
