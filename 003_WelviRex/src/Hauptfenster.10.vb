@@ -285,7 +285,7 @@ Partial Public Class Hauptfenster
             ' Dieselben Platzhalter wie bei der Neuaufnahme mit < Keine BV >
             Vereinsfeld_speichern("BANKNAME", "keine BV")
             For Each strSpalte As String In {"BLZ", "KONTO_NR", "IBAN", "BIC"}
-                Vereinsfeld_speichern(strSpalte, 0)
+                Vereinsfeld_speichern(strSpalte, "0")
             Next
             Tbox_Reset(CBxM.SelectedIndex)
         End If

@@ -320,11 +320,11 @@ Module ModuleDefinition
     ''' With one As clause for a list, every name gets that type. All of these are String, including
     ''' the wert fields.
     ''' </summary>
-    Public col1, col2, col3, col4, col5, col9, col15, col16, wert4, wert5, wert9, wert14 As String
+    Public col1, col2, col3, col4, col5, col9, col12, col13, col15, col16, wert4, wert5, wert9, wert14 As String
     ''' <summary>
-    ''' All fourteen names here are Double.
+    ''' All twelve names here are Double.
     ''' </summary>
-    Public col6, col7, col8, col10, col11, col12, col13, wert6, wert7, wert8, wert10, wert11, wert12, wert13 As Double
+    Public col6, col7, col8, col10, col11, wert6, wert7, wert8, wert10, wert11, wert12, wert13 As Double
     ''' <summary>
     ''' Both are DateTime and start as DateTime.MinValue until assigned.
     ''' </summary>

@@ -11,7 +11,7 @@ Public Class MitgliederTests
 
     Private Shared Sub Verein(tabelle As String, name As String)
         Dim cmd As New FbCommand("INSERT INTO " & tabelle & " (NAME, ZV, STRASSE, PLZ, ORT, ANZAHL_ERWACHSENE, ANZAHL_JUGENDLICHE, ANZAHL_KINDER, BANKNAME, BLZ, KONTO_NR, IBAN, BIC, NEUAUFNAHME, EMAIL, DEAKTIVIERUNGSDATUM, REAKTIVIERUNGSDATUM, VEREINS_NR) " &
-                                 "VALUES (@n, 'Vors', 'Weg 1', '35390', 'Lahnau', 20, 5, 3, 'Bank', 1, 2, 3, 4, @d, 'unbekannt', @t, @d, '7')", FbCn)
+                                 "VALUES (@n, 'Vors', 'Weg 1', '35390', 'Lahnau', 20, 5, 3, 'Bank', 37040044, 532013000, 'DE89370400440532013000', 'COBADEFFXXX', @d, 'unbekannt', @t, @d, '7')", FbCn)
         cmd.Parameters.AddWithValue("@n", name)
         cmd.Parameters.AddWithValue("@d", Today)
         ' In GELOE_DATENSAETZE ist das Deaktivierungsdatum Text.
@@ -44,7 +44,11 @@ Public Class MitgliederTests
         f.TbxNeuAnzahlK.Text = "1"
         f.TbxNeuVereinsnummer.Text = "12"
         f.TbxNeuEMail.Text = email
-        f.ChBxBV.CheckState = CheckState.Checked
+        f.TbxNeuBank.Text = "Bank"
+        f.TbxNeuBLZ.Text = "37040044"
+        f.TbxNeuKtoNr.Text = "532013000"
+        f.TbxNeuIBAN.Text = "DE89370400440532013000"
+        f.TbxNeuBIC.Text = "COBADEFFXXX"
         TestDb.Antworten.Enqueue(DialogResult.Yes)
         Rufe(f, "BtnSaveMember_Click", f, EventArgs.Empty)
         Return f
@@ -65,15 +69,15 @@ Public Class MitgliederTests
         Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
         f.CBxM.SelectedIndex = 1
         AssertEqual("B-Chor", f.TbxVereinsName.Text, "gewählter Verein angezeigt")
-        f.TbxVereinsOrt.Text = "Wetzlar"
-        f.TbxVereinsOrt.Modified = True
+        f.TbxVereinsIBAN.Text = "DE02120300000000202051"
+        f.TbxVereinsIBAN.Modified = True
         TestDb.Antworten.Enqueue(DialogResult.Yes)
-        Rufe(f, "TbxVereins_LostFocus", f.TbxVereinsOrt, EventArgs.Empty)
-        AssertEqual("Wetzlar", TestDb.Wert("SELECT ORT FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "Ort gespeichert")
+        Rufe(f, "TbxVereins_LostFocus", f.TbxVereinsIBAN, EventArgs.Empty)
+        AssertEqual("DE02120300000000202051", TestDb.Wert("SELECT IBAN FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "IBAN gespeichert")
         TestDb.Antworten.Enqueue(DialogResult.Yes)
         Rufe(f, "BtnBVDelete_Click", f, EventArgs.Empty)
         AssertEqual("keine BV", TestDb.Wert("SELECT BANKNAME FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "Bankverbindung entfernt")
-        AssertEqual(0, TestDb.Wert("SELECT IBAN FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "IBAN entfernt")
+        AssertEqual("0", TestDb.Wert("SELECT IBAN FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'"), "IBAN entfernt")
         AssertEqual("0", f.TbxVereinsIBAN.Text, "Anzeige zeigt die Platzhalter")
         f.Dispose()
     End Sub
@@ -93,7 +97,7 @@ Public Class MitgliederTests
 
     <Fact> Public Sub M3_Neuaufnahme()
         Dim f As Hauptfenster = Neuaufnahme("C-Chor", "info@c-chor.de")
-        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'C-Chor' AND BANKNAME = 'keine BV' AND EMAIL = 'info@c-chor.de'")), "neuer Verein gespeichert")
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'C-Chor' AND IBAN = 'DE89370400440532013000' AND BIC = 'COBADEFFXXX' AND EMAIL = 'info@c-chor.de'")), "neuer Verein gespeichert")
         AssertEqual(3, tblVereinsdaten.Rows.Count, "Mitgliederdaten neu geladen")
         AssertEqual("", f.TbxNeuName.Text, "Eingabe geleert")
         f.Dispose()
@@ -140,7 +144,7 @@ Public Class MitgliederTests
         TestDb.Antworten.Enqueue(DialogResult.Yes)
         Rufe(f, "BtnMLö_Click", f, EventArgs.Empty)
         AssertEqual(0, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'B-Chor'")), "aus dem Bestand entfernt")
-        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM GELOE_DATENSAETZE WHERE NAME = 'B-Chor'")), "im passiven Bestand")
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM GELOE_DATENSAETZE WHERE NAME = 'B-Chor' AND IBAN = 'DE89370400440532013000'")), "im passiven Bestand")
         AssertEqual(1, tblVereinsdaten.Rows.Count, "Mitgliederdaten neu geladen")
         f.Dispose()
     End Sub
@@ -153,7 +157,7 @@ Public Class MitgliederTests
         Rufe(f, "TabCtl_Click", f, EventArgs.Empty)
         f.CbxMgelö.SelectedIndex = 1
         Rufe(f, "BtnRestore_Click", f, EventArgs.Empty)
-        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'D-Chor' AND REAKTIVIERUNGSDATUM = CURRENT_DATE")), "wieder im Bestand")
+        AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'D-Chor' AND IBAN = 'DE89370400440532013000' AND REAKTIVIERUNGSDATUM = CURRENT_DATE")), "wieder im Bestand")
         AssertEqual(0, CInt(TestDb.Wert("SELECT COUNT(*) FROM GELOE_DATENSAETZE WHERE NAME = 'D-Chor'")), "aus dem passiven Bestand entfernt")
         AssertEqual("C-Chor", f.TbxMgelöName.Text, "verbleibender passiver Verein angezeigt")
         f.Dispose()
