@@ -4,7 +4,7 @@
 ''' /TR "command", and records the planned task as the line "name|DAILY|hh:mm|command" in
 ''' $HOME/schtasks.txt; a task of the same name is replaced only with /F. Exit code 0 when the task
 ''' is recorded; 1 for wrong arguments or an existing task without /F.
-''' scripts/start-003.sh puts a copy named "schtasks" on PATH, which Mono runs for Process.Start("schtasks").
+''' scripts/start.sh puts a copy named "schtasks" on PATH, which Mono runs for Process.Start("schtasks").
 ''' </summary>
 Module Schtasks
 
