@@ -3,9 +3,9 @@ Imports System.Reflection
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Shared fixture of the 003 tests (described in FIXTURE.md of the brief): a fresh install in an
-''' own registry and a temp install folder, both databases made by the program's own creation
-''' code, and every modal window of the test thread answered, so that no test waits for a user.
+''' Shared fixture of the 003 tests: a fresh install in an own registry and a temp install folder,
+''' both databases made by the program's own creation code, and every modal window of the test
+''' thread answered, so that no test waits for a user.
 ''' </summary>
 Public Class TestDb
     Public Shared InstallPfad As String
@@ -29,7 +29,7 @@ Public Class TestDb
             AddHandler Beantworter.Tick, AddressOf Beantworten
             Beantworter.Start()
         End If
-        ' 003 runs with LANG=de_DE.UTF-8 (scripts/start-003.sh), so Mono gives every thread de-DE.
+        ' 003 runs with LANG=de_DE.UTF-8 (scripts/start.sh), so Mono gives every thread de-DE.
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
         Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         Registry.CurrentUser.DeleteSubKeyTree("Software\NORSANIA", False)
