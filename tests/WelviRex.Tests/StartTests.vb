@@ -11,18 +11,26 @@ Imports Microsoft.Win32
 Public Class StartTests
 
     ''' <summary>
-    ''' Runs the program's Startup handler as the application framework does at start and waits
-    ''' for the postcode load it leaves running (its windows are answered meanwhile); the ping
-    ''' thread, which never ends, is let go with the test process.
+    ''' Runs the program's Startup handler and shows the main window as the application framework
+    ''' does at start, and waits for the postcode load that then runs on the main window's thread
+    ''' (its windows are answered meanwhile); the ping thread, which never ends, is let go with the
+    ''' test process.
     ''' </summary>
     Private Shared Sub Programmstart()
         tblPLZ = Nothing
+        Dim app As New Global.WelviRex.My.MyApplication
         Try
-            GetType(Global.WelviRex.My.MyApplication).GetMethod("MyApplication_Startup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New Global.WelviRex.My.MyApplication, {Nothing, Nothing})
+            For Each schritt As String In {"MyApplication_Startup", "OnCreateMainForm"}
+                Dim m As MethodInfo = app.GetType.GetMethod(schritt, BindingFlags.NonPublic Or BindingFlags.Instance)
+                m.Invoke(app, If(m.GetParameters.Length = 0, Nothing, {Nothing, Nothing}))
+            Next
+            Dim hauptfenster As Form = app.GetType.GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(app)
+            hauptfenster.Show()
             Do While tblPLZ Is Nothing
                 Application.DoEvents()
                 Threading.Thread.Sleep(20)
             Loop
+            hauptfenster.Dispose()
         Finally
             If pingThread IsNot Nothing Then pingThread.IsBackground = True
         End Try
@@ -35,7 +43,10 @@ Public Class StartTests
     <Fact>
     Public Sub W1_Erster_Start_legt_Datenbanken_an_und_laedt()
         TestDb.Installieren()
+        Dim hinweisThread As Threading.Thread = Nothing
+        TestDb.Dialog = Sub(f) If TypeOf f Is FrmMeldungZeigen Then hinweisThread = Threading.Thread.CurrentThread
         Programmstart()
+        AssertEqual(Threading.Thread.CurrentThread, hinweisThread, "Postleitzahlen-Hinweis auf dem Thread des Hauptfensters")
         Assert(TestDb.Fenster.Contains("frmAnmeldung") AndAlso TestDb.Fenster.Contains("frmLadeModusAbfragen") AndAlso TestDb.Fenster.Contains("FrmMeldungZeigen"), "Anmeldung, Lademodus, Postleitzahlen: " & String.Join(",", TestDb.Fenster))
         Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datenbanken wurden erfolgreich erstellt")), "Datenbanken erstellt: " & String.Join("|", TestDb.Meldungen))
         AssertEqual(TestDb.InstallPfad & "SKO.FDB", New FbConnectionStringBuilder(Decrypt(Wert(strRegKeyDB, "NETCn"))).Database, "NETCn verschlüsselt gespeichert")

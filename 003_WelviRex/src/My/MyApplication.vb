@@ -781,9 +781,16 @@ Namespace My
         End Sub
 
 
+        ''' <summary>
+        ''' PLZ_laden shows windows and uses sql, FbCmd, FbDa and FbCn as the main window does, so it
+        ''' waits for the main window and then runs on the main window's thread.
+        ''' </summary>
         Private Sub PLZ_laden_Thread()
 
-            PLZ_laden()
+            Do Until MainForm IsNot Nothing AndAlso MainForm.IsHandleCreated
+                Thread.Sleep(100)
+            Loop
+            MainForm.Invoke(New MethodInvoker(AddressOf PLZ_laden))
         End Sub
 
         Private Sub Mitgliederdaten_erste_Datensätze_laden()
