@@ -273,6 +273,7 @@ Partial Public Class Hauptfenster
             FbCmd.ExecuteNonQuery()
             drow(strSpalte) = wert
         Catch ex As Exception
+            MsgBox("Die Änderung konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
         End Try
 
     End Sub

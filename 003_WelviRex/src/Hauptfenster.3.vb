@@ -39,9 +39,10 @@ Partial Public Class Hauptfenster
                     Try
                         FbCmd.ExecuteNonQuery()
                         ' The cached row changes only after ExecuteNonQuery succeeds. On failure
-                        ' no message appears and the row keeps its old value.
+                        ' a message appears and the row keeps its old value.
                         tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.ToString.Trim
                     Catch ex As Exception
+                        MsgBox("Die Änderung konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                     End Try
 
                     CBxM.SelectedIndex = i
@@ -77,6 +78,7 @@ Partial Public Class Hauptfenster
                         FbCmd.ExecuteNonQuery()
                         tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.ToString.Trim
                     Catch ex As Exception
+                        MsgBox("Die Änderung konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                     End Try
                 Else
                     Tbox_Reset(i)

@@ -95,6 +95,20 @@ Public Class MitgliederTests
         f.Dispose()
     End Sub
 
+    <Fact> Public Sub M2_Anzahl_ohne_Zahl_wird_gemeldet()
+        Dim f As Hauptfenster = Fenster()
+        f.CBxM.SelectedIndex = 0
+        For Each t In {({f.TbxVereinsAnzahlE, "TbxVereins_LostFocus"}), ({f.TbxVereinsAnzahlJ, "TbxMAnzahlJ_Leave"}), ({f.TbxVereinsAnzahlK, "TbxMAnzahlK_LostFocus"})}
+            t(0).Text = "zwölf"
+            t(0).Modified = True
+            TestDb.Antworten.Enqueue(DialogResult.Yes)
+            Rufe(f, t(1), t(0), EventArgs.Empty)
+        Next
+        AssertEqual(3, TestDb.Meldungen.FindAll(Function(m) m.StartsWith("Die Änderung konnte nicht gespeichert werden")).Count, "je Feld eine Meldung")
+        AssertEqual(5, CInt(TestDb.Wert("SELECT ANZAHL_JUGENDLICHE FROM Vereinsverzeichnis WHERE NAME = 'A-Chor'")), "alter Wert bleibt")
+        f.Dispose()
+    End Sub
+
     <Fact> Public Sub M3_Neuaufnahme()
         Dim f As Hauptfenster = Neuaufnahme("C-Chor", "info@c-chor.de")
         AssertEqual(1, CInt(TestDb.Wert("SELECT COUNT(*) FROM Vereinsverzeichnis WHERE NAME = 'C-Chor' AND IBAN = 'DE89370400440532013000' AND BIC = 'COBADEFFXXX' AND EMAIL = 'info@c-chor.de'")), "neuer Verein gespeichert")
