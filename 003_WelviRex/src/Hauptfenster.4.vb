@@ -146,6 +146,9 @@ Partial Public Class Hauptfenster
 
             Catch ex2 As Exception
 
+                MsgBox("Der Datensatz wurde in den passiven Mitgliederbestand kopiert," & vbCrLf &
+                        "konnte aber nicht aus dem aktiven Bestand entfernt werden" & vbCrLf & vbCrLf & ex2.Message)
+
             End Try
 
         End If
@@ -156,10 +159,12 @@ Partial Public Class Hauptfenster
         FbCmd = New FbCommand(sql, FbCn)
 
         Try
-            ' If the query fails, count keeps whatever value it held before.
+            ' If the query fails, the cached table gives the count.
             count = CInt(FbCmd.ExecuteScalar)
 
         Catch ex As Exception
+
+            count = tblVereinsdaten.Rows.Count
 
         End Try
 
@@ -423,6 +428,9 @@ Partial Public Class Hauptfenster
 
             Catch ex2 As Exception
 
+                MsgBox("Der Datensatz wurde reaktiviert," & vbCrLf &
+                        "konnte aber nicht aus dem passiven Bestand entfernt werden" & vbCrLf & vbCrLf & ex2.Message)
+
             End Try
 
             'Gibt es keine weiteren Sätze zur Reaktivierung, dann Felder entfernen
@@ -454,6 +462,8 @@ Partial Public Class Hauptfenster
                 count = CInt(FbCmd.ExecuteScalar)
 
             Catch ex As Exception
+
+                count = If(GelöschteDatensätze Is Nothing, 0, GelöschteDatensätze.Rows.Count)
 
             End Try
 
