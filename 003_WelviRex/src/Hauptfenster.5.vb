@@ -36,14 +36,16 @@ Partial Public Class Hauptfenster
         sql = "SELECT * FROM " & strBeitragsparameterFb & " WHERE (ID = (SELECT MAX(ID) FROM " & strBeitragsparameterFb & "))"
         FbDa = New FbDataAdapter(sql, FbCn)
 
-        ' If the query fails, the catch leaves the table empty. The form then falls through to
-        ' entry mode without refilling the parameter list.
+        ' If the query fails, a message appears and the form stays as it is.
         Try
             FbDa.Fill(tableBeitragsparameter)
             If tableBeitragsparameter Is Nothing Then
                 Exit Sub
             End If
         Catch ex As Exception
+            MsgBox("Die Berechnungsparameter konnten nicht geladen werden" & vbNewLine & vbNewLine & ex.Message)
+            Cursor = Cursors.Default
+            Exit Sub
         End Try
 
         GbxBerechnungsParameter.Text = "Berechnungsparameter der Beiträge " & intBerechnungsjahr & " verwalten"
@@ -375,8 +377,8 @@ Partial Public Class Hauptfenster
                 LbxBeitragsParameter.SelectedIndex = -1
                 LbxBeitragsParameter.Focus()
             End If
-            ' Save stays disabled after Enter until a new list selection enables it again.
-            BtnWertSave.Enabled = False
+            ' Save stays enabled after Enter only while a parameter is selected.
+            BtnWertSave.Enabled = LbxBeitragsParameter.SelectedIndex > -1
 
         End If
     End Sub
@@ -425,6 +427,7 @@ Partial Public Class Hauptfenster
                 FbCmd = New FbCommand(sql, FbCn)
                 FbCmd.ExecuteNonQuery()
             Catch ex As Exception
+                MsgBox("Der Wert konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 Exit Sub
             End Try
         Else
@@ -439,6 +442,7 @@ Partial Public Class Hauptfenster
                 FbCmd = New FbCommand(sql, FbCn)
                 FbCmd.ExecuteNonQuery()
             Catch ex As Exception
+                MsgBox("Der Wert konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 Exit Sub
             End Try
         End If
@@ -459,7 +463,7 @@ Partial Public Class Hauptfenster
         Dim WertSaveString As String = String.Empty
         Dim lvIndex As Integer
         'Test ob etwas Ausgewählt ist zu speichern
-        If LbxBeitragsParameter.Items.Count = 0 Then
+        If LbxBeitragsParameter.SelectedIndex = -1 Then
             Cursor = Cursors.Default
             Exit Sub
         End If
@@ -531,6 +535,7 @@ Partial Public Class Hauptfenster
                 FbCmd.ExecuteNonQuery()
             Catch ex As Exception
                 Cursor = Cursors.Default
+                MsgBox("Der Wert konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 Exit Sub
             End Try
         Else
@@ -544,6 +549,7 @@ Partial Public Class Hauptfenster
                 FbCmd.ExecuteNonQuery()
             Catch ex As Exception
                 Cursor = Cursors.Default
+                MsgBox("Der Wert konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 Exit Sub
             End Try
         End If
@@ -634,6 +640,8 @@ Partial Public Class Hauptfenster
         Try
             FbCmd.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox("Die Berechnungsparameter konnten nicht gelöscht werden" & vbNewLine & vbNewLine & ex.Message)
+            Exit Sub
         End Try
 
         'Alle Werte aus Rechungsposten löschen

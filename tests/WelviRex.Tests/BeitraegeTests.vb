@@ -78,6 +78,24 @@ Public Class BeitraegeTests
         Ende(f)
     End Sub
 
+    <Fact> Public Sub C1_falscher_Wert_und_Speichern_ohne_Auswahl()
+        Dim f As Hauptfenster = Fenster()
+        TestDb.Wert("UPDATE BEITRAGSPARAMETER SET JAHR = " & Jahr - 1)
+        Karte(f, f.Berechnungsparameter_Beitragsjahr)
+        f.LbxBeitragsParameter.SelectedIndex = f.LbxBeitragsParameter.FindStringExact("BEITRAG KINDER")
+        f.TbxBeitragsparameter.Text = "vier"
+        Rufe(f, "BtnWertSave_Click", f, EventArgs.Empty)
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Der Wert konnte nicht gespeichert werden")), "Meldung zum falschen Wert")
+        f.TbxBeitragsparameter.Text = "4"
+        Rufe(f, "BtnWertSave_Click", f, EventArgs.Empty)
+        f.LbxBeitragsParameter.SelectedIndex = -1
+        f.TbxBeitragsparameter.Text = "9"
+        Rufe(f, "BtnWertSave_Click", f, EventArgs.Empty)
+        AssertEqual(0, CInt(TestDb.Wert("SELECT COUNT(*) FROM BEITRAGSPARAMETER WHERE JAHR = " & Jahr & " AND 9 IN (BEITRAG_ERWACHSENE, BEITRAG_JUGENDLICHE, BEITRAG_KINDER)")), "ohne Auswahl nichts gespeichert")
+        AssertEqual(4D, TestDb.Wert("SELECT BEITRAG_KINDER FROM BEITRAGSPARAMETER WHERE JAHR = " & Jahr), "gespeicherter Wert bleibt")
+        Ende(f)
+    End Sub
+
     <Fact> Public Sub C2_Beitraege_berechnen()
         Dim f As Hauptfenster = Fenster()
         Rechnen(f)
