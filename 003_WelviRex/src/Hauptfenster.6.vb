@@ -136,13 +136,15 @@ Partial Public Class Hauptfenster
                     .DefaultCellStyle.NullValue = ""
                     .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-                    .Columns(0).Visible = False
-                    .Columns(1).HeaderText = "BELEGDATUM"
-                    .Columns(38).DisplayIndex = 1
-                    .Columns(2).HeaderText = "BELEGNUMMER"
-                    .Columns(3).HeaderText = "BU_TEXT"
-                    .Columns(37).Visible = False
-                    .Columns(38).HeaderText = "BU_DATUM"
+                    If .Columns.Count > 38 Then
+                        .Columns(0).Visible = False
+                        .Columns(1).HeaderText = "BELEGDATUM"
+                        .Columns(38).DisplayIndex = 1
+                        .Columns(2).HeaderText = "BELEGNUMMER"
+                        .Columns(3).HeaderText = "BU_TEXT"
+                        .Columns(37).Visible = False
+                        .Columns(38).HeaderText = "BU_DATUM"
+                    End If
 
                     Try
                         For i = 1 To tblBestandUmschlüsselung.Columns.Count - 1
