@@ -318,8 +318,8 @@ Module ModuleFunctions
     Public Sub Restore_Verein()
         Dim rst As New FbRestore
         Dim cs As New FbConnectionStringBuilder
-        cs.UserID = "SYSDBA"
-        cs.Password = "masterkey"
+        cs.UserID = My.Settings.FbBenutzer
+        cs.Password = My.Settings.FbPasswort
         cs.Database = strStartPfad & "SKO.FDB"
         rst.ConnectionString = cs.ToString
 
@@ -375,8 +375,8 @@ Module ModuleFunctions
     Public Sub Restore_Fibu()
         Dim rst As New FbRestore
         Dim cs As New FbConnectionStringBuilder
-        cs.UserID = "SYSDBA"
-        cs.Password = "masterkey"
+        cs.UserID = My.Settings.FbBenutzer
+        cs.Password = My.Settings.FbPasswort
         cs.Database = strStartPfad & "SKO_FIBU.FDB"
         rst.ConnectionString = cs.ToString
 
@@ -655,8 +655,8 @@ Module ModuleFunctions
             myString.Append("Data Source=localhost;")
             myString.Append("Port=3050;")
             myString.Append("Database=" & retxt & ";")
-            myString.Append("User=SYSDBA;")
-            myString.Append("Password=masterkey;")
+            myString.Append("User=" & My.Settings.FbBenutzer & ";")
+            myString.Append("Password=" & My.Settings.FbPasswort & ";")
             myString.Append("Charset=NONE;")
             myString.Append("Connection lifetime=15;")
             myString.Append("Pooling=true;")

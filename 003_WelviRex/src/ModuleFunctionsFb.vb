@@ -171,8 +171,8 @@ Module ModuleFunctionsFb
             Dim csb = New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder() _
                  From {{"Database", strStartPfad & "SKO.FDB"},
                        {"DataSource", "localhost"},
-                       {"User", "SYSDBA"},
-                       {"Password", "masterkey"}}
+                       {"User", My.Settings.FbBenutzer},
+                       {"Password", My.Settings.FbPasswort}}
             Try
                 ' The arguments are page size 4096, forced writes off and overwrite on. Only the
                 ' FileExists check above keeps an existing SKO.FDB from being replaced.
@@ -202,8 +202,8 @@ Module ModuleFunctionsFb
             Dim csb = New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder() _
                  From {{"Database", strStartPfad & "SKO_FIBU.FDB"},
                        {"DataSource", "localhost"},
-                       {"User", "SYSDBA"},
-                       {"Password", "masterkey"}}
+                       {"User", My.Settings.FbBenutzer},
+                       {"Password", My.Settings.FbPasswort}}
             Try
                 FbConnection.CreateDatabase(csb.ToString, 4096, False, True)
                 If Fb_SKO_erste_Verbindung("NETCnFIBU", "SKO_FIBU.FDB") = False Then
@@ -259,8 +259,8 @@ Module ModuleFunctionsFb
             csb.Add("Data Source", "localhost")
             csb.Add("Port", "3050")
             csb.Add("Database", strStartPfad & strDBName)
-            csb.Add("User", "SYSDBA")
-            csb.Add("Password", "masterkey")
+            csb.Add("User", My.Settings.FbBenutzer)
+            csb.Add("Password", My.Settings.FbPasswort)
             ' Charset NONE makes the server store and return text without character set
             ' conversion.
             csb.Add("Charset", "NONE")
@@ -1352,8 +1352,8 @@ Module ModuleFunctionsFb
         Dim csb As FbConnectionStringBuilder = New FbConnectionStringBuilder() With
           {.Database = (strTest & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
             .DataSource = "localhost",
-            .UserID = "SYSDBA",
-            .Password = "masterkey"}
+            .UserID = My.Settings.FbBenutzer,
+            .Password = My.Settings.FbPasswort}
 
         conn = New FbConnection(csb.ConnectionString)
         If conn.State = ConnectionState.Closed Then

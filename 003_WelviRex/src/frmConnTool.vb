@@ -21,7 +21,7 @@ Public Class frmConnTool
         Try
             Return New FbConnectionStringBuilder(Decrypt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & strRegKeyDB, strRegKey, Nothing)))
         Catch ex As Exception
-            Return New FbConnectionStringBuilder() With {.DataSource = "localhost", .Database = strStartPfad & strDBName, .UserID = "SYSDBA", .Password = "masterkey"}
+            Return New FbConnectionStringBuilder() With {.DataSource = "localhost", .Database = strStartPfad & strDBName, .UserID = My.Settings.FbBenutzer, .Password = My.Settings.FbPasswort}
         End Try
     End Function
 

@@ -51,6 +51,24 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SYSDBA")>  _
+        Public ReadOnly Property FbBenutzer() As String
+            Get
+                Return CType(Me("FbBenutzer"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("masterkey")>  _
+        Public ReadOnly Property FbPasswort() As String
+            Get
+                Return CType(Me("FbPasswort"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://www.norsania.example/")>  _
         Public ReadOnly Property URL() As String
             Get
