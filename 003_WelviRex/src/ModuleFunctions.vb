@@ -255,8 +255,8 @@ Module ModuleFunctions
     Public Function Dv_build(ByVal Filename As String,
                              Optional _year As Integer = 0) As Object
 
-        Dim _year_minus_1 As String = "#" & (_year - 1) & "/12/31#"
-        Dim _year_normal As String = "#" & _year & "/12/31#"
+        Dim _year_minus_1 As String = "'" & (_year - 1) & "-12-31'"
+        Dim _year_normal As String = "'" & _year & "-12-31'"
 
         Select Case _year
             Case 0
@@ -535,7 +535,7 @@ Module ModuleFunctions
             If blUpload Then BackUpsHochladen(backpfile)
             If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
         Catch ex As Exception
-
+            MsgBox("Die Datensicherung der Vereinsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
         backup = Nothing
     End Sub
@@ -554,7 +554,7 @@ Module ModuleFunctions
             If Not .DirectoryExists(strStartPfad & "Resources\Datensicherung\BackupsFibu") Then .CreateDirectory(strStartPfad & "Resources\Datensicherung\BackupsFibu")
             If Not .DirectoryExists(strStartPfad & "Resources\Datensicherung\RestoreFibu") Then .CreateDirectory(strStartPfad & "Resources\Datensicherung\RestoreFibu")
         End With
-        If blUpload = False Then
+        If blUpload Then
             msg = "Die Datensicherung der Buchhaltungsdaten war erfolgreich" & vbNewLine & vbNewLine & "Sie finden die Sicherungsdatei im Verzeichnis: " & vbNewLine &
                 strStartPfad & "Resources\Datensicherung\BackupsFibu\" & vbNewLine & vbNewLine & "Anschliessend werden die Datensicherungen in der NORSANIA Cloud gespeichert"
         Else
@@ -574,7 +574,7 @@ Module ModuleFunctions
             If blUpload Then BackUpsHochladen(backpfile)
             If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
         Catch ex As Exception
-
+            MsgBox("Die Datensicherung der Buchhaltungsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
         backup = Nothing
     End Sub
@@ -635,7 +635,7 @@ Module ModuleFunctions
 
             End Try
         End If
-        If vrbstr = Nothing Then Return False
+        If vrbstr = Nothing Then Return ""
 
         Dim delimiterChars As String() = Nothing
         Dim delimiterChars_1 As String() = Nothing
@@ -1146,7 +1146,7 @@ ReCheck:
     Public Function Php_sendmail(an As String, betreff As String, nachricht As String, Optional absender As String = "absender@mail.example") As Boolean
         myWebClient = New WebClient
         System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-        Dim ergebnis As String = "http://www.software.example/phpfiles/SendMail.php?nachricht=" & nachricht & "&an=" & an & "&betreff=" & betreff & "&absender=" & absender
+        Dim ergebnis As String = "http://www.software.example/phpfiles/SendMail.php?nachricht=" & Uri.EscapeDataString(nachricht) & "&an=" & Uri.EscapeDataString(an) & "&betreff=" & Uri.EscapeDataString(betreff) & "&absender=" & Uri.EscapeDataString(absender)
 
         Try
             myWebClient.DownloadString(ergebnis)

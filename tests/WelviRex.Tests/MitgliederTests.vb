@@ -169,7 +169,12 @@ Public Class MitgliederTests
         For Each strArt As String In {"Verein", "Fibu"}
             AssertEqual(1, IO.Directory.GetFiles(TestDb.InstallPfad & "Resources/Datensicherung/Backups" & strArt, "*.fbk").Length, "Sicherung " & strArt)
         Next
-        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Buchhaltungsdaten war erfolgreich")), "Meldung")
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Buchhaltungsdaten war erfolgreich") AndAlso m.Contains("NORSANIA Cloud")), "Meldung mit Hochladen")
+        ' Die Vereinsdatenbank ist verschoben: die Sicherung schlägt fehl und sagt es.
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\" & strRegKeyDB, "NETCn", Encrypt("Database=" & TestDb.InstallPfad & "verschoben.FDB"))
+        TestDb.Meldungen.Clear()
+        Rufe(f, "TSBDatensicherung_jetzt_Click", f, EventArgs.Empty)
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Datensicherung der Vereinsdaten ist fehlgeschlagen")), "Fehlermeldung: " & String.Join(" | ", TestDb.Meldungen))
         f.Dispose()
     End Sub
 
