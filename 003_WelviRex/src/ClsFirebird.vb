@@ -167,7 +167,7 @@ Public Class ClsFirebird
                     End If
                 End If
                 info.FileName = strStartPfad & strFirebird32AktuellerInst_Name
-                info.Arguments = "/sp- /silent /SUPPRESSMSGBOXES /nocancel /noicons /COMPONENTS = ServerComponent\ SuperServerComponent, DevAdminComponent, ClientComponent"
+                info.Arguments = "/sp- /silent /SUPPRESSMSGBOXES /nocancel /noicons /COMPONENTS=ServerComponent\SuperServerComponent,DevAdminComponent,ClientComponent"
                 info.WindowStyle = ProcessWindowStyle.Normal
                 Try
                     MsgBox("Der Firebird Server 32 Bit wird installiert...")
@@ -195,7 +195,7 @@ Public Class ClsFirebird
                     End If
                 End If
                 info.FileName = strStartPfad & strFirebird64AktuellerInst_Name
-                info.Arguments = "/sp- /silent /SUPPRESSMSGBOXES /nocancel /noicons /COMPONENTS = ServerComponent\ SuperServerComponent, DevAdminComponent, ClientComponent"
+                info.Arguments = "/sp- /silent /SUPPRESSMSGBOXES /nocancel /noicons /COMPONENTS=ServerComponent\SuperServerComponent,DevAdminComponent,ClientComponent"
                 info.WindowStyle = ProcessWindowStyle.Normal
                 Try
                     MsgBox("Der Firebird Server 64 Bit wird installiert...")

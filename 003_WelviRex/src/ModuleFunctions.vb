@@ -59,8 +59,8 @@ Module ModuleFunctions
                 Dim oSplitter As SplitContainer
                 oSplitter = ctl
                 For i = 0 To oSplitter.Controls.Count - 1
-                    oSplitter.ForeColor = clrTextfarbe
-                    oSplitter.BackColor = hintergrund
+                    oSplitter.Controls(i).ForeColor = clrTextfarbe
+                    oSplitter.Controls(i).BackColor = hintergrund
                 Next
             ElseIf TypeOf ctl Is TabControl Then
                 Dim MyTabControl1 As TabControl
@@ -183,7 +183,7 @@ Module ModuleFunctions
                                         ctl5.ForeColor = clrTextfarbe
                                     ElseIf TypeOf ctl5 Is Label Then
                                         ctl5.ForeColor = clrTextfarbe
-                                        If Mid(ctl3.Name, 1, 1) = "_" Then
+                                        If Mid(ctl5.Name, 1, 1) = "_" Then
                                             ctl5.BackColor = Color.Black
                                         Else
                                             ctl5.BackColor = hintergrund
@@ -454,7 +454,7 @@ Module ModuleFunctions
 
             My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file.ToString, path & "\BackupsVerein\" & file.ToString, True)
             Try
-                RemoveWriteProtection(path & "\RestoreSource\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreVerein\" & file.ToString)
             Catch ex As Exception
 
             End Try
@@ -471,7 +471,7 @@ Module ModuleFunctions
 
             My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file.ToString, path & "\BackupsFibu\" & file.ToString, True)
             Try
-                RemoveWriteProtection(path & "\RestoreSource\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreFibu\" & file.ToString)
             Catch ex As Exception
 
             End Try
@@ -1166,6 +1166,7 @@ ReCheck:
             If Oleconn.State = ConnectionState.Closed Then
                 Oleconn.Open()
             End If
+            Oleconn.Dispose()
         Catch OleEx As OleDbException
             MsgBox(OleEx.Message)
         Catch ex As Exception

@@ -14,18 +14,23 @@ Public Class frmConnTest
         ' This dialog is TopMost, so the tool must be too to stay visible.
         frmcnntool.TopMost = True
         frmcnntool.ShowDialog()
+        frmcnntool.Dispose()
 
         frmcnntool = Nothing
         Me.Close()
     End Sub
 
     Private Sub BtnNächsterVersuch_Click(sender As Object, e As EventArgs) Handles BtnNächsterVersuch.Click
+        Dim blVerbunden As Boolean = True
         If ModuleFunctionsFb.Verbindung_SKO_hergestellt() = False Then
             MsgBox("Datenbankverbindung [Vereine] konnte nicht hergestellt werden!")
+            blVerbunden = False
         End If
 
         If ModuleFunctionsFb.Verbindung_FIBU_hergestellt() = False Then
             MsgBox("Datenbankverbindung [Fibu] konnte nicht hergestellt werden!")
+            blVerbunden = False
         End If
+        If blVerbunden Then Me.Close()
     End Sub
 End Class
