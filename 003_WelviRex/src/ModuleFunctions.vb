@@ -59,8 +59,8 @@ Module ModuleFunctions
                 Dim oSplitter As SplitContainer
                 oSplitter = ctl
                 For i = 0 To oSplitter.Controls.Count - 1
-                    oSplitter.ForeColor = clrTextfarbe
-                    oSplitter.BackColor = hintergrund
+                    oSplitter.Controls(i).ForeColor = clrTextfarbe
+                    oSplitter.Controls(i).BackColor = hintergrund
                 Next
             ElseIf TypeOf ctl Is TabControl Then
                 Dim MyTabControl1 As TabControl
@@ -183,7 +183,7 @@ Module ModuleFunctions
                                         ctl5.ForeColor = clrTextfarbe
                                     ElseIf TypeOf ctl5 Is Label Then
                                         ctl5.ForeColor = clrTextfarbe
-                                        If Mid(ctl3.Name, 1, 1) = "_" Then
+                                        If Mid(ctl5.Name, 1, 1) = "_" Then
                                             ctl5.BackColor = Color.Black
                                         Else
                                             ctl5.BackColor = hintergrund
@@ -255,8 +255,8 @@ Module ModuleFunctions
     Public Function Dv_build(ByVal Filename As String,
                              Optional _year As Integer = 0) As Object
 
-        Dim _year_minus_1 As String = "#" & (_year - 1) & "/12/31#"
-        Dim _year_normal As String = "#" & _year & "/12/31#"
+        Dim _year_minus_1 As String = "'" & (_year - 1) & "-12-31'"
+        Dim _year_normal As String = "'" & _year & "-12-31'"
 
         Select Case _year
             Case 0
@@ -318,8 +318,8 @@ Module ModuleFunctions
     Public Sub Restore_Verein()
         Dim rst As New FbRestore
         Dim cs As New FbConnectionStringBuilder
-        cs.UserID = "SYSDBA"
-        cs.Password = "masterkey"
+        cs.UserID = My.Settings.FbBenutzer
+        cs.Password = My.Settings.FbPasswort
         cs.Database = strStartPfad & "SKO.FDB"
         rst.ConnectionString = cs.ToString
 
@@ -375,8 +375,8 @@ Module ModuleFunctions
     Public Sub Restore_Fibu()
         Dim rst As New FbRestore
         Dim cs As New FbConnectionStringBuilder
-        cs.UserID = "SYSDBA"
-        cs.Password = "masterkey"
+        cs.UserID = My.Settings.FbBenutzer
+        cs.Password = My.Settings.FbPasswort
         cs.Database = strStartPfad & "SKO_FIBU.FDB"
         rst.ConnectionString = cs.ToString
 
@@ -454,7 +454,7 @@ Module ModuleFunctions
 
             My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file.ToString, path & "\BackupsVerein\" & file.ToString, True)
             Try
-                RemoveWriteProtection(path & "\RestoreSource\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreVerein\" & file.ToString)
             Catch ex As Exception
 
             End Try
@@ -471,7 +471,7 @@ Module ModuleFunctions
 
             My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file.ToString, path & "\BackupsFibu\" & file.ToString, True)
             Try
-                RemoveWriteProtection(path & "\RestoreSource\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreFibu\" & file.ToString)
             Catch ex As Exception
 
             End Try
@@ -535,7 +535,7 @@ Module ModuleFunctions
             If blUpload Then BackUpsHochladen(backpfile)
             If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
         Catch ex As Exception
-
+            MsgBox("Die Datensicherung der Vereinsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
         backup = Nothing
     End Sub
@@ -554,7 +554,7 @@ Module ModuleFunctions
             If Not .DirectoryExists(strStartPfad & "Resources\Datensicherung\BackupsFibu") Then .CreateDirectory(strStartPfad & "Resources\Datensicherung\BackupsFibu")
             If Not .DirectoryExists(strStartPfad & "Resources\Datensicherung\RestoreFibu") Then .CreateDirectory(strStartPfad & "Resources\Datensicherung\RestoreFibu")
         End With
-        If blUpload = False Then
+        If blUpload Then
             msg = "Die Datensicherung der Buchhaltungsdaten war erfolgreich" & vbNewLine & vbNewLine & "Sie finden die Sicherungsdatei im Verzeichnis: " & vbNewLine &
                 strStartPfad & "Resources\Datensicherung\BackupsFibu\" & vbNewLine & vbNewLine & "Anschliessend werden die Datensicherungen in der NORSANIA Cloud gespeichert"
         Else
@@ -574,7 +574,7 @@ Module ModuleFunctions
             If blUpload Then BackUpsHochladen(backpfile)
             If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
         Catch ex As Exception
-
+            MsgBox("Die Datensicherung der Buchhaltungsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
         backup = Nothing
     End Sub
@@ -635,7 +635,7 @@ Module ModuleFunctions
 
             End Try
         End If
-        If vrbstr = Nothing Then Return False
+        If vrbstr = Nothing Then Return ""
 
         Dim delimiterChars As String() = Nothing
         Dim delimiterChars_1 As String() = Nothing
@@ -655,8 +655,8 @@ Module ModuleFunctions
             myString.Append("Data Source=localhost;")
             myString.Append("Port=3050;")
             myString.Append("Database=" & retxt & ";")
-            myString.Append("User=SYSDBA;")
-            myString.Append("Password=masterkey;")
+            myString.Append("User=" & My.Settings.FbBenutzer & ";")
+            myString.Append("Password=" & My.Settings.FbPasswort & ";")
             myString.Append("Charset=NONE;")
             myString.Append("Connection lifetime=15;")
             myString.Append("Pooling=true;")
@@ -1146,7 +1146,7 @@ ReCheck:
     Public Function Php_sendmail(an As String, betreff As String, nachricht As String, Optional absender As String = "absender@mail.example") As Boolean
         myWebClient = New WebClient
         System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-        Dim ergebnis As String = "http://www.software.example/phpfiles/SendMail.php?nachricht=" & nachricht & "&an=" & an & "&betreff=" & betreff & "&absender=" & absender
+        Dim ergebnis As String = "http://www.software.example/phpfiles/SendMail.php?nachricht=" & Uri.EscapeDataString(nachricht) & "&an=" & Uri.EscapeDataString(an) & "&betreff=" & Uri.EscapeDataString(betreff) & "&absender=" & Uri.EscapeDataString(absender)
 
         Try
             myWebClient.DownloadString(ergebnis)
@@ -1166,6 +1166,7 @@ ReCheck:
             If Oleconn.State = ConnectionState.Closed Then
                 Oleconn.Open()
             End If
+            Oleconn.Dispose()
         Catch OleEx As OleDbException
             MsgBox(OleEx.Message)
         Catch ex As Exception
