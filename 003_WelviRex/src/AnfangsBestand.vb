@@ -20,7 +20,7 @@ Public Class AnfangsBestand
             TablAdapter.Fill(Vorjahr)
 
         Catch ex As Exception
-
+            MsgBox("Die Konten der Anfangsbestände konnten nicht geladen werden" & vbNewLine & vbNewLine & ex.Message)
         End Try
 
         With LbxKonten
@@ -28,7 +28,7 @@ Public Class AnfangsBestand
             .Items.Clear()
 
             ' Column 0 and the last 23 columns are skipped, so only account columns are listed;
-            ' with 33 columns, columns 1 to 9 become accounts.
+            ' with 35 columns, columns 1 to 11 (BESTAND1 to BESTAND11) become accounts.
             For i As Integer = 1 To Vorjahr.Columns.Count - 24 '23 Buchungsdaten + 1 (ID)
                 .Items.Add(Vorjahr.Columns.Item(i).ColumnName)
             Next
@@ -107,6 +107,7 @@ Public Class AnfangsBestand
                 blEndbestandVorhanden = True ' setzt voraus, dass auch alle anderen Konten ausgefüllt werden
             Catch ex As Exception
                 ' On failure the form stays open and booking entry remains locked.
+                MsgBox("Die Anfangsbestände konnten nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 Exit Sub
             End Try
 

@@ -176,17 +176,25 @@ Public Class BuchhaltungTests
     <Fact>
     Public Sub B9_Anfangsbestände_erfassen()
         Dim frm = Fenster(False)
-        TestDb.Antworten.Enqueue(DialogResult.OK)
-        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Dim strBetrag As String = "30000000"
         TestDb.Dialog = Sub(f)
                             Dim ab As AnfangsBestand = f
                             Do While ab.LbxKonten.Items.Count > 0
                                 ab.LbxKonten.SelectedIndex = 0
-                                ab.MTbx.Text = "100"
+                                ab.MTbx.Text = strBetrag
                                 ab.BtnNext.PerformClick()
                             Loop
                             ab.BtnSave.PerformClick()
                         End Sub
+        ' Ein Betrag, den die Spalte nicht fasst: nichts gespeichert, und das wird gemeldet.
+        TestDb.Antworten.Enqueue(DialogResult.OK)
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
+        Rufe(frm, "Belegbuchung_fill")
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Die Anfangsbestände konnten nicht gespeichert werden")) AndAlso Not blEndbestandVorhanden, "Fehler beim Speichern gemeldet")
+
+        strBetrag = "100"
+        TestDb.Antworten.Enqueue(DialogResult.OK)
+        TestDb.Antworten.Enqueue(DialogResult.Yes)
         Rufe(frm, "Belegbuchung_fill")
 
         AssertEqual(100D, TestDb.Wert("SELECT BESTAND1 FROM ANFANGS_BESTAND WHERE STICHTAG = '31.12." & intJahr - 1 & "'", True), "Anfangsbestand gespeichert")
