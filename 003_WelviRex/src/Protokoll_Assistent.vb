@@ -35,7 +35,7 @@ Public Class Protokoll_Assistent
         With BtnSave
             .Location = New System.Drawing.Point(20, Tbx1.Location.Y + Tbx1.Height + 20)
             .Anchor = AnchorStyles.Bottom
-            .Anchor = AnchorStyles.Right
+            .Anchor = .Anchor Or AnchorStyles.Right
         End With
 
 
@@ -67,11 +67,11 @@ Public Class Protokoll_Assistent
             If LbxP.Visible = True And Not LbxP.SelectedIndex = -1 Then
                 Dim file As String = strProtokollPfad & "\" & LbxP.SelectedItem
                 Try
-                    Dim sw As New System.IO.StreamWriter(file)
-                    sw.WriteLine(Tbx1.Text)
-                    sw.Close()
+                    Using sw As New System.IO.StreamWriter(file)
+                        sw.WriteLine(Tbx1.Text)
+                    End Using
                 Catch ex As Exception
-
+                    MsgBox("Das Sitzungsprotokoll [" & LbxP.SelectedItem & "] konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                 End Try
             End If
 
@@ -110,18 +110,18 @@ Public Class Protokoll_Assistent
                 End If
             Next
             Dim fs As FileStream = CType(File.Create(dir & "\" & strProtName), FileStream)
-            Dim sw As New StreamWriter(fs)
+            Using sw As New StreamWriter(fs)
 
-            sw.WriteLine(Tbx1.Text)
-            sw.Close()
+                sw.WriteLine(Tbx1.Text)
+            End Using
             fs.Close()
             LblNo.Hide()
-            LbxP.Items.Add(strProtName)
+            If Not LbxP.Items.Contains(strProtName) Then LbxP.Items.Add(strProtName)
             LbxP.Update()
             Tbx1.Text = String.Empty
             MsgBox("Speicherung erfolgte unter " & dir & "\" & strProtName)
         Catch ex As SystemException
-
+            MsgBox("Das Sitzungsprotokoll vom " & Format(Dtp.Value, "Short Date") & " konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
         End Try
     End Sub
 

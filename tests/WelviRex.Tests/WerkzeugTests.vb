@@ -109,6 +109,13 @@ Public Class WerkzeugTests
         AssertEqual("Vorstandssitzung: Kasse geprüft", pa.Tbx1.Text.TrimEnd, "Protokoll geöffnet")
         Dim druck As String = Gedruckt(Sub() Rufe(pa, "BtnPrint_Click"), "Kasse geprüft")
         Assert(druck.Contains("Sitzungsprotokoll vom " & Format(New Date(2024, 3, 5), "Short Date")), "Protokoll gedruckt: " & druck)
+
+        ' Die Protokolldatei lässt sich nicht anlegen (ein Ordner trägt ihren Namen).
+        Directory.CreateDirectory(Path.Combine(TestDb.InstallPfad, "Protokolle", "2024_1_2_Protokoll.dat"))
+        pa.Dtp.Value = New Date(2024, 1, 2)
+        pa.Tbx1.Text = "Kassenbericht"
+        Rufe(pa, "BtnSave_Click")
+        Assert(TestDb.Meldungen.Exists(Function(m) m.StartsWith("Das Sitzungsprotokoll vom " & Format(New Date(2024, 1, 2), "Short Date") & " konnte nicht gespeichert werden")), "Fehler beim Speichern gemeldet")
         pa.Dispose()
     End Sub
 
