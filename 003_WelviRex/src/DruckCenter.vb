@@ -161,6 +161,13 @@ Public Class DruckCenter
         Catch ex As Exception
         End Try
 
+        If BestandskontenTable Is Nothing Then
+            MsgBox("Die Daten konnten nicht geladen werden")
+            BestandskontenTable = New DataTable
+            Pbtn_disable()
+            Exit Sub
+        End If
+
         ' On zero rows the print buttons are disabled and the grid is hidden.
         Dim anzahl As Integer = BestandskontenTable.Rows.Count      ' wenn keine Werte vorhanden, Sub verlassen
         If anzahl = 0 Then
@@ -245,8 +252,7 @@ Public Class DruckCenter
     Private Sub Dgv_fill_Fb(ByVal blSKO As Boolean, table As String)
 
 
-        ' A failed load is swallowed, so BestandskontenTable keeps the table from the previous
-        ' load.
+        ' A failed load leaves BestandskontenTable Nothing; the count below reports it.
         Try
 
             If blSKO Then
@@ -261,9 +267,12 @@ Public Class DruckCenter
 
         Dim anzahl As Integer = 0
         Try
-            ' Leaves without a message when BestandskontenTable has never been set.
+            ' A failed load leaves with a message and an empty BestandskontenTable for the caller.
             anzahl = BestandskontenTable.Rows.Count      ' wenn keine Werte vorhanden, Sub verlassen
         Catch ex As Exception
+            MsgBox("Die Daten konnten nicht geladen werden")
+            BestandskontenTable = New DataTable
+            Pbtn_disable()
             Exit Sub
         End Try
 
@@ -533,7 +542,7 @@ Public Class DruckCenter
 
             EinzermTable = Table_Create_Fb(strVereinsverzeichnisFb)
 
-            If EinzermTable.Rows.Count = 0 Then
+            If EinzermTable Is Nothing OrElse EinzermTable.Rows.Count = 0 Then
                 Cursor = Cursors.Default
                 BtnEinzerm.Enabled = True
                 Exit Sub
@@ -572,6 +581,13 @@ Public Class DruckCenter
 
             BtnEinzerm.Enabled = False
             MandantendatenTable = Table_Create_Fb(strMandantendatenFb)
+            ' Rows 1 and j - 1 below hold the club name and address.
+            If MandantendatenTable Is Nothing OrElse MandantendatenTable.Rows.Count < 2 Then
+                MsgBox("Es liegen keine Mandantendaten vor")
+                BtnEinzerm.Enabled = True
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             '2009-04-06 Für Namen: 
             Dim dr As DataRow = foundRows(0)
@@ -658,19 +674,19 @@ Public Class DruckCenter
     Dim foundRows() As DataRow
 
     ''' <summary>
-    ''' Handles every click on the grid, whatever table it currently shows. Any exception, for
-    ''' example when EinzermTable is not loaded or no row is current, is swallowed and leaves the
-    ''' button text unchanged.
+    ''' Handles every click on the grid, but picks a club only while the grid shows EinzermTable.
+    ''' Any exception, for example when no row is current, is swallowed and leaves the button text
+    ''' unchanged.
     ''' </summary>
     Private Sub DgvPrint_SelectionChanged(sender As Object, e As EventArgs) Handles DgvPrint.Click
         ' analog   DgvPrint_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvPrint.CellMouseClick
         ' From http://www.codeproject.com/KB/vb/DataView_RowFilter.aspx
         Try
             Lbl10.Hide()
-            ' The grid row index is used directly as the row index into EinzermTable, so grid rows
-            ' must stay in table order. The ID from column 0 of that row then selects the matching
-            ' club row.
-            foundRows = EinzermTable.Select("ID = " & EinzermTable.Rows(DgvPrint.CurrentRow.Index)(0) & "")  ' und dann Datenbanktabelle Migli filtern -4Werte
+            If DgvPrint.DataSource IsNot EinzermTable Then Exit Sub
+            ' The ID in column 0 of the clicked grid row selects the matching club row, in any
+            ' sort order of the grid.
+            foundRows = EinzermTable.Select("ID = " & DgvPrint.CurrentRow.Cells(0).Value & "")  ' und dann Datenbanktabelle Migli filtern -4Werte
             ' A club whose column 9 holds "keine BV" keeps the button in loading mode, so the next
             ' click reloads the list instead of writing a document.
             If foundRows(0)(9).ToString.Trim.Equals("keine BV") Then  ' Test auf Bankverbindung 
@@ -728,6 +744,8 @@ Public Class DruckCenter
                     mailadresses = mailadresses & ";" & BestandskontenTable.Rows(j)("EMAIL").ToString.Trim
                 Next
 
+            Case Else
+                mailadresses = String.Empty
         End Select
         Return mailadresses.Trim
 
