@@ -99,6 +99,7 @@ Public Class DruckenRechnungenAnlage
 
         ' Rahmen
         G.DrawRectangle(pen, CInt(X1 - 2), CInt(Y1 + 18), CInt(G1 + 4), CInt(Ausgabenlinie + 2))
+        pen.Dispose()
 
         G = Nothing
 

@@ -32,7 +32,9 @@ Public Class Registrierungsinformationen
 
         Dim A As String
         A = Label1.Text
-        ev.Graphics.DrawString(A, New Font("Times New Roman", 10, FontStyle.Bold), Brushes.Black, 150, 125)
+        Using schrift As New Font("Times New Roman", 10, FontStyle.Bold)
+            ev.Graphics.DrawString(A, schrift, Brushes.Black, 150, 125)
+        End Using
         ev.HasMorePages = False
     End Sub
 
