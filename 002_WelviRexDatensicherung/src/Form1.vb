@@ -12,7 +12,8 @@ Imports System.Net.Mail
 Imports System.Text
 
 ''' <summary>
-''' Does all its work in the Load handler and ends the process with End, so the form is never shown.
+''' Does all its work in the Load handler and ends the process (exit code 1 when a backup fails), so
+''' the form is never shown.
 ''' </summary>
 Public Class Form1
 
@@ -66,7 +67,7 @@ Public Class Form1
         strInstPath = strInstPath.ToString & "Backups"
 
         If Not FB_Conn_Verein_hergestellt() Then
-            Me.Close()
+            Environment.Exit(1)
         End If
 
         'überprüfen, ob backups Verzeichnis existiert, sonst anlegen
@@ -74,20 +75,18 @@ Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(strInstPath)
             Catch ex As Exception
-
+                Environment.Exit(1)
             End Try
         End If
 
-        ' An exception while building the first connection string leaves Back_up_Verein outside
-        ' its own Try, so the Fibu backup is skipped too.
         Try
             Back_up_Verein(strInstPath)
             Back_up_Fibu(strInstPath)
         Catch ex As Exception
-
+            Environment.ExitCode = 1
         End Try
 
-        End
+        Environment.Exit(Environment.ExitCode)
     End Sub
 
     Private Sub Back_up_Verein(ByVal path As String)
@@ -106,14 +105,13 @@ Public Class Form1
         ' them.
         BackupService.Options = FbBackupFlags.IgnoreLimbo
 
-        BackupService.ConnectionString = Verbindungsstring_Verein()
-
 
         Try
+            BackupService.ConnectionString = Verbindungsstring_Verein()
             BackupService.Execute()
 
         Catch ex As Exception
-
+            Environment.ExitCode = 1
         End Try
 
     End Sub
@@ -156,13 +154,13 @@ Public Class Form1
         Next
         builder = New System.Text.StringBuilder()
         Try
-            ' Only the database path is taken from the stored setting; host, port, credentials and
-            ' pool settings always come from these lines.
+            ' Only the database path is taken from the stored setting; host, port and pool settings
+            ' always come from these lines, the credentials from the application settings.
             builder.Append("Data Source=localhost;")
             builder.Append("Port=3050;")
             builder.Append("Database=" & strDBDatei & ";")
-            builder.Append("User=SYSDBA;")
-            builder.Append("Password=masterkey;")
+            builder.Append("User=" & My.Settings.FbBenutzer & ";")
+            builder.Append("Password=" & My.Settings.FbPasswort & ";")
             builder.Append("Charset=NONE;")
             builder.Append("Connection lifetime=15;")
             builder.Append("Pooling=true;")
@@ -187,14 +185,13 @@ Public Class Form1
         BackupService.Verbose = True
         BackupService.Options = FbBackupFlags.IgnoreLimbo
 
-        BackupService.ConnectionString = Verbindungsstring_Fibu()
-
 
         Try
+            BackupService.ConnectionString = Verbindungsstring_Fibu()
             BackupService.Execute()
 
         Catch ex As Exception
-
+            Environment.ExitCode = 1
         End Try
 
     End Sub
@@ -238,8 +235,8 @@ Public Class Form1
             builder.Append("Data Source=localhost;")
             builder.Append("Port=3050;")
             builder.Append("Database=" & strDBDatei & ";")
-            builder.Append("User=SYSDBA;")
-            builder.Append("Password=masterkey;")
+            builder.Append("User=" & My.Settings.FbBenutzer & ";")
+            builder.Append("Password=" & My.Settings.FbPasswort & ";")
             builder.Append("Charset=NONE;")
             builder.Append("Connection lifetime=15;")
             builder.Append("Pooling=true;")

@@ -21,6 +21,7 @@ Public Class DatensicherungTests
         u.Registry("Software\NORSANIA\WelviRex\DB", werte.ToArray)
         u.Registry("Software\NORSANIA\WelviRex\VerValKeys", Umgebung.Wert("StartPath", u.Inst))
         u.Starte(u.Bin & "WelviRexDatensicherung.exe")
+        AssertEqual(0, u.ExitCode, "Exitcode")
         Dim stempel = Format(Today, "yyyy_MM_dd")
         For Each fbk In {"WelviRex_", "WelviRex_Fibu_"}
             Dim datei = u.Inst & "Backups/" & fbk & stempel & "_Schd.fbk"
@@ -28,6 +29,10 @@ Public Class DatensicherungTests
             Dim gbak = Process.Start("gbak", "-c -se localhost:service_mgr -user SYSDBA -password masterkey " & datei & " " & u.Inst & fbk & "rueck.fdb")
             gbak.WaitForExit()
             AssertEqual(0, gbak.ExitCode, "gbak restore " & fbk)
+            File.Delete(datei)
         Next
+        Shell("chmod 755 " & u.Inst & "Backups", AppWinStyle.Hide, True)
+        u.Starte(u.Bin & "WelviRexDatensicherung.exe")
+        AssertEqual(1, u.ExitCode, "Exitcode, Backups für firebird nicht beschreibbar")
     End Sub
 End Class

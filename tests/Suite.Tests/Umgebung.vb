@@ -10,6 +10,7 @@ Public Class Umgebung
     Public ReadOnly Bin As String = AppDomain.CurrentDomain.BaseDirectory
     Public ReadOnly Wurzel As String = Path.Combine(Path.GetTempPath(), "suite_" & Guid.NewGuid.ToString("N")) & "/"
     Public ReadOnly Inst As String = Wurzel & "inst/"
+    Public ExitCode As Integer
 
     Public Sub New()
         Directory.CreateDirectory(Inst)
@@ -40,7 +41,7 @@ Public Class Umgebung
         ab.Save(Path.GetFileName(datei))
     End Sub
 
-    ''' <summary>Runs a program with this HOME, MONO_IOMAP=all and the given proxy port; returns its output.</summary>
+    ''' <summary>Runs a program with this HOME, MONO_IOMAP=all and the given proxy port; returns its output, keeps its exit code.</summary>
     Public Function Starte(exe As String, Optional port As Integer = 9) As String
         Dim ps As New ProcessStartInfo(exe) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .WorkingDirectory = Wurzel}
         ps.EnvironmentVariables("HOME") = Wurzel & "home"
@@ -51,6 +52,7 @@ Public Class Umgebung
             p.StandardInput.Close()
             Dim ausgabe = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
+            ExitCode = p.ExitCode
             Return ausgabe
         End Using
     End Function

@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("SYSDBA")> _
+        Public ReadOnly Property FbBenutzer() As String
+            Get
+                Return CType(Me("FbBenutzer"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("masterkey")> _
+        Public ReadOnly Property FbPasswort() As String
+            Get
+                Return CType(Me("FbPasswort"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
