@@ -168,11 +168,11 @@ Module Module1
                             Catch ex As Exception
 
                             End Try
+                            If Kindofinst = Nothing Then GoTo alles_fertig
                             OutPutArray = Kindofinst.ToString.Split(KommaSeparator, StringSplitOptions.RemoveEmptyEntries)
+                            If OutPutArray.Length < 2 Then GoTo alles_fertig
                             ServerVersion = OutPutArray(1)
-                            If Kindofinst IsNot Nothing Then
-                                If OutPutArray(0).ToString.Trim.ToLower = "nein" Then GoTo eigentliche_Install
-                            End If
+                            If OutPutArray(0).ToString.Trim.ToLower = "nein" Then GoTo eigentliche_Install
 
                             InstallerName = My.Settings.UpdateInstallerName
 
@@ -188,7 +188,7 @@ Module Module1
                                     WriteLine("Das < WelviRex > - Update wird heruntergeladen !")
                                     WriteLine("Bitte warten...")
                                     Dim sftp As Sftp = New Sftp("sftp.updatehost.example", u, pw, 22)
-                                    sftp.DownloadFile(My.Settings.URL & InstallerName, InstallerTarget)
+                                    If Not sftp.DownloadFile(My.Settings.URL & InstallerName, InstallerTarget) Then GoTo eigentliche_Install
 
                                     WriteLine("Das Update wurde erfolgreich heruntergeladen !")
 
@@ -243,7 +243,8 @@ Module Module1
                                 myAssemblyFile = FileVersionInfo.GetVersionInfo(assemblyFilePath)
                                 InstVersion = myAssemblyFile.FileVersion
                             Catch ex As Exception
-                                End
+                                WriteLine("Bei der Installation ist ein Fehler aufgetreten")
+                                GoTo alles_fertig
                             End Try
                             SplitResult1 = InstVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die installierte Version
                             SplitResult2 = ServerVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die Version auf dem Server
@@ -420,10 +421,10 @@ alles_fertig:
         System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
 
         Dim strVerbindungsString As String = "http://www.vendor-software.example/phpfiles/SendMail.php?" +
-                                             "nachricht=" + nachricht +
-                                             "&an=" + an +
-                                             "&betreff=" + betreff +
-                                             "&absender=" + absender
+                                             "nachricht=" + Uri.EscapeDataString(nachricht) +
+                                             "&an=" + Uri.EscapeDataString(an) +
+                                             "&betreff=" + Uri.EscapeDataString(betreff) +
+                                             "&absender=" + Uri.EscapeDataString(absender)
 
         Dim rs As String
 

@@ -71,6 +71,14 @@ Public Class PriviZoTests
         AssertEqual("1.0.0.3", Version(), "alte Version zurück")
     End Sub
 
+    <Fact> Public Sub P2_InstallerOhneProgrammdateiStelltSicherungWiederHer()
+        File.WriteAllText(Daten & "kind.txt", "ja")
+        File.Delete(Daten & "WelviRex.exe")
+        Dim aus = PriviZo(True)
+        Assert(aus.Contains("Bei der Installation ist ein Fehler aufgetreten") AndAlso aus.Contains("WelviRex 1.0.0.3 gestartet"), aus)
+        AssertEqual("1.0.0.3", Version(), "alte Version zurück")
+    End Sub
+
     <Fact> Public Sub P3_UpdateDurchDownload()
         File.WriteAllText(Daten & "kind.txt", "nein")
         Dim aus = PriviZo(True)
