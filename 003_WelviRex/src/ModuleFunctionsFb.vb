@@ -164,7 +164,7 @@ Module ModuleFunctionsFb
     ''' <summary>
     ''' Returns 0 when the first connection to the new SKO.FDB fails, 1 when the one to SKO_FIBU.FDB
     ''' fails, and 2 otherwise. A database whose file already exists is not touched. An exception
-    ''' from CreateDatabase or the registry is caught and does not produce 0 or 1.
+    ''' from CreateDatabase is shown and also gives 0 or 1; one from the registry is caught.
     ''' </summary>
     Private Function FbDatenbanken_erstellen() As Integer
         If My.Computer.FileSystem.FileExists(strStartPfad & "SKO.FDB") = False Then
@@ -196,6 +196,8 @@ Module ModuleFunctionsFb
                     End Try
                 End If
             Catch ex As Exception
+                MsgBox("Es ist ein schwerwiegender Fehler bei der Erstellung der DB - SKO aufgetreten" & vbNewLine & vbNewLine & ex.Message)
+                Return 0
             End Try
         End If
         If My.Computer.FileSystem.FileExists(strStartPfad & "SKO_FIBU.FDB") = False Then
@@ -223,6 +225,8 @@ Module ModuleFunctionsFb
                 End If
 
             Catch ex As Exception
+                MsgBox("Es ist ein schwerwiegender Fehler bei der Erstellung der DB - FIBU aufgetreten" & vbNewLine & vbNewLine & ex.Message)
+                Return 1
             End Try
         End If
         Return 2

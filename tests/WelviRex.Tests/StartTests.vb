@@ -64,6 +64,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub W1_Datenbanken_nicht_anlegbar()
+        TestDb.Installieren()
+        strStartPfad = TestDb.InstallPfad & "fehlt" & Path.DirectorySeparatorChar
+        Umstellung_auf_Server()
+        Assert(TestDb.Meldungen.Contains("Es wurde keine Datenbank erstellt") AndAlso Not TestDb.Meldungen.Exists(Function(m) m.Contains("erfolgreich")), "Fehler statt Erfolg gemeldet: " & String.Join("|", TestDb.Meldungen))
+    End Sub
+
+    <Fact>
     Public Sub W2_Anmeldung_beim_Hersteller_und_erneut_nach_Abbruch()
         TestDb.Installieren()
         Programmstart()
