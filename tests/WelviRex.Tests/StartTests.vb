@@ -13,8 +13,8 @@ Public Class StartTests
     ''' <summary>
     ''' Runs the program's Startup handler and shows the main window as the application framework
     ''' does at start, and waits for the postcode load that then runs on the main window's thread
-    ''' (its windows are answered meanwhile); the ping thread, which never ends, is let go with the
-    ''' test process.
+    ''' (its windows are answered meanwhile); the ping thread, which never ends, must not keep the
+    ''' program running.
     ''' </summary>
     Private Shared Sub Programmstart()
         tblPLZ = Nothing
@@ -24,6 +24,7 @@ Public Class StartTests
                 Dim m As MethodInfo = app.GetType.GetMethod(schritt, BindingFlags.NonPublic Or BindingFlags.Instance)
                 m.Invoke(app, If(m.GetParameters.Length = 0, Nothing, {Nothing, Nothing}))
             Next
+            Assert(pingThread.IsBackground, "Ping-Thread hält das Programm nicht offen")
             Dim hauptfenster As Form = app.GetType.GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(app)
             hauptfenster.Show()
             Do While tblPLZ Is Nothing

@@ -123,7 +123,7 @@ Namespace My
 
             strAngemeldeterUser = GetUserName()
 
-            pingThread = New Thread(New ThreadStart(AddressOf Anpingen))
+            pingThread = New Thread(New ThreadStart(AddressOf Anpingen)) With {.IsBackground = True}
             pingThread.Start()
 
 
