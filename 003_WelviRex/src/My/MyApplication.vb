@@ -718,7 +718,7 @@ Namespace My
         Friend Shared Sub Mitgliederdaten_laden_Thread()
 
 
-            sql = "SELECT * FROM " & strVereinsverzeichnisFb & " ORDER BY NAME ASC"
+            Dim sql As String = "SELECT * FROM " & strVereinsverzeichnisFb & " ORDER BY NAME ASC"
 
             FbDa = New FbDataAdapter(sql, FbCn)
 
@@ -783,11 +783,11 @@ Namespace My
 
         ''' <summary>
         ''' PLZ_laden shows windows and uses sql, FbCmd, FbDa and FbCn as the main window does, so it
-        ''' waits for the main window and then runs on the main window's thread.
+        ''' waits until the main window's handle belongs to its thread and then runs on that thread.
         ''' </summary>
         Private Sub PLZ_laden_Thread()
 
-            Do Until MainForm IsNot Nothing AndAlso MainForm.IsHandleCreated
+            Do Until MainForm IsNot Nothing AndAlso MainForm.InvokeRequired
                 Thread.Sleep(100)
             Loop
             MainForm.Invoke(New MethodInvoker(AddressOf PLZ_laden))
