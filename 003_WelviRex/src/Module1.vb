@@ -34,7 +34,7 @@ Module Module1
         Ta = New DataTable("Bilddateien")
 
         Ta.Columns.Add("Datei", GetType(String))
-        Ta.Columns.Add("Groesse", GetType(Integer))
+        Ta.Columns.Add("Groesse", GetType(Long))
         Ta.Columns.Add("Typ", GetType(String))
 
         Dim BildFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
@@ -56,11 +56,11 @@ Module Module1
         Next
 
         ' Compute returns DBNull, not 0, when no row matches the filter, so it is mapped to 0
-        ' before CInt.
+        ' before CLng.
         Dim BmpSum As Object = Ta.Compute("Sum(Groesse)", "Typ='.bmp'")
-        Dim BmpTotalSize As Integer = If(IsDBNull(BmpSum), 0, CInt(BmpSum))
+        Dim BmpTotalSize As Long = If(IsDBNull(BmpSum), 0, CLng(BmpSum))
         Dim JpgSum As Object = Ta.Compute("Sum(Groesse)", "Typ='.jpg'")
-        Dim JpgTotalSize As Integer = If(IsDBNull(JpgSum), 0, CInt(JpgSum))
+        Dim JpgTotalSize As Long = If(IsDBNull(JpgSum), 0, CLng(JpgSum))
         Console.WriteLine("Groesse aller Bmp-Dateien: {0:n} Bytes", BmpTotalSize)
         Console.WriteLine("Groesse aller Jpg-Dateien: {0:n} Bytes", JpgTotalSize)
 
