@@ -40,8 +40,9 @@ Module ModuleFunctionsFb
         End If
 
         Try
-            ' Each call replaces the shared FbCn with a new object, so its State is always Closed
-            ' at the check below. True therefore means this call opened the connection.
+            ' Each call closes and replaces the shared FbCn with a new object, so its State is always
+            ' Closed at the check below. True therefore means this call opened the connection.
+            If FbCn IsNot Nothing Then FbCn.Close()
             FbCn = New FbConnection(ConnString)
         Catch ex As Exception
             Return False
@@ -83,6 +84,7 @@ Module ModuleFunctionsFb
         End If
 
         Try
+            If FbCnFibu IsNot Nothing Then FbCnFibu.Close()
             FbCnFibu = New FbConnection(ConnString)
         Catch ex As Exception
             Return False
@@ -382,7 +384,7 @@ Module ModuleFunctionsFb
 
         Select Case te
             Case 0
-                Zahl = Zahl & ",00"
+                Zahl = Zahl.TrimEnd(","c) & ",00"
             Case 1
                 Zahl = Zahl & "0"
         End Select
@@ -1370,10 +1372,11 @@ Module ModuleFunctionsFb
         FbDa = New FbDataAdapter(sql, conn)
         Try
             FbDa.Fill(dat)
-            conn.Close()
-            conn.Dispose()
         Catch ex As Exception
 
+        Finally
+            conn.Close()
+            conn.Dispose()
         End Try
 
         If dat Is Nothing Then Exit Sub
