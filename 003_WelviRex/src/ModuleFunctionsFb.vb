@@ -40,8 +40,9 @@ Module ModuleFunctionsFb
         End If
 
         Try
-            ' Each call replaces the shared FbCn with a new object, so its State is always Closed
-            ' at the check below. True therefore means this call opened the connection.
+            ' Each call closes and replaces the shared FbCn with a new object, so its State is always
+            ' Closed at the check below. True therefore means this call opened the connection.
+            If FbCn IsNot Nothing Then FbCn.Close()
             FbCn = New FbConnection(ConnString)
         Catch ex As Exception
             Return False
@@ -83,6 +84,7 @@ Module ModuleFunctionsFb
         End If
 
         Try
+            If FbCnFibu IsNot Nothing Then FbCnFibu.Close()
             FbCnFibu = New FbConnection(ConnString)
         Catch ex As Exception
             Return False
@@ -164,7 +166,7 @@ Module ModuleFunctionsFb
     ''' <summary>
     ''' Returns 0 when the first connection to the new SKO.FDB fails, 1 when the one to SKO_FIBU.FDB
     ''' fails, and 2 otherwise. A database whose file already exists is not touched. An exception
-    ''' from CreateDatabase or the registry is caught and does not produce 0 or 1.
+    ''' from CreateDatabase is shown and also gives 0 or 1; one from the registry is caught.
     ''' </summary>
     Private Function FbDatenbanken_erstellen() As Integer
         If My.Computer.FileSystem.FileExists(strStartPfad & "SKO.FDB") = False Then
@@ -196,6 +198,8 @@ Module ModuleFunctionsFb
                     End Try
                 End If
             Catch ex As Exception
+                MsgBox("Es ist ein schwerwiegender Fehler bei der Erstellung der DB - SKO aufgetreten" & vbNewLine & vbNewLine & ex.Message)
+                Return 0
             End Try
         End If
         If My.Computer.FileSystem.FileExists(strStartPfad & "SKO_FIBU.FDB") = False Then
@@ -223,6 +227,8 @@ Module ModuleFunctionsFb
                 End If
 
             Catch ex As Exception
+                MsgBox("Es ist ein schwerwiegender Fehler bei der Erstellung der DB - FIBU aufgetreten" & vbNewLine & vbNewLine & ex.Message)
+                Return 1
             End Try
         End If
         Return 2
@@ -378,7 +384,7 @@ Module ModuleFunctionsFb
 
         Select Case te
             Case 0
-                Zahl = Zahl & ",00"
+                Zahl = Zahl.TrimEnd(","c) & ",00"
             Case 1
                 Zahl = Zahl & "0"
         End Select
@@ -1366,10 +1372,11 @@ Module ModuleFunctionsFb
         FbDa = New FbDataAdapter(sql, conn)
         Try
             FbDa.Fill(dat)
-            conn.Close()
-            conn.Dispose()
         Catch ex As Exception
 
+        Finally
+            conn.Close()
+            conn.Dispose()
         End Try
 
         If dat Is Nothing Then Exit Sub
