@@ -720,7 +720,7 @@ Namespace My
 
             Dim sql As String = "SELECT * FROM " & strVereinsverzeichnisFb & " ORDER BY NAME ASC"
 
-            FbDa = New FbDataAdapter(sql, FbCn)
+            Dim FbDa As New FbDataAdapter(sql, FbCn)
 
             ' Filling a local table and assigning it afterwards means tblVereinsdaten only ever
             ' takes a finished table. If Fill fails, it gets an empty table, not Nothing.
