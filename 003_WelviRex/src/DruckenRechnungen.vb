@@ -99,7 +99,7 @@ Public Class DruckenRechnungen
 
         ' Empfänger und Rechnungsdatum
         G.DrawString(r0("NAME").ToString.Trim & vbNewLine & r0("ZV").ToString.Trim & vbNewLine & r0("STRASSE").ToString.Trim & vbNewLine &
-                     Format(r0("PLZ"), "00000") & " " & r0("ORT").ToString.Trim, fnt, Brushes.Black, X, Y)
+                     r0("PLZ").ToString.Trim.PadLeft(5, "0"c) & " " & r0("ORT").ToString.Trim, fnt, Brushes.Black, X, Y)
         Rechts(Format(r0("RG_DATUM"), "d"), fnt)
         Y += 6 * H
 

@@ -106,7 +106,7 @@ Partial Public Class Hauptfenster
         For Each Verein As DataRow In V.Rows
             Dim nE As Integer = Betrag(Verein("ANZAHL_ERWACHSENE")), nJ As Integer = Betrag(Verein("ANZAHL_JUGENDLICHE")), nK As Integer = Betrag(Verein("ANZAHL_KINDER"))
             Dim w As New Dictionary(Of String, Object) From {
-                {"NAME", Verein("NAME")}, {"ZV", Verein("ZV")}, {"STRASSE", Verein("STRASSE")}, {"PLZ", CInt(Val(Verein("PLZ").ToString))}, {"ORT", Verein("ORT")},
+                {"NAME", Verein("NAME")}, {"ZV", Verein("ZV")}, {"STRASSE", Verein("STRASSE")}, {"PLZ", Verein("PLZ")}, {"ORT", Verein("ORT")},
                 {"BEITRAGSPFL_ERWACHSENE", nE}, {"BEITRAG_E", Betrag(p0("BEITRAG_ERWACHSENE"))}, {"BEITRAGSPFL_JUGENDLICHE", nJ}, {"BEITRAG_J", Betrag(p0("BEITRAG_JUGENDLICHE"))},
                 {"BEITRAGSPFL_KINDER", nK}, {"BEITRAG_K", Betrag(p0("BEITRAG_KINDER"))}, {"HESS_CHORSPIEGEL", Betrag(p0("HESS_CHORSPIEGEL"))}, {"NEUE_CHORZEIT", Betrag(p0("VERWALTUNGSBEITRAG"))},
                 {"UV_BEITRAG", Betrag(p0("UV"))}, {"ART_SONST_BEITRAG", p0("ART_SONST_BEITRAG")}, {"SONST_BEITRAG", Betrag(p0("WERT_SONST_BEITRAG"))}, {"KREISZUSCHUSS", Betrag(p0("KREISZUSCHUSS"))},

@@ -106,9 +106,13 @@ Partial Public Class Hauptfenster
             Catch ex1 As Exception
                 MsgBox("Fehler in der Abfrage")
                 Exit Sub
+            Finally
+                FbCmd.Dispose()
             End Try
             MsgBox(Wert)
             Exit Sub
+        Finally
+            FbDa.Dispose()
         End Try
         If tbl Is Nothing Then
             MsgBox("Filter konnte nicht gesetzt werden" & vbNewLine & vbNewLine & "Syntaxfehler im Ausdruck. Überprüfen Sie die Eingabe.")

@@ -921,7 +921,7 @@ Module ModuleFunctionsFb
             sb.Append(feld1 & " BLOB SUB_TYPE TEXT,  ")
             sb.Append(feld2 & " BLOB SUB_TYPE TEXT,  ")
             sb.Append(feld3 & " BLOB SUB_TYPE TEXT,  ")
-            sb.Append(feld4 & " INTEGER,  ")
+            sb.Append(feld4 & " BLOB SUB_TYPE TEXT,  ")
             sb.Append(feld5 & " BLOB SUB_TYPE TEXT,  ")
             sb.Append(feld6 & " INTEGER,  ")
             sb.Append(feld7 & " DECIMAL(5,2),  ")

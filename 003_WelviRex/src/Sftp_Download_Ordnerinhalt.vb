@@ -43,7 +43,7 @@ Public Class Sftp_Download_Ordnerinhalt
     Public Function Download_All_Files_in_Directory(ByVal remoteFilePath As String,
                                                     ByVal localFilePath As String) As Integer
 
-        'downloads all the files from a remote directory
+        'downloads all the files from a remote directory; -1 when the transfer fails
 
         Try
             ' Set up transfer options
@@ -60,7 +60,7 @@ Public Class Sftp_Download_Ordnerinhalt
 
             Return filecount
         Catch es As Exception
-            Return 0
+            Return -1
         End Try
 
     End Function
@@ -175,6 +175,8 @@ Public Class Sftp_Download_Ordnerinhalt
 
         Catch
 
+        Finally
+            oSession.Dispose()
         End Try
 
         Return Nothing
