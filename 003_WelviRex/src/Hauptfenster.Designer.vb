@@ -2,7 +2,7 @@ Partial Class Hauptfenster
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeComponentAlteSeiten()
 
         '
         'TextBox9

@@ -2,7 +2,7 @@ Partial Class Hauptfenster
     Inherits System.Windows.Forms.Form
 
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
-    'Sie erstellt alle Steuerelemente; InitializeComponentPart2 und InitializeComponentPart5 setzen einen Teil ihrer Eigenschaften.
+    'Sie erstellt alle Steuerelemente; InitializeComponentAlteSeiten und InitializeComponentBuchhaltung setzen einen Teil ihrer Eigenschaften.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -815,8 +815,8 @@ Partial Class Hauptfenster
         Me.Beiträge_Beitragsjahr_ansehen.Size = New System.Drawing.Size(1426, 666)
         Me.Beiträge_Beitragsjahr_ansehen.TabIndex = 3
         Me.Beiträge_Beitragsjahr_ansehen.Text = "Beiträge ansehen"
-        InitializeComponentPart2()
-        InitializeComponentPart5()
+        InitializeComponentAlteSeiten()
+        InitializeComponentBuchhaltung()
         Me.Mitgliederbestand.Controls.Add(Me.Label10)
         Me.Mitgliederbestand.Controls.Add(Me.DgvMitglieder)
         Me.Label10.AutoSize = True
