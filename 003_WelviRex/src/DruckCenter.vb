@@ -678,7 +678,7 @@ Public Class DruckCenter
     ''' Any exception, for example when no row is current, is swallowed and leaves the button text
     ''' unchanged.
     ''' </summary>
-    Private Sub DgvPrint_SelectionChanged(sender As Object, e As EventArgs) Handles DgvPrint.Click
+    Private Sub DgvPrint_Click(sender As Object, e As EventArgs) Handles DgvPrint.Click
         ' analog   DgvPrint_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvPrint.CellMouseClick
         ' From http://www.codeproject.com/KB/vb/DataView_RowFilter.aspx
         Try

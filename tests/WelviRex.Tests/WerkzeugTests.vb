@@ -69,12 +69,12 @@ Public Class WerkzeugTests
         ' Nach Namen absteigend sortiert (Klick auf den Spaltenkopf) steht C-Chor oben.
         dc.DgvPrint.Sort(dc.DgvPrint.Columns("NAME"), ComponentModel.ListSortDirection.Descending)
         dc.DgvPrint.CurrentCell = dc.DgvPrint.Rows(0).Cells(1)
-        Rufe(dc, "DgvPrint_SelectionChanged")
+        Rufe(dc, "DgvPrint_Click")
         Rufe(dc, "BtnEinzerm_Click")
         Dim einzerm As String = File.ReadAllText(Path.Combine(Application.StartupPath, "Resources/Einzerm.dot.txt"))
         Assert(einzerm.Contains("Sängerkreis Lahn") AndAlso einzerm.Contains(" C-Chor") AndAlso einzerm.Contains("Kreditinstitut: Sparkasse"), "Einzugsermächtigung ausgefüllt: " & einzerm)
         Rufe(dc, "BtnBasis_Click")
-        Rufe(dc, "DgvPrint_SelectionChanged")
+        Rufe(dc, "DgvPrint_Click")
         Assert(dc.BtnEinzerm.Text = "Einzerm einrichten" AndAlso Not TestDb.Meldungen.Exists(Function(m) m.Contains("Bankverbindung")), "Klick in die Basisdaten wählt keinen Verein")
 
         dc.LbxFormulare.SelectedItem = "Newsletter"
@@ -95,7 +95,7 @@ Public Class WerkzeugTests
         Ausführen("INSERT INTO Vereinsverzeichnis (NAME, BANKNAME, IBAN, BIC, EMAIL, VEREINS_NR) VALUES ('A-Chor', 'Volksbank', 0, 0, 'unbekannt', '7')")
         Rufe(dc, "BtnEinzerm_Click")
         dc.DgvPrint.CurrentCell = dc.DgvPrint.Rows(0).Cells(1)
-        Rufe(dc, "DgvPrint_SelectionChanged")
+        Rufe(dc, "DgvPrint_Click")
         Rufe(dc, "BtnEinzerm_Click")
         Assert(TestDb.Meldungen.Contains("Es liegen keine Mandantendaten vor"), "Einzugsermächtigung ohne Mandantendaten nur mit Meldung")
         FbCn.Close() : FbCn.Open()
