@@ -239,9 +239,7 @@ Public Class DruckCenter
 
                 Next
             Catch ex As Exception
-                Dim st As String
-                st = ex.Message
-                MessageBox.Show(st, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             Finally
             End Try
@@ -316,9 +314,8 @@ Public Class DruckCenter
                 .RowHeadersVisible = False      ' Kopfzeilen immer ausblenden
                 .Columns(0).Visible = False
 
-                Dim strWert As String = table.ToString
                 ' Under Option Compare Text this comparison ignores case.
-                If strWert = strVereinsverzeichnisFb Then
+                If table = strVereinsverzeichnisFb Then
                     .Columns("VEREINS_NR").DisplayIndex = 0
                     ' Hides the third- and second-to-last columns; with 21 columns these are
                     ' indexes 18 and 19, and the last column stays visible.
@@ -334,7 +331,7 @@ Public Class DruckCenter
                     .Columns("VEREINS_NR").DisplayIndex = 0         'VEREINS_NR ganz links
                     .Columns("VEREINS_NR").HeaderText = "VEREINS-NR"
 
-                ElseIf strWert = strBuchhaltungskontenFb Then
+                ElseIf table = strBuchhaltungskontenFb Then
                     ' Voreinstellungen für die Spalten
                     .Columns(1).HeaderText = strHeadertextBelegdatum
                     .Columns(2).HeaderText = strHeadertextBelegnummer
@@ -352,7 +349,7 @@ Public Class DruckCenter
                         .Columns(4).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                         ' String.Equals compares ordinally and is not affected by Option Compare
                         ' Text. strNichtBelegt must therefore be lowercase and trimmed to match.
-                        If .Columns(i + 3).HeaderText.ToString.Trim.ToLower.Equals(strNichtBelegt) Then
+                        If .Columns(i + 3).HeaderText.Trim.ToLower.Equals(strNichtBelegt) Then
                             .Columns(i + 3).Visible = False
                         End If
                     Next
@@ -365,7 +362,7 @@ Public Class DruckCenter
                         .Columns(i + 14).DefaultCellStyle.Format = "N2"
 
                         .Columns(15).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                        If .Columns(i + 14).HeaderText.ToString.Trim.ToLower.Equals(strNichtBelegt) Then
+                        If .Columns(i + 14).HeaderText.Trim.ToLower.Equals(strNichtBelegt) Then
                             .Columns(i + 14).Visible = False
                         End If
                     Next
@@ -380,7 +377,7 @@ Public Class DruckCenter
                         .Columns(i + 25).DefaultCellStyle.Format = "N2"
 
                         .Columns(26).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                        If .Columns(i + 25).HeaderText.ToString.Trim.ToLower.Equals(strNichtBelegt) Then
+                        If .Columns(i + 25).HeaderText.Trim.ToLower.Equals(strNichtBelegt) Then
                             .Columns(i + 25).Visible = False
                         End If
                     Next
@@ -408,9 +405,7 @@ Public Class DruckCenter
 
                 Next
             Catch ex As Exception
-                Dim st As String
-                st = ex.Message
-                MessageBox.Show(st, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             Finally
             End Try
@@ -795,7 +790,6 @@ Public Class DruckCenter
         'Create a new shell execute info struct, the parameters in the
         ' file name must be escaped
         Dim myProcess As Process = New Process
-        myProcess = New Process
         Dim myProcessInfo As New ProcessStartInfo _
                     ("mailto:" & _
                     tos & _
