@@ -56,9 +56,7 @@ Public Class Sftp_Download_Ordnerinhalt
             transferResult.Check()
             'check -> to make sure there are no errors
 
-            Dim filecount As Integer = transferResult.Transfers.Count
-
-            Return filecount
+            Return transferResult.Transfers.Count
         Catch es As Exception
             Return -1
         End Try
@@ -137,9 +135,9 @@ Public Class Sftp_Download_Ordnerinhalt
         sb = New StringBuilder
         For Each fileInfo As RemoteFileInfo In directory.Files
             ' ".." is listed even for root directory
-            If Not CBool(fileInfo.Name.Equals(".").ToString) And Not CBool(fileInfo.Name.Equals("..").ToString) Then
-                If fileInfo.Name.ToString.Trim.Contains(".") Then
-                    Select Case fileInfo.Name.ToString
+            If Not fileInfo.Name.Equals(".") And Not fileInfo.Name.Equals("..") Then
+                If fileInfo.Name.Trim.Contains(".") Then
+                    Select Case fileInfo.Name
                         Case "Caudex Protect.exe"
 
                         Case "WelviRex.exe"
