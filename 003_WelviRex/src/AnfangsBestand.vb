@@ -175,7 +175,7 @@ Public Class AnfangsBestand
         Dim dblEintrag As Double
 
         ' The text is converted to Double using the current culture.
-        dblEintrag = MTbx.Text.ToString.Trim
+        dblEintrag = MTbx.Text.Trim
         dblListe.Add(dblEintrag)
 
         MTbx.Text = String.Empty

@@ -109,7 +109,7 @@ Public Class Protokoll_Assistent
                     End If
                 End If
             Next
-            Dim fs As FileStream = CType(File.Create(dir & "\" & strProtName), FileStream)
+            Dim fs As FileStream = File.Create(dir & "\" & strProtName)
             Using sw As New StreamWriter(fs)
 
                 sw.WriteLine(Tbx1.Text)
