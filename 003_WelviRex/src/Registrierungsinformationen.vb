@@ -30,10 +30,8 @@ Public Class Registrierungsinformationen
     End Sub
     Private Sub Labeldruck_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim A As String
-        A = Label1.Text
         Using schrift As New Font("Times New Roman", 10, FontStyle.Bold)
-            ev.Graphics.DrawString(A, schrift, Brushes.Black, 150, 125)
+            ev.Graphics.DrawString(Label1.Text, schrift, Brushes.Black, 150, 125)
         End Using
         ev.HasMorePages = False
     End Sub
