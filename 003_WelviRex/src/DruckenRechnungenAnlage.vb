@@ -110,17 +110,17 @@ Public Class DruckenRechnungenAnlage
 
     Function Ausgabenhöhe(S As SizeF, B As Double) As Double
 
-        Dim AA As Double
+        Dim Höhe As Double
 
         If S.Width > B Then
             ' If the measured width is wider than B, the height is scaled by the ratio, e.g. width
             ' 1000, B 500, height 20 gives 40.
-            AA = S.Width / B * S.Height
+            Höhe = S.Width / B * S.Height
         Else
-            AA = S.Height
+            Höhe = S.Height
         End If
 
-        Return AA
+        Return Höhe
 
     End Function
 
