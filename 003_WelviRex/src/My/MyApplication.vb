@@ -7,7 +7,6 @@ Imports System.Data.SqlClient
 Imports FirebirdSql
 Imports FirebirdSql.Data
 Imports FirebirdSql.Data.FirebirdClient
-Imports casock = Microsoft.Office.Interop.Word
 Imports System.Drawing.Printing
 Imports System.Data.Common
 Imports System.Management
