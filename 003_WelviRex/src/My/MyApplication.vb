@@ -698,10 +698,8 @@ Namespace My
         ''' </summary>
         Private Sub Buchhaltung_laden()
             'Benötigte Daten zwischenspeichern
-            BestandskontenTable = New DataTable
             BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
 
-            AnfangsbestandTable = New DataTable
             AnfangsbestandTable = Table_Create_Fb_Fibu(strAnfangsBestandFb)
         End Sub
 
@@ -710,7 +708,6 @@ Namespace My
         ''' </summary>
         Private Sub Buchhaltung_aktuelles_Jahr_laden()
             'Benötigte Daten zwischenspeichern
-            BestandskontenTable = New DataTable
             BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
         End Sub
 
