@@ -638,16 +638,16 @@ Module ModuleFunctions
         If vrbstr = Nothing Then Return ""
 
         Dim delimiterChars As String() = Nothing
-        Dim delimiterChars_1 As String() = Nothing
+        Dim delimiterCharsEquals As String() = Nothing
         Dim retxt As String = "" ' Rückgabestring
         delimiterChars = {";"}
         ' Datensplit
-        Dim split As String() = vrbstr.ToString.Split(delimiterChars, StringSplitOptions.RemoveEmptyEntries)
+        Dim split As String() = vrbstr.Split(delimiterChars, StringSplitOptions.RemoveEmptyEntries)
         For i = 0 To split.Length - 1
-            If split(i).ToString.StartsWith("Database") Then
-                delimiterChars_1 = {"="}
-                Dim split1 As String() = split(i).ToString.Split(delimiterChars_1, StringSplitOptions.RemoveEmptyEntries)
-                retxt = split1(1).ToString
+            If split(i).StartsWith("Database") Then
+                delimiterCharsEquals = {"="}
+                Dim split1 As String() = split(i).Split(delimiterCharsEquals, StringSplitOptions.RemoveEmptyEntries)
+                retxt = split1(1)
             End If
         Next
         Dim myString As New StringBuilder
