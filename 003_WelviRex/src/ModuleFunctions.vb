@@ -343,10 +343,10 @@ Module ModuleFunctions
         Dim name As String
         Dim info As IO.FileInfo
 
-        name = My.Computer.FileSystem.GetName(files(0).ToString)
-        info = My.Computer.FileSystem.GetFileInfo(files(0).ToString)
+        name = My.Computer.FileSystem.GetName(files(0))
+        info = My.Computer.FileSystem.GetFileInfo(files(0))
 
-        If MessageBox.Show("Wollen Sie die Vereins-Datenbank unwiderruflich mit der Sicherungsdatei " & name.ToString & " vom " & info.LastWriteTime & " überschreiben ?", _
+        If MessageBox.Show("Wollen Sie die Vereins-Datenbank unwiderruflich mit der Sicherungsdatei " & name & " vom " & info.LastWriteTime & " überschreiben ?", _
                            "Achtung", _
                            MessageBoxButtons.YesNo, _
                            MessageBoxIcon.Question, _
@@ -355,7 +355,7 @@ Module ModuleFunctions
                            False) = DialogResult.No Then Exit Sub
 
         Try
-            rst.BackupFiles.Add(New FbBackupFile(files(0).ToString, 2048))
+            rst.BackupFiles.Add(New FbBackupFile(files(0), 2048))
         Catch ex As Exception
 
         End Try
@@ -366,7 +366,7 @@ Module ModuleFunctions
 
         Try
             rst.Execute()
-            Backupfile_verschieben_Verein(name.ToString, strStartPfad & "Resources\Datensicherung")
+            Backupfile_verschieben_Verein(name, strStartPfad & "Resources\Datensicherung")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung ist fehlgeschlagen")
         End Try
@@ -400,10 +400,10 @@ Module ModuleFunctions
         Dim name As String
         Dim info As IO.FileInfo
 
-        name = My.Computer.FileSystem.GetName(files(0).ToString)
-        info = My.Computer.FileSystem.GetFileInfo(files(0).ToString)
+        name = My.Computer.FileSystem.GetName(files(0))
+        info = My.Computer.FileSystem.GetFileInfo(files(0))
 
-        If MessageBox.Show("Wollen Sie die Buchhaltungs-Datenbank unwiderruflich mit der Sicherungsdatei " & name.ToString & " vom " & info.LastWriteTime & " überschreiben ?", _
+        If MessageBox.Show("Wollen Sie die Buchhaltungs-Datenbank unwiderruflich mit der Sicherungsdatei " & name & " vom " & info.LastWriteTime & " überschreiben ?", _
                            "Achtung", _
                            MessageBoxButtons.YesNo, _
                            MessageBoxIcon.Question, _
@@ -412,7 +412,7 @@ Module ModuleFunctions
                            False) = DialogResult.No Then Exit Sub
 
         Try
-            rst.BackupFiles.Add(New FbBackupFile(files(0).ToString, 2048))
+            rst.BackupFiles.Add(New FbBackupFile(files(0), 2048))
         Catch ex As Exception
 
         End Try
@@ -423,7 +423,7 @@ Module ModuleFunctions
 
         Try
             rst.Execute()
-            Backupfile_verschieben_Fibu(name.ToString, strStartPfad & "Resources\Datensicherung")
+            Backupfile_verschieben_Fibu(name, strStartPfad & "Resources\Datensicherung")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung ist fehlgeschlagen")
         End Try
@@ -452,14 +452,14 @@ Module ModuleFunctions
     Private Sub Backupfile_verschieben_Verein(ByVal file As String, ByVal path As String)
         Try
 
-            My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file.ToString, path & "\BackupsVerein\" & file.ToString, True)
+            My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file, path & "\BackupsVerein\" & file, True)
             Try
-                RemoveWriteProtection(path & "\RestoreVerein\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreVerein\" & file)
             Catch ex As Exception
 
             End Try
-            Kill(path & "\RestoreVerein\" & file.ToString)
-            RemoveWriteProtection(path & "\BackupsVerein\" & file.ToString)
+            Kill(path & "\RestoreVerein\" & file)
+            RemoveWriteProtection(path & "\BackupsVerein\" & file)
             MsgBox("Die Datenrücksicherung der Vereinsdaten war erfolgreich")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung der Vereinsdaten ist fehlgeschlagen")
@@ -469,14 +469,14 @@ Module ModuleFunctions
     Private Sub Backupfile_verschieben_Fibu(ByVal file As String, ByVal path As String)
         Try
 
-            My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file.ToString, path & "\BackupsFibu\" & file.ToString, True)
+            My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file, path & "\BackupsFibu\" & file, True)
             Try
-                RemoveWriteProtection(path & "\RestoreFibu\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreFibu\" & file)
             Catch ex As Exception
 
             End Try
-            Kill(path & "\RestoreFibu\" & file.ToString)
-            RemoveWriteProtection(path & "\BackupsFibu\" & file.ToString)
+            Kill(path & "\RestoreFibu\" & file)
+            RemoveWriteProtection(path & "\BackupsFibu\" & file)
             MsgBox("Die Datenrücksicherung der Fibu-Daten war erfolgreich")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung der Fibu-Daten ist fehlgeschlagen")
@@ -510,8 +510,8 @@ Module ModuleFunctions
         Dim strTag As String = Date.Now.Day
         Dim zeitstempel As String = ""
         Dim backpfile As String = "" : Dim msg As String = ""
-        If strMonat.ToString.Trim.Length = 1 Then strMonat = "0" & strMonat
-        If strTag.ToString.Trim.Length = 1 Then strTag = "0" & strTag
+        If strMonat.Trim.Length = 1 Then strMonat = "0" & strMonat
+        If strTag.Trim.Length = 1 Then strTag = "0" & strTag
         zeitstempel = Now_umwandeln()
         Dim backup As FbBackup
         With My.Computer.FileSystem
@@ -533,7 +533,7 @@ Module ModuleFunctions
         Try
             backup.Execute()
             If blUpload Then BackUpsHochladen(backpfile)
-            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
+            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg)
         Catch ex As Exception
             MsgBox("Die Datensicherung der Vereinsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
@@ -545,8 +545,8 @@ Module ModuleFunctions
         Dim strTag As String = Date.Now.Day
         Dim zeitstempel As String = ""
         Dim backpfile As String = "" : Dim msg As String = ""
-        If strMonat.ToString.Trim.Length = 1 Then strMonat = "0" & strMonat
-        If strTag.ToString.Trim.Length = 1 Then strTag = "0" & strTag
+        If strMonat.Trim.Length = 1 Then strMonat = "0" & strMonat
+        If strTag.Trim.Length = 1 Then strTag = "0" & strTag
         zeitstempel = Now_umwandeln()
         Dim backup As FbBackup
         With My.Computer.FileSystem
@@ -572,7 +572,7 @@ Module ModuleFunctions
         Try
             backup.Execute()
             If blUpload Then BackUpsHochladen(backpfile)
-            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
+            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg)
         Catch ex As Exception
             MsgBox("Die Datensicherung der Buchhaltungsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
