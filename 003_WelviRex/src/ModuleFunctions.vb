@@ -852,14 +852,12 @@ ReCheck:
 
     End Function
     Public Function Table_Create_Fb_Fibu(Optional Tablename As String = "BU_KO") As DataTable
-        Dim blVorsteuerabzug As Boolean = True
         Dim Tb As DataTable = New DataTable
-        Dim temptext As String = Tablename.ToString.Trim
 
-        Select Case temptext
+        Select Case Tablename.Trim
             Case strBuchhaltungskontenFb
                 Select Case blFibu_komplett_laden
-                    Case blVorsteuerabzug
+                    Case True
                         sql = "SELECT * FROM " & Tablename & " ORDER BY ID DESC"
                     Case Else
                         Dim jahr As Integer = Year(Today)
@@ -871,7 +869,7 @@ ReCheck:
                 sql = "SELECT * FROM " & Tablename & " ORDER BY ID DESC"
 
         End Select
-        Select Case Tablename.ToString.Trim
+        Select Case Tablename.Trim
             Case strBuchhaltungskontenFb
                 FbDastrBuchhaltungskontenFb = New FbDataAdapter(sql, FbCnFibu)
                 Try
