@@ -284,8 +284,7 @@ Module ModuleFunctions
         sql = "SELECT * FROM Postleitzahlen"
         FbCmd = New FbCommand(sql, FbCn)
         Try
-            Dim retval As Object = 0
-            retval = FbCmd.ExecuteScalar
+            Dim retval As Object = FbCmd.ExecuteScalar
             If retval = 0 Then
                 PLZ_migrieren()
             End If
@@ -934,7 +933,7 @@ ReCheck:
     End Function
 
     Public Function MailAdressInitialize()
-        Dim Tb As DataTable = New DataTable
+        Dim Tb As DataTable
         sql = "SELECT * FROM " & strVereinsverzeichnisFb & " WHERE EMail <> 'unbekannt' "
         Tb = Selection_Table_Create_Fb(FbCn, strVereinsverzeichnisFb, sql)
         Try
@@ -1154,9 +1153,7 @@ ReCheck:
         End Try
     End Function
     Public Function String_Umlaute_entfernen(ByVal txt As String) As String
-        Dim strSql As String
-        strSql = txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
-        Return strSql
+        Return txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
     End Function
     Public Sub ConnAccessOpen(ByVal sender As String)
         Try
