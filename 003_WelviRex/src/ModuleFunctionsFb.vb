@@ -348,17 +348,17 @@ Module ModuleFunctionsFb
     ''' culture and must agree.
     ''' </summary>
     Public Function NachkommastellenAnzahl(ByVal Zahl As Double) As Integer
-        Dim tmp As String
-        Dim tmp2 As Integer
+        Dim strZahl As String
+        Dim intStellen As Integer
         Dim DzTrennzeichen As String
-        DzTrennzeichen = My.Application.Culture.NumberFormat.NumberDecimalSeparator.ToString
-        tmp = Convert.ToString(Zahl)
-        tmp = StrReverse(tmp)
-        tmp2 = tmp.IndexOf(DzTrennzeichen)
-        If tmp2 < 0 Then
-            tmp2 = 0
+        DzTrennzeichen = My.Application.Culture.NumberFormat.NumberDecimalSeparator
+        strZahl = Convert.ToString(Zahl)
+        strZahl = StrReverse(strZahl)
+        intStellen = strZahl.IndexOf(DzTrennzeichen)
+        If intStellen < 0 Then
+            intStellen = 0
         End If
-        Return tmp2
+        Return intStellen
     End Function
     ''' <summary>
     ''' Pads a number string to two decimals and otherwise returns it unchanged. "12,5" becomes
@@ -368,21 +368,20 @@ Module ModuleFunctionsFb
     ''' </summary>
     Public Function FormatierenDezimalstellen(ByVal Zahl As String) As String
         Dim z1 As Integer
-        Dim z2 As Integer
-        Dim te As Integer
-        Dim Temp As Integer
-        If Zahl.ToString.Trim.Contains(".") Then
+        Dim Stellen As Integer
+        Dim Laenge As Integer
+        If Zahl.Trim.Contains(".") Then
             z1 = Zahl.IndexOf(".")
-            Temp = Zahl.ToString.Trim.Length
-            te = Temp - z1 - 1
+            Laenge = Zahl.Trim.Length
+            Stellen = Laenge - z1 - 1
         End If
-        If Zahl.ToString.Trim.Contains(",") Then
+        If Zahl.Trim.Contains(",") Then
             z1 = Zahl.IndexOf(",")
-            Temp = Zahl.ToString.Trim.Length
-            te = Temp - z1 - 1
+            Laenge = Zahl.Trim.Length
+            Stellen = Laenge - z1 - 1
         End If
 
-        Select Case te
+        Select Case Stellen
             Case 0
                 Zahl = Zahl.TrimEnd(","c) & ",00"
             Case 1
