@@ -1320,8 +1320,7 @@ Module ModuleFunctionsFb
     ''' again.
     ''' </summary>
     Public Sub PLZ_migrieren()
-        Dim tmp As Boolean = True
-        Dim strTest = strStartPfad
+        Dim blAlleEingefügt As Boolean = True
         Dim Meldung = "Die Postleitzahlen werden vom Server heruntergeladen" & vbNewLine & "Warte bis das Programm fortgesetzt wird"
         Dim rg As Object = New FrmMeldungZeigen(Meldung, 10, 10, False) With {.TopMost = True}
         ' ShowDialog blocks, so the download begins only after the user closes this notice.
@@ -1330,7 +1329,7 @@ Module ModuleFunctionsFb
         FormPLZ_Migration.Refresh()
         FormPLZ_Migration.TopMost = True
 
-        If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
+        If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") Then
             'Die Datei ist bereits vorhanden
         Else
             ' Credentials are fetched at most once per session. An empty strFtpUser means they
@@ -1338,13 +1337,13 @@ Module ModuleFunctionsFb
             If strFtpUser = "" Then
                 Sftp_pw_und_user_einlesen()
             End If
-            If My.Computer.FileSystem.DirectoryExists(strTest & "ResourcesPLZ") = False Then
-                My.Computer.FileSystem.CreateDirectory(strTest & "ResourcesPLZ")
+            If My.Computer.FileSystem.DirectoryExists(strStartPfad & "ResourcesPLZ") = False Then
+                My.Computer.FileSystem.CreateDirectory(strStartPfad & "ResourcesPLZ")
             End If
             Dim sftp = New Sftp(sftp_host1und1, strFtpUser, strFtpPassword, 22)
-            sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strTest & "ResourcesPLZ\PLZ.FDB")
+            sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strStartPfad & "ResourcesPLZ\PLZ.FDB")
             ' Whether the download worked is judged only by the file being present afterwards.
-            If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") = False Then
+            If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") = False Then
                 FormPLZ_Migration.Dispose()
                 MsgBox("Die Datei 'Postleitzahlen' konnte nicht gefunden werden")
                 Exit Sub
@@ -1355,7 +1354,7 @@ Module ModuleFunctionsFb
         Dim conn As FbConnection = Nothing
         ' The server opens the file itself, so it gets the path with its own separator.
         Dim csb As FbConnectionStringBuilder = New FbConnectionStringBuilder() With
-          {.Database = (strTest & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
+          {.Database = (strStartPfad & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
             .DataSource = "localhost",
             .UserID = My.Settings.FbBenutzer,
             .Password = My.Settings.FbPasswort}
@@ -1410,18 +1409,18 @@ Module ModuleFunctionsFb
                 Try
                     .ExecuteNonQuery()
                 Catch ex As Exception
-                    tmp = False
+                    blAlleEingefügt = False
                     Exit For
                 End Try
             Next
         End With
         dat = Nothing
         FormPLZ_Migration.Dispose()
-        If tmp = True Then
-            If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
+        If blAlleEingefügt = True Then
+            If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") Then
                 Try
-                    Kill(strTest & "ResourcesPLZ\PLZ.FDB")
-                    My.Computer.FileSystem.DeleteDirectory(strTest & "ResourcesPLZ", FileIO.DeleteDirectoryOption.DeleteAllContents)
+                    Kill(strStartPfad & "ResourcesPLZ\PLZ.FDB")
+                    My.Computer.FileSystem.DeleteDirectory(strStartPfad & "ResourcesPLZ", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Catch ex As Exception
                 End Try
             End If
