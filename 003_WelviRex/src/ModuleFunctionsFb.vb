@@ -449,8 +449,7 @@ Module ModuleFunctionsFb
         Generator_erstellen(FbCn, FbTabellenname)
         FbCREATE_Trigger(FbCn, FbTabellenname)
         Generator_Startwert_Setzen(FbCn, FbTabellenname, 1)
-        Dim Jahr = 0
-        Jahr = Now.Year
+        Dim Jahr = Now.Year
         ' Jahr is an Integer taken from Now.Year, so concatenating it into the SQL adds only
         ' digits.
         Dim cmd = New FbCommand("INSERT INTO " & FbTabellenname & " (" & feld1 & "," & feld2 & "," & feld3 & "," & feld4 _
@@ -1465,7 +1464,7 @@ Module ModuleFunctionsFb
 
         Dim strGen As New Text.StringBuilder
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
 
         FbCmd = New FbCommand
@@ -1492,7 +1491,7 @@ Module ModuleFunctionsFb
         strTrigger.Append(Tabellenname & "_BI")
         Dim strGen As New Text.StringBuilder
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
         FbCmd = New FbCommand
         With FbCmd
@@ -1523,7 +1522,7 @@ Module ModuleFunctionsFb
         ' at 1.
         If startwert < 1 Then startwert = 1
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
 
         FbCmd = New FbCommand
@@ -1547,7 +1546,7 @@ Module ModuleFunctionsFb
         Dim proz As Process
         For Each proz In processList
             Try
-                If proz.ProcessName.ToString.Trim.ToLower.StartsWith(proc.ToString.Trim.ToLower) Then
+                If proz.ProcessName.Trim.ToLower.StartsWith(proc.Trim.ToLower) Then
                     proz.Kill()
                 End If
             Catch ex As Exception
@@ -1642,7 +1641,6 @@ Module ModuleFunctionsFb
         End Try
         Dim hm As Process = Nothing
         Try
-            hm = New Process
             ' InstallDir is joined directly to the file name, so the stored path must end with a
             ' backslash. If the value could not be read, the bare file name is started.
             hm = Process.Start(hamachi & "hamachi-2-ui.exe")
