@@ -56,8 +56,8 @@ Public Class ClsFirebird
         Dim dienste As List(Of String) = EnumWindowsServiceProcess()
 
         For i = 0 To dienste.Count - 1
-            If dienste(i).ToLower.ToString.Trim.StartsWith("firebird") Then
-                Dim sc As New ServiceController(dienste(i).ToString)
+            If dienste(i).ToLower.Trim.StartsWith("firebird") Then
+                Dim sc As New ServiceController(dienste(i))
                 If sc.Status.Equals(ServiceControllerStatus.Stopped) _
                    Or sc.Status.Equals(System.ServiceProcess.ServiceControllerStatus.StopPending) Then
                     sc.Start()
@@ -96,7 +96,7 @@ Public Class ClsFirebird
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message.ToString, "Info")
+            MessageBox.Show(ex.Message, "Info")
 
         End Try
 
@@ -117,12 +117,12 @@ Public Class ClsFirebird
                     'Auf Vorhandensein und Version des Firebird Servers prüfen
                     verzFirebirdServer = (New IO.DirectoryInfo(Laufwerk & "\Program files\" & verzFirebird(i).Name)).GetDirectories("*.*")
                     For y = 0 To verzFirebirdServer.Length - 1
-                        If verzFirebirdServer(y).Name.ToString.Trim.ToLower.StartsWith("firebird_2") Then
+                        If verzFirebirdServer(y).Name.Trim.ToLower.StartsWith("firebird_2") Then
                             If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).Name & "\" & verzFirebirdServer(y).Name & "\bin\fbserver.exe") Then Return 2
                         End If
-                        If verzFirebirdServer(y).Name.ToString.Trim.ToLower.StartsWith("firebird_3") Then
+                        If verzFirebirdServer(y).Name.Trim.ToLower.StartsWith("firebird_3") Then
                             For x = 0 To verzFirebirdServer.Length - 1
-                                If verzFirebirdServer(x).Name.ToString.Trim.ToLower.StartsWith("firebird_2") Then
+                                If verzFirebirdServer(x).Name.Trim.ToLower.StartsWith("firebird_2") Then
                                     If My.Computer.FileSystem.FileExists(Laufwerk & "\Program files\" & verzFirebird(i).Name & "\" & verzFirebirdServer(y).Name & "\bin\fbserver.exe") Then Return 2
                                 End If
                             Next
@@ -142,7 +142,6 @@ Public Class ClsFirebird
         Dim strDefaultinstance As String = ""
         Dim info As New ProcessStartInfo
         Dim processX As Process = Nothing
-        processX = New Process()
         Try
             Application.DoEvents()
             'If 64-Bit Server installieren
