@@ -284,8 +284,7 @@ Module ModuleFunctions
         sql = "SELECT * FROM Postleitzahlen"
         FbCmd = New FbCommand(sql, FbCn)
         Try
-            Dim retval As Object = 0
-            retval = FbCmd.ExecuteScalar
+            Dim retval As Object = FbCmd.ExecuteScalar
             If retval = 0 Then
                 PLZ_migrieren()
             End If
@@ -343,10 +342,10 @@ Module ModuleFunctions
         Dim name As String
         Dim info As IO.FileInfo
 
-        name = My.Computer.FileSystem.GetName(files(0).ToString)
-        info = My.Computer.FileSystem.GetFileInfo(files(0).ToString)
+        name = My.Computer.FileSystem.GetName(files(0))
+        info = My.Computer.FileSystem.GetFileInfo(files(0))
 
-        If MessageBox.Show("Wollen Sie die Vereins-Datenbank unwiderruflich mit der Sicherungsdatei " & name.ToString & " vom " & info.LastWriteTime & " überschreiben ?", _
+        If MessageBox.Show("Wollen Sie die Vereins-Datenbank unwiderruflich mit der Sicherungsdatei " & name & " vom " & info.LastWriteTime & " überschreiben ?", _
                            "Achtung", _
                            MessageBoxButtons.YesNo, _
                            MessageBoxIcon.Question, _
@@ -355,7 +354,7 @@ Module ModuleFunctions
                            False) = DialogResult.No Then Exit Sub
 
         Try
-            rst.BackupFiles.Add(New FbBackupFile(files(0).ToString, 2048))
+            rst.BackupFiles.Add(New FbBackupFile(files(0), 2048))
         Catch ex As Exception
 
         End Try
@@ -366,7 +365,7 @@ Module ModuleFunctions
 
         Try
             rst.Execute()
-            Backupfile_verschieben_Verein(name.ToString, strStartPfad & "Resources\Datensicherung")
+            Backupfile_verschieben_Verein(name, strStartPfad & "Resources\Datensicherung")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung ist fehlgeschlagen")
         End Try
@@ -400,10 +399,10 @@ Module ModuleFunctions
         Dim name As String
         Dim info As IO.FileInfo
 
-        name = My.Computer.FileSystem.GetName(files(0).ToString)
-        info = My.Computer.FileSystem.GetFileInfo(files(0).ToString)
+        name = My.Computer.FileSystem.GetName(files(0))
+        info = My.Computer.FileSystem.GetFileInfo(files(0))
 
-        If MessageBox.Show("Wollen Sie die Buchhaltungs-Datenbank unwiderruflich mit der Sicherungsdatei " & name.ToString & " vom " & info.LastWriteTime & " überschreiben ?", _
+        If MessageBox.Show("Wollen Sie die Buchhaltungs-Datenbank unwiderruflich mit der Sicherungsdatei " & name & " vom " & info.LastWriteTime & " überschreiben ?", _
                            "Achtung", _
                            MessageBoxButtons.YesNo, _
                            MessageBoxIcon.Question, _
@@ -412,7 +411,7 @@ Module ModuleFunctions
                            False) = DialogResult.No Then Exit Sub
 
         Try
-            rst.BackupFiles.Add(New FbBackupFile(files(0).ToString, 2048))
+            rst.BackupFiles.Add(New FbBackupFile(files(0), 2048))
         Catch ex As Exception
 
         End Try
@@ -423,7 +422,7 @@ Module ModuleFunctions
 
         Try
             rst.Execute()
-            Backupfile_verschieben_Fibu(name.ToString, strStartPfad & "Resources\Datensicherung")
+            Backupfile_verschieben_Fibu(name, strStartPfad & "Resources\Datensicherung")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung ist fehlgeschlagen")
         End Try
@@ -452,14 +451,14 @@ Module ModuleFunctions
     Private Sub Backupfile_verschieben_Verein(ByVal file As String, ByVal path As String)
         Try
 
-            My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file.ToString, path & "\BackupsVerein\" & file.ToString, True)
+            My.Computer.FileSystem.CopyFile(path & "\RestoreVerein\" & file, path & "\BackupsVerein\" & file, True)
             Try
-                RemoveWriteProtection(path & "\RestoreVerein\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreVerein\" & file)
             Catch ex As Exception
 
             End Try
-            Kill(path & "\RestoreVerein\" & file.ToString)
-            RemoveWriteProtection(path & "\BackupsVerein\" & file.ToString)
+            Kill(path & "\RestoreVerein\" & file)
+            RemoveWriteProtection(path & "\BackupsVerein\" & file)
             MsgBox("Die Datenrücksicherung der Vereinsdaten war erfolgreich")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung der Vereinsdaten ist fehlgeschlagen")
@@ -469,14 +468,14 @@ Module ModuleFunctions
     Private Sub Backupfile_verschieben_Fibu(ByVal file As String, ByVal path As String)
         Try
 
-            My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file.ToString, path & "\BackupsFibu\" & file.ToString, True)
+            My.Computer.FileSystem.CopyFile(path & "\RestoreFibu\" & file, path & "\BackupsFibu\" & file, True)
             Try
-                RemoveWriteProtection(path & "\RestoreFibu\" & file.ToString)
+                RemoveWriteProtection(path & "\RestoreFibu\" & file)
             Catch ex As Exception
 
             End Try
-            Kill(path & "\RestoreFibu\" & file.ToString)
-            RemoveWriteProtection(path & "\BackupsFibu\" & file.ToString)
+            Kill(path & "\RestoreFibu\" & file)
+            RemoveWriteProtection(path & "\BackupsFibu\" & file)
             MsgBox("Die Datenrücksicherung der Fibu-Daten war erfolgreich")
         Catch ex As Exception
             MsgBox("Die Datenrücksicherung der Fibu-Daten ist fehlgeschlagen")
@@ -510,8 +509,8 @@ Module ModuleFunctions
         Dim strTag As String = Date.Now.Day
         Dim zeitstempel As String = ""
         Dim backpfile As String = "" : Dim msg As String = ""
-        If strMonat.ToString.Trim.Length = 1 Then strMonat = "0" & strMonat
-        If strTag.ToString.Trim.Length = 1 Then strTag = "0" & strTag
+        If strMonat.Trim.Length = 1 Then strMonat = "0" & strMonat
+        If strTag.Trim.Length = 1 Then strTag = "0" & strTag
         zeitstempel = Now_umwandeln()
         Dim backup As FbBackup
         With My.Computer.FileSystem
@@ -533,7 +532,7 @@ Module ModuleFunctions
         Try
             backup.Execute()
             If blUpload Then BackUpsHochladen(backpfile)
-            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
+            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg)
         Catch ex As Exception
             MsgBox("Die Datensicherung der Vereinsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
@@ -545,8 +544,8 @@ Module ModuleFunctions
         Dim strTag As String = Date.Now.Day
         Dim zeitstempel As String = ""
         Dim backpfile As String = "" : Dim msg As String = ""
-        If strMonat.ToString.Trim.Length = 1 Then strMonat = "0" & strMonat
-        If strTag.ToString.Trim.Length = 1 Then strTag = "0" & strTag
+        If strMonat.Trim.Length = 1 Then strMonat = "0" & strMonat
+        If strTag.Trim.Length = 1 Then strTag = "0" & strTag
         zeitstempel = Now_umwandeln()
         Dim backup As FbBackup
         With My.Computer.FileSystem
@@ -572,7 +571,7 @@ Module ModuleFunctions
         Try
             backup.Execute()
             If blUpload Then BackUpsHochladen(backpfile)
-            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg.ToString)
+            If msg <> "" Then If mldgAnzeigen Then MsgBox(msg)
         Catch ex As Exception
             MsgBox("Die Datensicherung der Buchhaltungsdaten ist fehlgeschlagen" & vbNewLine & vbNewLine & ex.Message)
         End Try
@@ -638,16 +637,16 @@ Module ModuleFunctions
         If vrbstr = Nothing Then Return ""
 
         Dim delimiterChars As String() = Nothing
-        Dim delimiterChars_1 As String() = Nothing
+        Dim delimiterCharsEquals As String() = Nothing
         Dim retxt As String = "" ' Rückgabestring
         delimiterChars = {";"}
         ' Datensplit
-        Dim split As String() = vrbstr.ToString.Split(delimiterChars, StringSplitOptions.RemoveEmptyEntries)
+        Dim split As String() = vrbstr.Split(delimiterChars, StringSplitOptions.RemoveEmptyEntries)
         For i = 0 To split.Length - 1
-            If split(i).ToString.StartsWith("Database") Then
-                delimiterChars_1 = {"="}
-                Dim split1 As String() = split(i).ToString.Split(delimiterChars_1, StringSplitOptions.RemoveEmptyEntries)
-                retxt = split1(1).ToString
+            If split(i).StartsWith("Database") Then
+                delimiterCharsEquals = {"="}
+                Dim split1 As String() = split(i).Split(delimiterCharsEquals, StringSplitOptions.RemoveEmptyEntries)
+                retxt = split1(1)
             End If
         Next
         Dim myString As New StringBuilder
@@ -852,14 +851,12 @@ ReCheck:
 
     End Function
     Public Function Table_Create_Fb_Fibu(Optional Tablename As String = "BU_KO") As DataTable
-        Dim blVorsteuerabzug As Boolean = True
         Dim Tb As DataTable = New DataTable
-        Dim temptext As String = Tablename.ToString.Trim
 
-        Select Case temptext
+        Select Case Tablename.Trim
             Case strBuchhaltungskontenFb
                 Select Case blFibu_komplett_laden
-                    Case blVorsteuerabzug
+                    Case True
                         sql = "SELECT * FROM " & Tablename & " ORDER BY ID DESC"
                     Case Else
                         Dim jahr As Integer = Year(Today)
@@ -871,7 +868,7 @@ ReCheck:
                 sql = "SELECT * FROM " & Tablename & " ORDER BY ID DESC"
 
         End Select
-        Select Case Tablename.ToString.Trim
+        Select Case Tablename.Trim
             Case strBuchhaltungskontenFb
                 FbDastrBuchhaltungskontenFb = New FbDataAdapter(sql, FbCnFibu)
                 Try
@@ -936,7 +933,7 @@ ReCheck:
     End Function
 
     Public Function MailAdressInitialize()
-        Dim Tb As DataTable = New DataTable
+        Dim Tb As DataTable
         sql = "SELECT * FROM " & strVereinsverzeichnisFb & " WHERE EMail <> 'unbekannt' "
         Tb = Selection_Table_Create_Fb(FbCn, strVereinsverzeichnisFb, sql)
         Try
@@ -1156,9 +1153,7 @@ ReCheck:
         End Try
     End Function
     Public Function String_Umlaute_entfernen(ByVal txt As String) As String
-        Dim strSql As String
-        strSql = txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
-        Return strSql
+        Return txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
     End Function
     Public Sub ConnAccessOpen(ByVal sender As String)
         Try

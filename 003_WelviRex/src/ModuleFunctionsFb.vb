@@ -348,17 +348,17 @@ Module ModuleFunctionsFb
     ''' culture and must agree.
     ''' </summary>
     Public Function NachkommastellenAnzahl(ByVal Zahl As Double) As Integer
-        Dim tmp As String
-        Dim tmp2 As Integer
+        Dim strZahl As String
+        Dim intStellen As Integer
         Dim DzTrennzeichen As String
-        DzTrennzeichen = My.Application.Culture.NumberFormat.NumberDecimalSeparator.ToString
-        tmp = Convert.ToString(Zahl)
-        tmp = StrReverse(tmp)
-        tmp2 = tmp.IndexOf(DzTrennzeichen)
-        If tmp2 < 0 Then
-            tmp2 = 0
+        DzTrennzeichen = My.Application.Culture.NumberFormat.NumberDecimalSeparator
+        strZahl = Convert.ToString(Zahl)
+        strZahl = StrReverse(strZahl)
+        intStellen = strZahl.IndexOf(DzTrennzeichen)
+        If intStellen < 0 Then
+            intStellen = 0
         End If
-        Return tmp2
+        Return intStellen
     End Function
     ''' <summary>
     ''' Pads a number string to two decimals and otherwise returns it unchanged. "12,5" becomes
@@ -368,21 +368,20 @@ Module ModuleFunctionsFb
     ''' </summary>
     Public Function FormatierenDezimalstellen(ByVal Zahl As String) As String
         Dim z1 As Integer
-        Dim z2 As Integer
-        Dim te As Integer
-        Dim Temp As Integer
-        If Zahl.ToString.Trim.Contains(".") Then
+        Dim Stellen As Integer
+        Dim Laenge As Integer
+        If Zahl.Trim.Contains(".") Then
             z1 = Zahl.IndexOf(".")
-            Temp = Zahl.ToString.Trim.Length
-            te = Temp - z1 - 1
+            Laenge = Zahl.Trim.Length
+            Stellen = Laenge - z1 - 1
         End If
-        If Zahl.ToString.Trim.Contains(",") Then
+        If Zahl.Trim.Contains(",") Then
             z1 = Zahl.IndexOf(",")
-            Temp = Zahl.ToString.Trim.Length
-            te = Temp - z1 - 1
+            Laenge = Zahl.Trim.Length
+            Stellen = Laenge - z1 - 1
         End If
 
-        Select Case te
+        Select Case Stellen
             Case 0
                 Zahl = Zahl.TrimEnd(","c) & ",00"
             Case 1
@@ -450,8 +449,7 @@ Module ModuleFunctionsFb
         Generator_erstellen(FbCn, FbTabellenname)
         FbCREATE_Trigger(FbCn, FbTabellenname)
         Generator_Startwert_Setzen(FbCn, FbTabellenname, 1)
-        Dim Jahr = 0
-        Jahr = Now.Year
+        Dim Jahr = Now.Year
         ' Jahr is an Integer taken from Now.Year, so concatenating it into the SQL adds only
         ' digits.
         Dim cmd = New FbCommand("INSERT INTO " & FbTabellenname & " (" & feld1 & "," & feld2 & "," & feld3 & "," & feld4 _
@@ -1321,8 +1319,7 @@ Module ModuleFunctionsFb
     ''' again.
     ''' </summary>
     Public Sub PLZ_migrieren()
-        Dim tmp As Boolean = True
-        Dim strTest = strStartPfad
+        Dim blAlleEingefügt As Boolean = True
         Dim Meldung = "Die Postleitzahlen werden vom Server heruntergeladen" & vbNewLine & "Warte bis das Programm fortgesetzt wird"
         Dim rg As Object = New FrmMeldungZeigen(Meldung, 10, 10, False) With {.TopMost = True}
         ' ShowDialog blocks, so the download begins only after the user closes this notice.
@@ -1331,7 +1328,7 @@ Module ModuleFunctionsFb
         FormPLZ_Migration.Refresh()
         FormPLZ_Migration.TopMost = True
 
-        If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
+        If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") Then
             'Die Datei ist bereits vorhanden
         Else
             ' Credentials are fetched at most once per session. An empty strFtpUser means they
@@ -1339,13 +1336,13 @@ Module ModuleFunctionsFb
             If strFtpUser = "" Then
                 Sftp_pw_und_user_einlesen()
             End If
-            If My.Computer.FileSystem.DirectoryExists(strTest & "ResourcesPLZ") = False Then
-                My.Computer.FileSystem.CreateDirectory(strTest & "ResourcesPLZ")
+            If My.Computer.FileSystem.DirectoryExists(strStartPfad & "ResourcesPLZ") = False Then
+                My.Computer.FileSystem.CreateDirectory(strStartPfad & "ResourcesPLZ")
             End If
             Dim sftp = New Sftp(sftp_host1und1, strFtpUser, strFtpPassword, 22)
-            sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strTest & "ResourcesPLZ\PLZ.FDB")
+            sftp.DownloadFile("/resources/DB_PLZ/PLZ.FDB", strStartPfad & "ResourcesPLZ\PLZ.FDB")
             ' Whether the download worked is judged only by the file being present afterwards.
-            If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") = False Then
+            If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") = False Then
                 FormPLZ_Migration.Dispose()
                 MsgBox("Die Datei 'Postleitzahlen' konnte nicht gefunden werden")
                 Exit Sub
@@ -1356,7 +1353,7 @@ Module ModuleFunctionsFb
         Dim conn As FbConnection = Nothing
         ' The server opens the file itself, so it gets the path with its own separator.
         Dim csb As FbConnectionStringBuilder = New FbConnectionStringBuilder() With
-          {.Database = (strTest & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
+          {.Database = (strStartPfad & "ResourcesPLZ\PLZ.FDB").Replace("\", Path.DirectorySeparatorChar),
             .DataSource = "localhost",
             .UserID = My.Settings.FbBenutzer,
             .Password = My.Settings.FbPasswort}
@@ -1411,18 +1408,18 @@ Module ModuleFunctionsFb
                 Try
                     .ExecuteNonQuery()
                 Catch ex As Exception
-                    tmp = False
+                    blAlleEingefügt = False
                     Exit For
                 End Try
             Next
         End With
         dat = Nothing
         FormPLZ_Migration.Dispose()
-        If tmp = True Then
-            If My.Computer.FileSystem.FileExists(strTest & "ResourcesPLZ\PLZ.FDB") Then
+        If blAlleEingefügt = True Then
+            If My.Computer.FileSystem.FileExists(strStartPfad & "ResourcesPLZ\PLZ.FDB") Then
                 Try
-                    Kill(strTest & "ResourcesPLZ\PLZ.FDB")
-                    My.Computer.FileSystem.DeleteDirectory(strTest & "ResourcesPLZ", FileIO.DeleteDirectoryOption.DeleteAllContents)
+                    Kill(strStartPfad & "ResourcesPLZ\PLZ.FDB")
+                    My.Computer.FileSystem.DeleteDirectory(strStartPfad & "ResourcesPLZ", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Catch ex As Exception
                 End Try
             End If
@@ -1467,7 +1464,7 @@ Module ModuleFunctionsFb
 
         Dim strGen As New Text.StringBuilder
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
 
         FbCmd = New FbCommand
@@ -1494,7 +1491,7 @@ Module ModuleFunctionsFb
         strTrigger.Append(Tabellenname & "_BI")
         Dim strGen As New Text.StringBuilder
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
         FbCmd = New FbCommand
         With FbCmd
@@ -1525,7 +1522,7 @@ Module ModuleFunctionsFb
         ' at 1.
         If startwert < 1 Then startwert = 1
         strGen.Append("GEN_")
-        strGen.Append(Tabellenname.ToString)
+        strGen.Append(Tabellenname)
         strGen.Append("_ID")
 
         FbCmd = New FbCommand
@@ -1549,7 +1546,7 @@ Module ModuleFunctionsFb
         Dim proz As Process
         For Each proz In processList
             Try
-                If proz.ProcessName.ToString.Trim.ToLower.StartsWith(proc.ToString.Trim.ToLower) Then
+                If proz.ProcessName.Trim.ToLower.StartsWith(proc.Trim.ToLower) Then
                     proz.Kill()
                 End If
             Catch ex As Exception
@@ -1644,7 +1641,6 @@ Module ModuleFunctionsFb
         End Try
         Dim hm As Process = Nothing
         Try
-            hm = New Process
             ' InstallDir is joined directly to the file name, so the stored path must end with a
             ' backslash. If the value could not be read, the bare file name is started.
             hm = Process.Start(hamachi & "hamachi-2-ui.exe")

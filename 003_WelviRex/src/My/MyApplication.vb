@@ -7,7 +7,6 @@ Imports System.Data.SqlClient
 Imports FirebirdSql
 Imports FirebirdSql.Data
 Imports FirebirdSql.Data.FirebirdClient
-Imports casock = Microsoft.Office.Interop.Word
 Imports System.Drawing.Printing
 Imports System.Data.Common
 Imports System.Management
@@ -699,10 +698,8 @@ Namespace My
         ''' </summary>
         Private Sub Buchhaltung_laden()
             'Benötigte Daten zwischenspeichern
-            BestandskontenTable = New DataTable
             BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
 
-            AnfangsbestandTable = New DataTable
             AnfangsbestandTable = Table_Create_Fb_Fibu(strAnfangsBestandFb)
         End Sub
 
@@ -711,7 +708,6 @@ Namespace My
         ''' </summary>
         Private Sub Buchhaltung_aktuelles_Jahr_laden()
             'Benötigte Daten zwischenspeichern
-            BestandskontenTable = New DataTable
             BestandskontenTable = Table_Create_Fb_Fibu(strBuchhaltungskontenFb)
         End Sub
 
