@@ -369,16 +369,16 @@ Module ModuleFunctionsFb
     Public Function FormatierenDezimalstellen(ByVal Zahl As String) As String
         Dim z1 As Integer
         Dim Stellen As Integer
-        Dim Laenge As Integer
+        Dim Länge As Integer
         If Zahl.Trim.Contains(".") Then
             z1 = Zahl.IndexOf(".")
-            Laenge = Zahl.Trim.Length
-            Stellen = Laenge - z1 - 1
+            Länge = Zahl.Trim.Length
+            Stellen = Länge - z1 - 1
         End If
         If Zahl.Trim.Contains(",") Then
             z1 = Zahl.IndexOf(",")
-            Laenge = Zahl.Trim.Length
-            Stellen = Laenge - z1 - 1
+            Länge = Zahl.Trim.Length
+            Stellen = Länge - z1 - 1
         End If
 
         Select Case Stellen
