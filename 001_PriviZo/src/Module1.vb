@@ -40,15 +40,10 @@ Module Module1
     Private Sub SetConsoleColor(ByVal txtColor As ColorEnum)
         SetConsoleTextAttribute(GetStdHandle(STD_OUTPUT_HANDLE), txtColor)
     End Sub
-    Private ReadOnly startpathI As String
     Private SplitResult1() As String
     Private SplitResult2() As String
-    Private ReadOnly SplitResult3() As String
-    Private ReadOnly SplitResult4() As String
-    Private ReadOnly RKey As String
     Private KeyName As String
     Private ReadOnly MyKey As String = My.Settings.AppKey
-    Private ReadOnly key As String
     Private InstVersion As String
     Private myWebClient As WebClient
     Private ReadOnly AKSkey As String = My.Settings.AKSKey
