@@ -24,19 +24,9 @@ Public Class Form1
     Private ReadOnly strCurrentUserKey As String = "Software\NORSANIA\WelviRex\VerValKeys"
     Private ReadOnly strCurrentUserKeyDB As String = "Software\NORSANIA\WelviRex\DB"
     Private ReadOnly mySalt As String = "SECOND_SALT_PLACEHOLDER"
-    Private ReadOnly strDBPath As String = ""
     Private strInstPath As String = ""
-    Private ReadOnly strDBName As String = ""
-    Private ReadOnly strBackupPath As String = ""
-    Private ReadOnly strRestorePath As String = ""
     Private backupPath As String = ""
-    Private ReadOnly sql As String = ""
-    Private ReadOnly intCount As Integer
     Private FbCn As FbConnection
-    Private ReadOnly Fbcmd As FbCommand
-    Private ReadOnly FbDa As FbDataAdapter
-    Private ReadOnly drnew As DataRow
-    Private ReadOnly FbCb As FbCommandBuilder
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
