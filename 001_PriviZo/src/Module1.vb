@@ -40,8 +40,8 @@ Module Module1
     Private Sub SetConsoleColor(ByVal txtColor As ColorEnum)
         SetConsoleTextAttribute(GetStdHandle(STD_OUTPUT_HANDLE), txtColor)
     End Sub
-    Private SplitResult1() As String
-    Private SplitResult2() As String
+    Private InstVersionTeile() As String
+    Private ServerVersionTeile() As String
     Private KeyName As String
     Private ReadOnly MyKey As String = My.Settings.AppKey
     Private InstVersion As String
@@ -241,10 +241,10 @@ Module Module1
                                 WriteLine("Bei der Installation ist ein Fehler aufgetreten")
                                 GoTo alles_fertig
                             End Try
-                            SplitResult1 = InstVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die installierte Version
-                            SplitResult2 = ServerVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die Version auf dem Server
+                            InstVersionTeile = InstVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die installierte Version
+                            ServerVersionTeile = ServerVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die Version auf dem Server
                             ' Es wird nur die Build-Version verglichen, die ja bei jedem Änderungszugriff hochgezählt wird
-                            If CInt(SplitResult1(3)) = CInt(SplitResult2(3)) Then
+                            If CInt(InstVersionTeile(3)) = CInt(ServerVersionTeile(3)) Then
                                 WriteLine("Installation wurde erfolgreich abgeschlossen")
                                 WriteLine("Sicherungskopien werden gelöscht")
 
