@@ -497,9 +497,9 @@ alles_fertig:
 
             BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(subkey)
             KeyName = BasisKey.Name
-            Dim dummy As Integer = CInt(My.Computer.Registry.GetValue(KeyName, key, -1))
+            Dim value As Integer = CInt(My.Computer.Registry.GetValue(KeyName, key, -1))
             BasisKey.Close()
-            Return dummy
+            Return value
         Catch ex As Exception
             Return -1
         End Try
@@ -510,9 +510,9 @@ alles_fertig:
 
             BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(subkey)
             KeyName = BasisKey.Name
-            Dim dummy As String = CStr(My.Computer.Registry.GetValue(KeyName, key, ""))
+            Dim value As String = CStr(My.Computer.Registry.GetValue(KeyName, key, ""))
             BasisKey.Close()
-            Return dummy
+            Return value
         Catch ex As Exception
             Return ""
         End Try
