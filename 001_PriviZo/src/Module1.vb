@@ -215,7 +215,7 @@ Module Module1
                             WriteLine("Bitte warten...")
 
 
-                            Dim ExeProcess As New Process
+                            Dim ExeProcess As Process
                             Dim ps As New ProcessStartInfo With {
                                                   .FileName = InstallerTarget,
                                                   .WindowStyle = ProcessWindowStyle.Normal
@@ -371,8 +371,6 @@ alles_fertig:
         End If
 
         Try
-            ProgramProcess = New Process
-
             ProgramProcess = Process.Start(strStartPfadWelviRex_exe)
         Catch ex As Exception
             MsgBox(ex.Message)
