@@ -419,10 +419,8 @@ alles_fertig:
                                              "&betreff=" + Uri.EscapeDataString(betreff) +
                                              "&absender=" + Uri.EscapeDataString(absender)
 
-        Dim rs As String
-
         Try
-            rs = myWebClient.DownloadString(strVerbindungsString)
+            myWebClient.DownloadString(strVerbindungsString)
 
             Return True
         Catch ex As Exception
@@ -432,9 +430,7 @@ alles_fertig:
     End Function
 
     Function String_Umlaute_entfernen(txt As String) As String
-        Dim rs As String
-        rs = txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
-        Return rs
+        Return txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
     End Function
 
     Private Function Ping() As Boolean
