@@ -164,10 +164,10 @@ Module Module1
 
                             End Try
                             If Kindofinst = Nothing Then GoTo alles_fertig
-                            OutPutArray = Kindofinst.ToString.Split(KommaSeparator, StringSplitOptions.RemoveEmptyEntries)
+                            OutPutArray = Kindofinst.Split(KommaSeparator, StringSplitOptions.RemoveEmptyEntries)
                             If OutPutArray.Length < 2 Then GoTo alles_fertig
                             ServerVersion = OutPutArray(1)
-                            If OutPutArray(0).ToString.Trim.ToLower = "nein" Then GoTo eigentliche_Install
+                            If OutPutArray(0).Trim.ToLower = "nein" Then GoTo eigentliche_Install
 
                             InstallerName = My.Settings.UpdateInstallerName
 
@@ -396,7 +396,7 @@ alles_fertig:
         Dim Nachricht As String = "SKO wird gestartet" & vbCrLf &
             "Dateiversion Startfenster: " & DateiVersionStartfenster & vbCrLf &
             "Dateiversion Hauptprogramm: " & Programmversion & vbCrLf &
-            "Anwender: " & myUsername.ToString
+            "Anwender: " & myUsername
         Try
 
             Php_sendmail("updates@mailbox.example",
