@@ -37,7 +37,7 @@ Public Class Form1
 
             KeyName = BasisKey.Name
             key = "StartPath"
-            strInstPath = CType(My.Computer.Registry.GetValue(KeyName, key.ToString.Trim, Nothing), String)
+            strInstPath = CType(My.Computer.Registry.GetValue(KeyName, key.Trim, Nothing), String)
             BasisKey.Close()
 
         Catch ex As Exception
@@ -54,7 +54,7 @@ Public Class Form1
 
         ' StartPath is joined to "Backups" without a separator, so the stored value must end in a
         ' backslash: "C:\App\" gives "C:\App\Backups".
-        strInstPath = strInstPath.ToString & "Backups"
+        strInstPath = strInstPath & "Backups"
 
         If Not FB_Conn_Verein_hergestellt() Then
             Environment.Exit(1)
@@ -126,20 +126,20 @@ Public Class Form1
 
         End Try
 
-        strConn = Decrypt(strConn.ToString)
+        strConn = Decrypt(strConn)
 
         doppelpunkt = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.ToString.Split(New String() {";"}, _
+        doppelpunkt = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
         ' Takes the text after the first "=" of the last entry starting with "Database".
         ' "Database=C:\db\x.fdb" gives "C:\db\x.fdb". An entry with nothing after "=" throws here.
         For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).ToString.StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).ToString.Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
-                strDBDatei = gleichzeichen(1).ToString
+            If doppelpunkt(i).StartsWith("Database") = True Then
+                gleichzeichen = doppelpunkt(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+                strDBDatei = gleichzeichen(1)
             End If
         Next
         builder = New System.Text.StringBuilder()
@@ -206,18 +206,18 @@ Public Class Form1
 
         End Try
 
-        strConn = Decrypt(strConn.ToString)
+        strConn = Decrypt(strConn)
 
         doppelpunkt = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.ToString.Split(New String() {";"}, _
+        doppelpunkt = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
         For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).ToString.StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).ToString.Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
-                strDBDatei = gleichzeichen(1).ToString
+            If doppelpunkt(i).StartsWith("Database") = True Then
+                gleichzeichen = doppelpunkt(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+                strDBDatei = gleichzeichen(1)
             End If
         Next
         builder = New System.Text.StringBuilder()
