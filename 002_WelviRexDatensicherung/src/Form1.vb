@@ -108,7 +108,7 @@ Public Class Form1
 
     Private Function Verbindungsstring_Verein() As String
         Dim strConn As String = ""
-        Dim doppelpunkt() As String
+        Dim semikolon() As String
         Dim gleichzeichen() As String
         Dim strDBDatei As String
         Dim builder As StringBuilder
@@ -128,17 +128,17 @@ Public Class Form1
 
         strConn = Decrypt(strConn)
 
-        doppelpunkt = Nothing
+        semikolon = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.Split(New String() {";"}, _
+        semikolon = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
         ' Takes the text after the first "=" of the last entry starting with "Database".
         ' "Database=C:\db\x.fdb" gives "C:\db\x.fdb". An entry with nothing after "=" throws here.
-        For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To semikolon.Length - 1
+            If semikolon(i).StartsWith("Database") = True Then
+                gleichzeichen = semikolon(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
                 strDBDatei = gleichzeichen(1)
             End If
         Next
@@ -188,7 +188,7 @@ Public Class Form1
 
     Private Function Verbindungsstring_Fibu() As String
         Dim strConn As String = ""
-        Dim doppelpunkt() As String
+        Dim semikolon() As String
         Dim gleichzeichen() As String
         Dim strDBDatei As String
         Dim builder As StringBuilder
@@ -208,15 +208,15 @@ Public Class Form1
 
         strConn = Decrypt(strConn)
 
-        doppelpunkt = Nothing
+        semikolon = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.Split(New String() {";"}, _
+        semikolon = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
-        For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To semikolon.Length - 1
+            If semikolon(i).StartsWith("Database") = True Then
+                gleichzeichen = semikolon(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
                 strDBDatei = gleichzeichen(1)
             End If
         Next
