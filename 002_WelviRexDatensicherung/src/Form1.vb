@@ -128,7 +128,6 @@ Public Class Form1
 
         strConn = Decrypt(strConn)
 
-        semikolon = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
         semikolon = strConn.Split(New String() {";"}, _
@@ -208,7 +207,6 @@ Public Class Form1
 
         strConn = Decrypt(strConn)
 
-        semikolon = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
         semikolon = strConn.Split(New String() {";"}, _
