@@ -7,8 +7,8 @@ Public Class Sftp
         If Not File.Exists(path & "WinSCP.exe") Then Exit Sub
 
 
-        Dim Actual As String = host & ":" & port.ToString
-        Dim fingerprint = GetAndStoreFingerprint(Actual)
+        Dim hostAndPort As String = host & ":" & port.ToString
+        Dim fingerprint = GetAndStoreFingerprint(hostAndPort)
 
         _connect = "open sftp://" & username & ":" & password & "@" & host & ":" & port.ToString &
                    " -hostKey=" & Chr(34) & fingerprint & Chr(34)
