@@ -48,10 +48,9 @@ Public Class Sftp
             exeProcess.StandardInput.WriteLine("put " & localFilePath & " " & remoteFilePath)
             exeProcess.StandardInput.Close()
 
-            Dim d = exeProcess.StandardOutput.ReadToEnd
+            exeProcess.StandardOutput.ReadToEnd()
             exeProcess.WaitForExit()
-            Dim ex As Integer = exeProcess.ExitCode
-            If ex = 0 Then Return True
+            If exeProcess.ExitCode = 0 Then Return True
 
         Catch ex As Exception
             Return False
@@ -93,10 +92,9 @@ Public Class Sftp
             exeProcess.StandardInput.WriteLine("get " & remoteFilePath & " " & localFilePath)
             exeProcess.StandardInput.Close()
 
-            Dim d = exeProcess.StandardOutput.ReadToEnd
+            exeProcess.StandardOutput.ReadToEnd()
             exeProcess.WaitForExit()
-            Dim ex As Integer = exeProcess.ExitCode
-            If ex = 0 Then Return True
+            If exeProcess.ExitCode = 0 Then Return True
 
         Catch ex As Exception
             Return False
