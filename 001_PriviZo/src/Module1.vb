@@ -150,7 +150,7 @@ Module Module1
 
                         End Try
                         If FtpString = Nothing Then GoTo alles_fertig
-                        erg = FtpString.Split(AttentionSeparator, StringSplitOptions.RemoveEmptyEntries)
+                        erg = FtpString.Split(PipeSeparator, StringSplitOptions.RemoveEmptyEntries)
                         u = erg(0).Trim
                         pw = erg(1).Trim
 

@@ -13,7 +13,7 @@ Module ModuleDefinitions
     ''' Held as String arrays because String.Split needs String() separators when
     ''' StringSplitOptions is passed; each holds one separator.
     ''' </summary>
-    Public AttentionSeparator As String() = {"|"}
+    Public PipeSeparator As String() = {"|"}
     Public DotSeparator As String() = {"."}
     Public KommaSeparator As String() = {","}
     Public EqualSeparator As String() = {"="}
