@@ -40,15 +40,10 @@ Module Module1
     Private Sub SetConsoleColor(ByVal txtColor As ColorEnum)
         SetConsoleTextAttribute(GetStdHandle(STD_OUTPUT_HANDLE), txtColor)
     End Sub
-    Private ReadOnly startpathI As String
-    Private SplitResult1() As String
-    Private SplitResult2() As String
-    Private ReadOnly SplitResult3() As String
-    Private ReadOnly SplitResult4() As String
-    Private ReadOnly RKey As String
+    Private InstVersionTeile() As String
+    Private ServerVersionTeile() As String
     Private KeyName As String
     Private ReadOnly MyKey As String = My.Settings.AppKey
-    Private ReadOnly key As String
     Private InstVersion As String
     Private myWebClient As WebClient
     Private ReadOnly AKSkey As String = My.Settings.AKSKey
@@ -155,7 +150,7 @@ Module Module1
 
                         End Try
                         If FtpString = Nothing Then GoTo alles_fertig
-                        erg = FtpString.Split(AttentionSeparator, StringSplitOptions.RemoveEmptyEntries)
+                        erg = FtpString.Split(PipeSeparator, StringSplitOptions.RemoveEmptyEntries)
                         u = erg(0).Trim
                         pw = erg(1).Trim
 
@@ -169,10 +164,10 @@ Module Module1
 
                             End Try
                             If Kindofinst = Nothing Then GoTo alles_fertig
-                            OutPutArray = Kindofinst.ToString.Split(KommaSeparator, StringSplitOptions.RemoveEmptyEntries)
+                            OutPutArray = Kindofinst.Split(KommaSeparator, StringSplitOptions.RemoveEmptyEntries)
                             If OutPutArray.Length < 2 Then GoTo alles_fertig
                             ServerVersion = OutPutArray(1)
-                            If OutPutArray(0).ToString.Trim.ToLower = "nein" Then GoTo eigentliche_Install
+                            If OutPutArray(0).Trim.ToLower = "nein" Then GoTo eigentliche_Install
 
                             InstallerName = My.Settings.UpdateInstallerName
 
@@ -220,7 +215,7 @@ Module Module1
                             WriteLine("Bitte warten...")
 
 
-                            Dim ExeProcess As New Process
+                            Dim ExeProcess As Process
                             Dim ps As New ProcessStartInfo With {
                                                   .FileName = InstallerTarget,
                                                   .WindowStyle = ProcessWindowStyle.Normal
@@ -246,10 +241,10 @@ Module Module1
                                 WriteLine("Bei der Installation ist ein Fehler aufgetreten")
                                 GoTo alles_fertig
                             End Try
-                            SplitResult1 = InstVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die installierte Version
-                            SplitResult2 = ServerVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die Version auf dem Server
+                            InstVersionTeile = InstVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die installierte Version
+                            ServerVersionTeile = ServerVersion.Split(DotSeparator, StringSplitOptions.RemoveEmptyEntries) ' Die Version auf dem Server
                             ' Es wird nur die Build-Version verglichen, die ja bei jedem Änderungszugriff hochgezählt wird
-                            If CInt(SplitResult1(3)) = CInt(SplitResult2(3)) Then
+                            If CInt(InstVersionTeile(3)) = CInt(ServerVersionTeile(3)) Then
                                 WriteLine("Installation wurde erfolgreich abgeschlossen")
                                 WriteLine("Sicherungskopien werden gelöscht")
 
@@ -376,8 +371,6 @@ alles_fertig:
         End If
 
         Try
-            ProgramProcess = New Process
-
             ProgramProcess = Process.Start(strStartPfadWelviRex_exe)
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -403,7 +396,7 @@ alles_fertig:
         Dim Nachricht As String = "SKO wird gestartet" & vbCrLf &
             "Dateiversion Startfenster: " & DateiVersionStartfenster & vbCrLf &
             "Dateiversion Hauptprogramm: " & Programmversion & vbCrLf &
-            "Anwender: " & myUsername.ToString
+            "Anwender: " & myUsername
         Try
 
             Php_sendmail("updates@mailbox.example",
@@ -426,10 +419,8 @@ alles_fertig:
                                              "&betreff=" + Uri.EscapeDataString(betreff) +
                                              "&absender=" + Uri.EscapeDataString(absender)
 
-        Dim rs As String
-
         Try
-            rs = myWebClient.DownloadString(strVerbindungsString)
+            myWebClient.DownloadString(strVerbindungsString)
 
             Return True
         Catch ex As Exception
@@ -439,9 +430,7 @@ alles_fertig:
     End Function
 
     Function String_Umlaute_entfernen(txt As String) As String
-        Dim rs As String
-        rs = txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
-        Return rs
+        Return txt.Trim.Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss").Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue")
     End Function
 
     Private Function Ping() As Boolean
@@ -502,9 +491,9 @@ alles_fertig:
 
             BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(subkey)
             KeyName = BasisKey.Name
-            Dim dummy As Integer = CInt(My.Computer.Registry.GetValue(KeyName, key, -1))
+            Dim value As Integer = CInt(My.Computer.Registry.GetValue(KeyName, key, -1))
             BasisKey.Close()
-            Return dummy
+            Return value
         Catch ex As Exception
             Return -1
         End Try
@@ -515,9 +504,9 @@ alles_fertig:
 
             BasisKey = My.Computer.Registry.CurrentUser.OpenSubKey(subkey)
             KeyName = BasisKey.Name
-            Dim dummy As String = CStr(My.Computer.Registry.GetValue(KeyName, key, ""))
+            Dim value As String = CStr(My.Computer.Registry.GetValue(KeyName, key, ""))
             BasisKey.Close()
-            Return dummy
+            Return value
         Catch ex As Exception
             Return ""
         End Try

@@ -24,19 +24,9 @@ Public Class Form1
     Private ReadOnly strCurrentUserKey As String = "Software\NORSANIA\WelviRex\VerValKeys"
     Private ReadOnly strCurrentUserKeyDB As String = "Software\NORSANIA\WelviRex\DB"
     Private ReadOnly mySalt As String = "SECOND_SALT_PLACEHOLDER"
-    Private ReadOnly strDBPath As String = ""
     Private strInstPath As String = ""
-    Private ReadOnly strDBName As String = ""
-    Private ReadOnly strBackupPath As String = ""
-    Private ReadOnly strRestorePath As String = ""
     Private backupPath As String = ""
-    Private ReadOnly sql As String = ""
-    Private ReadOnly intCount As Integer
     Private FbCn As FbConnection
-    Private ReadOnly Fbcmd As FbCommand
-    Private ReadOnly FbDa As FbDataAdapter
-    Private ReadOnly drnew As DataRow
-    Private ReadOnly FbCb As FbCommandBuilder
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
@@ -47,7 +37,7 @@ Public Class Form1
 
             KeyName = BasisKey.Name
             key = "StartPath"
-            strInstPath = CType(My.Computer.Registry.GetValue(KeyName, key.ToString.Trim, Nothing), String)
+            strInstPath = CType(My.Computer.Registry.GetValue(KeyName, key.Trim, Nothing), String)
             BasisKey.Close()
 
         Catch ex As Exception
@@ -64,7 +54,7 @@ Public Class Form1
 
         ' StartPath is joined to "Backups" without a separator, so the stored value must end in a
         ' backslash: "C:\App\" gives "C:\App\Backups".
-        strInstPath = strInstPath.ToString & "Backups"
+        strInstPath = strInstPath & "Backups"
 
         If Not FB_Conn_Verein_hergestellt() Then
             Environment.Exit(1)
@@ -118,7 +108,7 @@ Public Class Form1
 
     Private Function Verbindungsstring_Verein() As String
         Dim strConn As String = ""
-        Dim doppelpunkt() As String
+        Dim semikolon() As String
         Dim gleichzeichen() As String
         Dim strDBDatei As String
         Dim builder As StringBuilder
@@ -136,20 +126,19 @@ Public Class Form1
 
         End Try
 
-        strConn = Decrypt(strConn.ToString)
+        strConn = Decrypt(strConn)
 
-        doppelpunkt = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.ToString.Split(New String() {";"}, _
+        semikolon = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
         ' Takes the text after the first "=" of the last entry starting with "Database".
         ' "Database=C:\db\x.fdb" gives "C:\db\x.fdb". An entry with nothing after "=" throws here.
-        For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).ToString.StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).ToString.Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
-                strDBDatei = gleichzeichen(1).ToString
+        For i As Integer = 0 To semikolon.Length - 1
+            If semikolon(i).StartsWith("Database") = True Then
+                gleichzeichen = semikolon(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+                strDBDatei = gleichzeichen(1)
             End If
         Next
         builder = New System.Text.StringBuilder()
@@ -198,7 +187,7 @@ Public Class Form1
 
     Private Function Verbindungsstring_Fibu() As String
         Dim strConn As String = ""
-        Dim doppelpunkt() As String
+        Dim semikolon() As String
         Dim gleichzeichen() As String
         Dim strDBDatei As String
         Dim builder As StringBuilder
@@ -216,18 +205,17 @@ Public Class Form1
 
         End Try
 
-        strConn = Decrypt(strConn.ToString)
+        strConn = Decrypt(strConn)
 
-        doppelpunkt = Nothing
         gleichzeichen = Nothing
         strDBDatei = ""
-        doppelpunkt = strConn.ToString.Split(New String() {";"}, _
+        semikolon = strConn.Split(New String() {";"}, _
             StringSplitOptions.RemoveEmptyEntries)
 
-        For i As Integer = 0 To doppelpunkt.Length - 1
-            If doppelpunkt(i).ToString.StartsWith("Database") = True Then
-                gleichzeichen = doppelpunkt(i).ToString.Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
-                strDBDatei = gleichzeichen(1).ToString
+        For i As Integer = 0 To semikolon.Length - 1
+            If semikolon(i).StartsWith("Database") = True Then
+                gleichzeichen = semikolon(i).Split(New String() {"="}, StringSplitOptions.RemoveEmptyEntries)
+                strDBDatei = gleichzeichen(1)
             End If
         Next
         builder = New System.Text.StringBuilder()
