@@ -11,11 +11,11 @@ Imports System
 Partial Public Class Hauptfenster
     Inherits System.Windows.Forms.Form
 
-    Private Sub TbxMAnzahlJ_Leave(sender As Object, e As EventArgs) Handles TbxVereinsAnzahlJ.LostFocus
+    Private Sub TbxVereinsAnzahlJ_LostFocus(sender As Object, e As EventArgs) Handles TbxVereinsAnzahlJ.LostFocus
 
         ' The combo index is used as a row index into tblVereinsdaten, so both must list clubs in
         ' the same order. Column 0 holds the ID. With no selection (-1) the row lookup throws.
-        Dim MlöID As Integer = tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(0)
+        Dim VereinsID As Integer = tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(0)
         ' The index is saved before the message box so the same club can be reselected or reset
         ' afterwards.
         i = CBxM.SelectedIndex
@@ -33,7 +33,7 @@ Partial Public Class Hauptfenster
                     col = "ANZAHL_JUGENDLICHE"
                     ' Only the value is passed as a parameter. The column name is the fixed
                     ' literal above and the ID is the integer read from the cached row.
-                    sql = "UPDATE " & strVereinsverzeichnisFb & " SET " & col & " = @neu WHERE  ID  =  " & MlöID & ""
+                    sql = "UPDATE " & strVereinsverzeichnisFb & " SET " & col & " = @neu WHERE  ID  =  " & VereinsID & ""
                     FbCmd = New FbCommand(sql, FbCn)
                     FbCmd.Parameters.AddWithValue("@neu", neu)
                     Try
@@ -56,9 +56,9 @@ Partial Public Class Hauptfenster
         End With
     End Sub
 
-    Private Sub TbxMAnzahlK_LostFocus(sender As Object, e As EventArgs) Handles TbxVereinsAnzahlK.LostFocus
+    Private Sub TbxVereinsAnzahlK_LostFocus(sender As Object, e As EventArgs) Handles TbxVereinsAnzahlK.LostFocus
 
-        Dim MlöID As Integer = tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(0)
+        Dim VereinsID As Integer = tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(0)
         i = CBxM.SelectedIndex
         With TbxVereinsAnzahlK
             If .Modified = True Then
@@ -71,7 +71,7 @@ Partial Public Class Hauptfenster
                         neu = .Text.ToString.Trim
                     End If
                     col = "ANZAHL_KINDER"
-                    sql = "UPDATE " & strVereinsverzeichnisFb & " SET " & col & " = @neu WHERE  ID  =  " & MlöID & ""
+                    sql = "UPDATE " & strVereinsverzeichnisFb & " SET " & col & " = @neu WHERE  ID  =  " & VereinsID & ""
                     FbCmd = New FbCommand(sql, FbCn)
                     FbCmd.Parameters.AddWithValue("@neu", neu)
                     Try

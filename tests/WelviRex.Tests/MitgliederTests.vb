@@ -98,7 +98,7 @@ Public Class MitgliederTests
     <Fact> Public Sub M2_Anzahl_ohne_Zahl_wird_gemeldet()
         Dim f As Hauptfenster = Fenster()
         f.CBxM.SelectedIndex = 0
-        For Each t In {({f.TbxVereinsAnzahlE, "TbxVereins_LostFocus"}), ({f.TbxVereinsAnzahlJ, "TbxMAnzahlJ_Leave"}), ({f.TbxVereinsAnzahlK, "TbxMAnzahlK_LostFocus"})}
+        For Each t In {({f.TbxVereinsAnzahlE, "TbxVereins_LostFocus"}), ({f.TbxVereinsAnzahlJ, "TbxVereinsAnzahlJ_LostFocus"}), ({f.TbxVereinsAnzahlK, "TbxVereinsAnzahlK_LostFocus"})}
             t(0).Text = "zwölf"
             t(0).Modified = True
             TestDb.Antworten.Enqueue(DialogResult.Yes)
