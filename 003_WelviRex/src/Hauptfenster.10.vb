@@ -237,7 +237,7 @@ Partial Public Class Hauptfenster
 
         If MessageBox.Show("Wollen Sie die Änderung speichern ?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
-            neu = tbx.Text.ToString.Trim
+            neu = tbx.Text.Trim
 
             If tbx Is TbxVereinsEMail Then
                 If neu = String.Empty Then

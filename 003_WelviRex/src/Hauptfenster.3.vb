@@ -24,11 +24,11 @@ Partial Public Class Hauptfenster
                 If MessageBox.Show("Wollen Sie die Änderung speichern ?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                                            MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly, False) = Windows.Forms.DialogResult.Yes Then
 
-                    If .Text.ToString.Trim.Length = 0 Then
+                    If .Text.Trim.Length = 0 Then
                         ' An empty field is written to the database as 0.
                         neu = 0
                     Else
-                        neu = .Text.ToString.Trim
+                        neu = .Text.Trim
                     End If
                     col = "ANZAHL_JUGENDLICHE"
                     ' Only the value is passed as a parameter. The column name is the fixed
@@ -40,7 +40,7 @@ Partial Public Class Hauptfenster
                         FbCmd.ExecuteNonQuery()
                         ' The cached row changes only after ExecuteNonQuery succeeds. On failure
                         ' a message appears and the row keeps its old value.
-                        tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.ToString.Trim
+                        tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.Trim
                     Catch ex As Exception
                         MsgBox("Die Änderung konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                     End Try
@@ -65,10 +65,10 @@ Partial Public Class Hauptfenster
                 If MessageBox.Show("Wollen Sie die Änderung speichern ?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                                            MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly, False) = Windows.Forms.DialogResult.Yes Then
 
-                    If .Text.ToString.Trim.Length = 0 Then
+                    If .Text.Trim.Length = 0 Then
                         neu = 0
                     Else
-                        neu = .Text.ToString.Trim
+                        neu = .Text.Trim
                     End If
                     col = "ANZAHL_KINDER"
                     sql = "UPDATE " & strVereinsverzeichnisFb & " SET " & col & " = @neu WHERE  ID  =  " & VereinsID & ""
@@ -76,7 +76,7 @@ Partial Public Class Hauptfenster
                     FbCmd.Parameters.AddWithValue("@neu", neu)
                     Try
                         FbCmd.ExecuteNonQuery()
-                        tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.ToString.Trim
+                        tblVereinsdaten.Rows(CBxM.SelectedIndex).Item(col) = .Text.Trim
                     Catch ex As Exception
                         MsgBox("Die Änderung konnte nicht gespeichert werden" & vbNewLine & vbNewLine & ex.Message)
                     End Try
@@ -220,27 +220,27 @@ Partial Public Class Hauptfenster
                 ' (the ID). Their order must match @col1..@col17 and then @vereinsnummer, so the
                 ' table needs 19 columns with the club number last: 1 + 17 + 1 = 19.
                 For i As Integer = 1 To tblVereinsdaten.Columns.Count - 2
-                    sbcolumns.Append(.Columns(i).ColumnName.ToString & ",")
+                    sbcolumns.Append(.Columns(i).ColumnName & ",")
                 Next
                 ' The last column is appended separately so the list has no trailing comma.
-                sbcolumns.Append(.Columns(tblVereinsdaten.Columns.Count - 1).ColumnName.ToString)
+                sbcolumns.Append(.Columns(tblVereinsdaten.Columns.Count - 1).ColumnName)
             End With
 
-            col1 = TbxNeuName.Text.ToString.Trim
-            col2 = TbxNeuVertreter.Text.ToString.Trim
-            col3 = TbxNeuStrasse.Text.ToString.Trim
-            col4 = CbxNeuPLZ.Text.ToString.Trim
-            col5 = TbxNeuOrt.Text.ToString.Trim
-            col6 = TbxNeuAnzahlE.Text.ToString.Trim
-            col7 = TbxNeuAnzahlJ.Text.ToString.Trim
-            col8 = TbxNeuAnzahlK.Text.ToString.Trim
+            col1 = TbxNeuName.Text.Trim
+            col2 = TbxNeuVertreter.Text.Trim
+            col3 = TbxNeuStrasse.Text.Trim
+            col4 = CbxNeuPLZ.Text.Trim
+            col5 = TbxNeuOrt.Text.Trim
+            col6 = TbxNeuAnzahlE.Text.Trim
+            col7 = TbxNeuAnzahlJ.Text.Trim
+            col8 = TbxNeuAnzahlK.Text.Trim
 
             If Not ChBxBV.Checked Then
-                col9 = TbxNeuBank.Text.ToString.Trim
-                col10 = TbxNeuBLZ.Text.ToString.Trim
-                col11 = TbxNeuKtoNr.Text.ToString.Trim
-                col12 = TbxNeuIBAN.Text.ToString.Trim
-                col13 = TbxNeuBIC.Text.ToString.Trim
+                col9 = TbxNeuBank.Text.Trim
+                col10 = TbxNeuBLZ.Text.Trim
+                col11 = TbxNeuKtoNr.Text.Trim
+                col12 = TbxNeuIBAN.Text.Trim
+                col13 = TbxNeuBIC.Text.Trim
             Else
                 col9 = "keine BV"
                 col10 = 0
@@ -254,8 +254,8 @@ Partial Public Class Hauptfenster
             ' An e-mail address is optional, but if one is entered it must pass IsValidEmail
             ' before anything is written.
             If Not TbxNeuEMail.Text = String.Empty Then
-                If IsValidEmail(TbxNeuEMail.Text.ToString.Trim) Then
-                    col15 = TbxNeuEMail.Text.ToString.Trim
+                If IsValidEmail(TbxNeuEMail.Text.Trim) Then
+                    col15 = TbxNeuEMail.Text.Trim
                 Else
                     MsgBox("Die E-Mail Adresse hat kein gültiges Format")
                     TbxNeuEMail.Enabled = True
@@ -271,7 +271,7 @@ Partial Public Class Hauptfenster
             col16 = "01.01.1900"
             col17 = "01.01.1900"
             ' Antwort is reused here to carry the club number into @vereinsnummer.
-            Antwort = TbxNeuVereinsnummer.Text.ToString.Trim
+            Antwort = TbxNeuVereinsnummer.Text.Trim
 
             sql = "INSERT INTO " & strVereinsverzeichnisFb & " " & _
              " ( " & sbcolumns.ToString & " ) " & _

@@ -23,7 +23,7 @@ Partial Public Class Hauptfenster
         ' repeat, the last matching row becomes selected.
         For intQ = 0 To tblVereinsdaten.Rows.Count - 1
 
-            If tblVereinsdaten.Rows(intQ)(1) = TbxMlöName.Text.ToString Then CbxMlö.SelectedIndex = intQ
+            If tblVereinsdaten.Rows(intQ)(1) = TbxMlöName.Text Then CbxMlö.SelectedIndex = intQ
 
         Next
 
@@ -41,11 +41,11 @@ Partial Public Class Hauptfenster
                 ' must share these column names and this order.
                 For i = 1 To .Columns.Count - 2 Step 1
 
-                    sb.Append(.Columns(i).ColumnName.ToString & ",")
+                    sb.Append(.Columns(i).ColumnName & ",")
 
                 Next
 
-                sb.Append(.Columns(.Columns.Count - 1).ColumnName.ToString)
+                sb.Append(.Columns(.Columns.Count - 1).ColumnName)
 
             End With
 
@@ -245,7 +245,7 @@ Partial Public Class Hauptfenster
             Label9.Hide()
             Lbl10.Show()
 
-            Dim zeichenfolge As String = CbxMlö.Text.ToString.Trim
+            Dim zeichenfolge As String = CbxMlö.Text.Trim
 
             Dim bs = New BindingSource
             bs.DataSource = tblVereinsdaten
@@ -342,11 +342,11 @@ Partial Public Class Hauptfenster
 
                 For i As Integer = 1 To .Columns.Count - 2 Step 1
 
-                    sbGesDaten.Append(.Columns(i).ColumnName.ToString & ",")
+                    sbGesDaten.Append(.Columns(i).ColumnName & ",")
 
                 Next
 
-                sbGesDaten.Append(.Columns(.Columns.Count - 1).ColumnName.ToString)
+                sbGesDaten.Append(.Columns(.Columns.Count - 1).ColumnName)
 
                 ' Columns 1 to 16 come back from the passive row, including the deactivation date
                 ' in column 16. Column 17 gets today's date, and VEREINS_NR is last, matching the
@@ -545,7 +545,7 @@ Partial Public Class Hauptfenster
             Lbl105.Hide()
             Lbl88.Show()
 
-            Dim zeichenfolge As String = CbxMgelö.Text.ToString.Trim
+            Dim zeichenfolge As String = CbxMgelö.Text.Trim
 
             Dim bs = New BindingSource
             bs.DataSource = GelöschteDatensätze

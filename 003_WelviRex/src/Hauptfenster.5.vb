@@ -101,7 +101,7 @@ Partial Public Class Hauptfenster
                 ' That list therefore holds exactly the parameters still to be entered.
                 If tableBeitragsparameter.Rows(0)(i) Is DBNull.Value = False Then
 
-                    LvKennzahl.Items.Add(Item_Text_ändern(tableBeitragsparameter.Columns(i).ColumnName.ToString))
+                    LvKennzahl.Items.Add(Item_Text_ändern(tableBeitragsparameter.Columns(i).ColumnName))
                     Try
                         'Anpassen auf Textausrichtung zwei Nachkommastellen
 
@@ -130,7 +130,7 @@ Partial Public Class Hauptfenster
                     LvWert.Columns(0).Width = LvWert.Width
                 Else
                     ' unbesetzte Kennzahl in LbxBeitragsParameter die freie Kennzahl auflisten 
-                    LbxBeitragsParameter.Items.Add(Item_Text_ändern(tableBeitragsparameter.Columns(i).ColumnName.ToString))
+                    LbxBeitragsParameter.Items.Add(Item_Text_ändern(tableBeitragsparameter.Columns(i).ColumnName))
                 End If
             Next
             LbxBeitragsParameter.EndUpdate()
@@ -290,7 +290,7 @@ Partial Public Class Hauptfenster
 
             ' Captions of the free-text parameters get the wide text box. All others get the
             ' narrow number box.
-            Select Case LbxBeitragsParameter.Text.ToString.Trim.ToLower
+            Select Case LbxBeitragsParameter.Text.Trim.ToLower
 
                 Case Is = "art sonst beitrag",
                           "art sonst verguetung"
@@ -319,7 +319,7 @@ Partial Public Class Hauptfenster
             ' The field txt holds the database column name of the selected parameter.
             ' BtnWertSave_Click builds its UPDATE and its new LvKennzahl entry from it, so a
             ' parameter must be selected before saving.
-            txt = Item_Text_umkehren_ändern(LbxBeitragsParameter.Text.ToString.Trim)
+            txt = Item_Text_umkehren_ändern(LbxBeitragsParameter.Text.Trim)
         End If
     End Sub
 
@@ -387,12 +387,12 @@ Partial Public Class Hauptfenster
 
         ' Requires a selected row in LvKennzahl, because SelectedItems(0) throws otherwise. This
         ' local txt hides the field and only feeds the closing message.
-        Dim txt As String = LvKennzahl.SelectedItems(0).Text.ToString.Trim
+        Dim txt As String = LvKennzahl.SelectedItems(0).Text.Trim
 
         If TbxBeitragsparameter.Visible = True Then
             Try
-                If TbxBeitragsparameter.Text.ToString.Trim.Length > 0 Then
-                    betrag = TbxBeitragsparameter.Text.ToString.Trim
+                If TbxBeitragsparameter.Text.Trim.Length > 0 Then
+                    betrag = TbxBeitragsparameter.Text.Trim
                 Else
                     ' An empty number box updates the parameter to 0,00.
                     betrag = "0,00"
@@ -421,7 +421,7 @@ Partial Public Class Hauptfenster
             Try
                 'zB  UPDATE TabelleBeitragsparameter SET BEITRAG_ERWACHSENE = '89.00' WHERE JAHR = '2014'
                 sql = "UPDATE " & strBeitragsparameterFb & " SET " _
-                       & " " & Item_Text_umkehren_ändern(LvKennzahl.SelectedItems(0).Text.ToString.Trim) & "   = " & betrag _
+                       & " " & Item_Text_umkehren_ändern(LvKennzahl.SelectedItems(0).Text.Trim) & "   = " & betrag _
                        & " WHERE JAHR =  " & intBeitragsjahr & "  "
 
                 FbCmd = New FbCommand(sql, FbCn)
@@ -432,11 +432,11 @@ Partial Public Class Hauptfenster
             End Try
         Else
             'text Variable
-            betrag = "'" & TbxBeitragsparameterText.Text.ToString.Trim.Replace("'", "''") & "'"
+            betrag = "'" & TbxBeitragsparameterText.Text.Trim.Replace("'", "''") & "'"
 
             Try
                 sql = "UPDATE " & strBeitragsparameterFb & " SET " _
-                    & " " & Item_Text_umkehren_ändern(LvKennzahl.SelectedItems(0).Text.ToString.Trim) & "   = " & betrag _
+                    & " " & Item_Text_umkehren_ändern(LvKennzahl.SelectedItems(0).Text.Trim) & "   = " & betrag _
                     & " WHERE JAHR =  " & intBeitragsjahr & "  "
 
                 FbCmd = New FbCommand(sql, FbCn)
@@ -470,10 +470,10 @@ Partial Public Class Hauptfenster
         Try
             ' The number box takes priority. The text box is read only when the number box is
             ' empty.
-            If TbxBeitragsparameter.Text.ToString.Length > 0 Then
-                WertSaveString = TbxBeitragsparameter.Text.ToString.Trim
+            If TbxBeitragsparameter.Text.Length > 0 Then
+                WertSaveString = TbxBeitragsparameter.Text.Trim
             Else
-                WertSaveString = TbxBeitragsparameterText.Text.ToString.Trim
+                WertSaveString = TbxBeitragsparameterText.Text.Trim
             End If
         Catch ex As Exception
 
@@ -482,7 +482,7 @@ Partial Public Class Hauptfenster
         'Tabelle zur Bearbeitung encodet laden
         BeitragsparameterTable = New DataTable
         BeitragsparameterTable = Table_Create_Fb(strBeitragsparameterFb)
-        If WertSaveString.ToString.Trim.Length = 0 Then
+        If WertSaveString.Trim.Length = 0 Then
             ' An empty entry is stored as the text '-'. This still marks the parameter as filled
             ' and removes it from the list.
             WertSaveString = "'-'"
@@ -498,11 +498,11 @@ Partial Public Class Hauptfenster
                         Case 0
                             ' A whole number that already ends in 0 gets no ",00", so "90" is
                             ' stored as written.
-                            If WertSaveString.ToString.Trim.EndsWith("0") = False Then
+                            If WertSaveString.Trim.EndsWith("0") = False Then
                                 WertSaveString &= ",00"
                             End If
                         Case 1
-                            If WertSaveString.ToString.Trim.EndsWith("0") = False Then
+                            If WertSaveString.Trim.EndsWith("0") = False Then
                                 WertSaveString &= "0"
                             End If
                     End Select
@@ -553,7 +553,7 @@ Partial Public Class Hauptfenster
                 Exit Sub
             End Try
         End If
-        WertSaveString = WertSaveString.ToString.Trim.Replace("'", "")
+        WertSaveString = WertSaveString.Trim.Replace("'", "")
         'Zeileneinträge ausmachen um 
         'neue Werte in LvKennzahl einzutragen
         'Textbox leeren
@@ -667,7 +667,7 @@ Partial Public Class Hauptfenster
             LblZahlungszielTage.Hide()
         Else
             ' The term in days is added to today, so 14 gives today plus 14 days.
-            LblZahlungszielTage.Text = "Rechnung wird fällig am: " & Today.AddDays(CDbl(TbxZahlungsziel.Text.ToString.Trim))
+            LblZahlungszielTage.Text = "Rechnung wird fällig am: " & Today.AddDays(CDbl(TbxZahlungsziel.Text.Trim))
             LblZahlungszielTage.Show()
             BtnRechnen.Enabled = True
         End If

@@ -93,7 +93,7 @@ Partial Public Class Hauptfenster
 
     Private Sub BtnFilter_Click(sender As Object, e As EventArgs) Handles BtnFilter.Click
         Dim tbl As New DataTable
-        sql = TbxAusdruck.Text.ToString.Trim
+        sql = TbxAusdruck.Text.Trim
 
         FbDa = New FbDataAdapter(sql, FbCnFibu)
         Try
@@ -200,13 +200,13 @@ Partial Public Class Hauptfenster
 
     Private Sub LbxFunktionen_Click(sender As Object, e As EventArgs) Handles LbxFunktionen.Click
 
-        Select Case LbxFunktionen.Text.ToString.Trim.ToUpper
+        Select Case LbxFunktionen.Text.Trim.ToUpper
             Case "SELECT"
                 Tbx_txt_ergänzen("SELECT")
             Case "FROM"
                 Tbx_txt_ergänzen("FROM")
             Case Else
-                Tbx_txt_ergänzen(" " & LbxFunktionen.Text.ToString.Trim.ToUpper & " (")
+                Tbx_txt_ergänzen(" " & LbxFunktionen.Text.Trim.ToUpper & " (")
         End Select
 
     End Sub
@@ -264,7 +264,7 @@ Partial Public Class Hauptfenster
 
         End Select
 
-        TbxAusdruck.SelectionStart = CInt(TbxAusdruck.Text.ToString.Trim.Length) + 1
+        TbxAusdruck.SelectionStart = TbxAusdruck.Text.Trim.Length + 1
         TbxAusdruck.Focus()
 
     End Sub
