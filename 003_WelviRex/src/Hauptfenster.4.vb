@@ -13,7 +13,7 @@ Partial Public Class Hauptfenster
 
         Dim i As Integer = 0
 
-        Dim esc As String = MsgBox("Wollen Sie das ausgewählte Mitglied " & vbCrLf &
+        Dim Antwort As String = MsgBox("Wollen Sie das ausgewählte Mitglied " & vbCrLf &
         "in den passiven Mitgliederbestand verschieben ?", MsgBoxStyle.YesNo)
         Dim drowRückgängig As DataRow = Nothing
 
@@ -29,7 +29,7 @@ Partial Public Class Hauptfenster
 
         ' MsgBox returns a MsgBoxResult, which is stored here as a string; Yes has the value 6, so
         ' only a Yes answer gets past this check.
-        If esc = &H6 Then 'Antwort <Ja>
+        If Antwort = vbYes Then 'Antwort <Ja>
 
             '#Region "Namen aller spaltenüberschriften"
 
@@ -186,9 +186,8 @@ Partial Public Class Hauptfenster
 
             Dim bs = New BindingSource
             bs.DataSource = tblVereinsdaten
-            Dim bs1 As BindingSource = bs
 
-            CbxMlö.DataSource = bs1
+            CbxMlö.DataSource = bs
             CbxMlö.DisplayMember = "Name"
 
             'Mitgliedsdaten in Entry-Boxen laden, falls vorhanden
@@ -484,9 +483,8 @@ Partial Public Class Hauptfenster
 
                 Dim bs = New BindingSource
                 bs.DataSource = GelöschteDatensätze
-                Dim reactBs As BindingSource = bs
 
-                CbxMgelö.DataSource = reactBs
+                CbxMgelö.DataSource = bs
                 CbxMgelö.DisplayMember = "Name"
 
                 'GelGesellschaftsdaten-Entrys laden, falls vorhanden
@@ -693,14 +691,14 @@ Partial Public Class Hauptfenster
 
             ' The first two columns are not listed. Only row 0 is shown, even if several rows
             ' share the year.
-            For iRows As Integer = 2 To tblBeitragsparameter.Columns.Count - 1
+            For iCol As Integer = 2 To tblBeitragsparameter.Columns.Count - 1
 
-                LvKennzahlVorjahr.Items.Add(Item_Text_ändern(tblBeitragsparameter.Columns(iRows).ToString))
+                LvKennzahlVorjahr.Items.Add(Item_Text_ändern(tblBeitragsparameter.Columns(iCol).ToString))
 
                 Try
 
-                    sZahlenformat = tblBeitragsparameter.Rows(0)(iRows).ToString
-                    db = tblBeitragsparameter.Rows(0)(iRows).ToString
+                    sZahlenformat = tblBeitragsparameter.Rows(0)(iCol).ToString
+                    db = tblBeitragsparameter.Rows(0)(iCol).ToString
 
                     ' Values are padded to two decimals, e.g. "12" becomes "12,00" and "12,5"
                     ' becomes "12,50". Three or more decimals stay unchanged. The padding assumes
@@ -728,7 +726,7 @@ Partial Public Class Hauptfenster
                 Catch ex As Exception
 
                     ' A value that cannot be read as a number is shown as it is stored.
-                    LvWertVorjahr.Items.Add(tblBeitragsparameter.Rows(0)(iRows).ToString)
+                    LvWertVorjahr.Items.Add(tblBeitragsparameter.Rows(0)(iCol).ToString)
 
                 End Try
 
