@@ -26,7 +26,6 @@ Partial Public Class Hauptfenster
         GbxVorschauVorjahr.Location = New Point(GbxVorschau.Right + 20, GbxBerechnungsParameter.Top)
 
         'Tabellenzugriff fb TabelleBeitragsparameterFb
-        BeitragsparameterTable = New DataTable
         BeitragsparameterTable = Table_Create_Fb(strBeitragsparameterFb)
 
         Dim tableBeitragsparameter As New DataTable
@@ -316,14 +315,14 @@ Partial Public Class Hauptfenster
 
                     End With
             End Select
-            ' The field txt holds the database column name of the selected parameter.
+            ' The field strParameterSpalte holds the database column name of the selected parameter.
             ' BtnWertSave_Click builds its UPDATE and its new LvKennzahl entry from it, so a
             ' parameter must be selected before saving.
-            txt = Item_Text_umkehren_ändern(LbxBeitragsParameter.Text.Trim)
+            strParameterSpalte = Item_Text_umkehren_ändern(LbxBeitragsParameter.Text.Trim)
         End If
     End Sub
 
-    Private Sub MTbxWertText_KeyDown(ByVal sender As Object, _
+    Private Sub TbxBeitragsparameterText_KeyDown(ByVal sender As Object, _
                 ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbxBeitragsparameterText.KeyDown
 
         If e.KeyCode = Keys.Enter Then
@@ -386,7 +385,7 @@ Partial Public Class Hauptfenster
         Dim betrag As String = ""
 
         ' Requires a selected row in LvKennzahl, because SelectedItems(0) throws otherwise. This
-        ' local txt hides the field and only feeds the closing message.
+        ' local txt only feeds the closing message.
         Dim txt As String = LvKennzahl.SelectedItems(0).Text.Trim
 
         If TbxBeitragsparameter.Visible = True Then
@@ -480,7 +479,6 @@ Partial Public Class Hauptfenster
         End Try
 
         'Tabelle zur Bearbeitung encodet laden
-        BeitragsparameterTable = New DataTable
         BeitragsparameterTable = Table_Create_Fb(strBeitragsparameterFb)
         If WertSaveString.Trim.Length = 0 Then
             ' An empty entry is stored as the text '-'. This still marks the parameter as filled
@@ -525,7 +523,7 @@ Partial Public Class Hauptfenster
         If foundrows.Length = 0 Then 'Rechnungsjahr neu anlegen
 
             Feld1 = "JAHR"
-            feld2 = txt
+            feld2 = strParameterSpalte
             Col1 = intBeitragsjahr
 
             sql = "INSERT INTO " & strBeitragsparameterFb & " ( " & Feld1 & " , " & feld2 & " ) VALUES ( " & Col1 & ",  " & WertSaveString & " ) "
@@ -541,7 +539,7 @@ Partial Public Class Hauptfenster
         Else
             'zB  UPDATE TabelleBeitragsparameter SET BEITRAG_ERWACHSENE = '89.00' WHERE JAHR = '2014'
             sql = "UPDATE " & strBeitragsparameterFb & " SET " _
-                   & txt & " = " & WertSaveString _
+                   & strParameterSpalte & " = " & WertSaveString _
                    & " WHERE  JAHR  =  " & intBeitragsjahr & ""
 
             FbCmd = New FbCommand(sql, FbCn)
@@ -563,9 +561,9 @@ Partial Public Class Hauptfenster
         'Beitragsparameter einfügen in LvKennzahl wenn noch leer
         'sonst nochmal ausfüllen obwohl eben erst eingefügt
         If LvKennzahl.Visible = False Then
-            LvKennzahl.Items.Add(txt) 'Index 0 bis Count-1
+            LvKennzahl.Items.Add(strParameterSpalte) 'Index 0 bis Count-1
 
-            If ItemString(txt) = True Then
+            If ItemString(strParameterSpalte) = True Then
                 LvWert.Items.Add(WertSaveString)
                 TbxBeitragsparameterText.Text = String.Empty
             Else
@@ -574,9 +572,9 @@ Partial Public Class Hauptfenster
             LvKennzahl.Show()
             LvWert.Show()
         Else
-            LvKennzahl.Items.Add(txt) 'Index 0 bis Count-1
+            LvKennzahl.Items.Add(strParameterSpalte) 'Index 0 bis Count-1
 
-            If ItemString(txt) = True Then
+            If ItemString(strParameterSpalte) = True Then
                 LvWert.Items.Add(WertSaveString)
                 TbxBeitragsparameterText.Text = String.Empty
             Else
@@ -631,7 +629,6 @@ Partial Public Class Hauptfenster
             Exit Sub
         End If
 
-        BeitragsparameterTable = New DataTable
         BeitragsparameterTable = Table_Create_Fb(strBeitragsparameterFb)
 
         ' Deletes this year's parameter row first, then clears the invoice items table below.

@@ -225,7 +225,7 @@ Partial Public Class Hauptfenster
     ''' Nothing. Length = 0 is then the test for no result.
     ''' </summary>
     Private foundrows() As DataRow
-    Private txt As String
+    Private strParameterSpalte As String
     Private searchresult As DataTable
     ''' <summary>
     ''' FbCommandBuilder derives INSERT, UPDATE and DELETE commands from the SELECT of the
