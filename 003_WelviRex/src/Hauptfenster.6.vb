@@ -272,8 +272,8 @@ Partial Public Class Hauptfenster
     Private Sub LbxFeldname_Click(sender As Object, e As EventArgs) Handles LbxFeldname.Click
         Try
             Dim DgvFeldname As String = LbxFeldname.SelectedItem.ToString
-            Dim Text() = DgvFeldname.Trim.Split(New String() {"|"}, StringSplitOptions.RemoveEmptyEntries)
-            Tbx_txt_ergänzen(" " & Text(1).ToString.Trim & " ")
+            Dim Teile() = DgvFeldname.Trim.Split(New String() {"|"}, StringSplitOptions.RemoveEmptyEntries)
+            Tbx_txt_ergänzen(" " & Teile(1).Trim & " ")
         Catch ex As Exception
         End Try
     End Sub
