@@ -6,7 +6,6 @@ Imports System.Runtime.InteropServices
 Imports VB = Microsoft.VisualBasic
 Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
-Imports WelviRex.ZTools
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Hauptfenster
