@@ -6,7 +6,6 @@ Imports System.Runtime.InteropServices
 Imports VB = Microsoft.VisualBasic
 Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
-Imports WelviRex.ZTools
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Hauptfenster
@@ -225,7 +224,7 @@ Partial Public Class Hauptfenster
     ''' Nothing. Length = 0 is then the test for no result.
     ''' </summary>
     Private foundrows() As DataRow
-    Private txt As String
+    Private strParameterSpalte As String
     Private searchresult As DataTable
     ''' <summary>
     ''' FbCommandBuilder derives INSERT, UPDATE and DELETE commands from the SELECT of the
