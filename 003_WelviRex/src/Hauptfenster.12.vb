@@ -616,7 +616,7 @@ Partial Public Class Hauptfenster
 
         Dim werte As New Dictionary(Of String, Object) From {{"JAHR", LbxJahr.SelectedItem}, {"PRUEFER", TbxPrüfer.Text.Trim},
                                                              {"BEMERKUNGEN", TbxBem.Text.Trim}, {"PRUEFDATUM", Now}}
-        If frmPrüfVermerk._abbruch OrElse Not Fb_Insert(strKassenprüfungFb, werte) Then
+        If frmPrüfVermerk.Abbruch OrElse Not Fb_Insert(strKassenprüfungFb, werte) Then
             ChbxGeprüft.Checked = False
             TbxPrüfer.Focus()
             Exit Sub

@@ -14,9 +14,9 @@ Public Class PrüfVermerk
         Me.Close()
     End Sub
 
-    Public ReadOnly Property _abbruch() As Boolean
+    Public ReadOnly Property Abbruch() As Boolean
         Get
-            _abbruch = blAbbruch
+            Abbruch = blAbbruch
         End Get
     End Property
 
