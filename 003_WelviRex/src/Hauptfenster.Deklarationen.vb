@@ -14,7 +14,6 @@ Partial Public Class Hauptfenster
 #Region "Deklarationen"
 
     Private ReadOnly myresult As String = "-5"
-    Private ReadOnly blSchliessen As Boolean = False
 
     Private ptLocationBestand As Point = New Point
     Private strSQLBestand As String = ""

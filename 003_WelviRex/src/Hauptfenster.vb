@@ -191,14 +191,6 @@ Partial Public Class Hauptfenster
     Private neu As String
     Private col As String
     Private answer As String
-    ''' <summary>
-    ''' ReadOnly fields can be assigned only in their declaration or in a constructor of this class,
-    ''' and keep that value everywhere else. Without such an assignment a ReadOnly field keeps its
-    ''' default: False for Boolean, 0 for numbers, Nothing for strings, arrays and lists. The same
-    ''' applies to every ReadOnly field below.
-    ''' </summary>
-    Private ReadOnly TablesAlreadyAdded As Boolean
-    Private ReadOnly LboxesFilled As Boolean
     Public st As Double
     ''' <summary>
     ''' Word.Application is a COM object that drives a separate Word process. That process keeps
@@ -206,18 +198,11 @@ Partial Public Class Hauptfenster
     ''' the process until it drops its reference, which Marshal.ReleaseComObject forces.
     ''' </summary>
     Private WdApp As Word.Application
-    Private ReadOnly anzahlCol As Integer
     ''' <summary>
     ''' WebClient implements IDisposable, so each instance stored here needs Dispose once it is no
     ''' longer used.
     ''' </summary>
     Private myWebClient As Net.WebClient
-    ''' <summary>
-    ''' ReadOnly fixes only the array reference; its elements stay writable by any code in this
-    ''' class.
-    ''' </summary>
-    Private ReadOnly SplitResult3() As String
-    Private ReadOnly SplitResult4() As String
     Private SplitArray() As String
     ''' <summary>
     ''' If this array comes from DataTable.Select, a search with no match yields an empty array, not
@@ -235,15 +220,6 @@ Partial Public Class Hauptfenster
     ''' </summary>
     Private FbCb As FbCommandBuilder
     Private NumInput As ClassNumInput
-    ''' <summary>
-    ''' ReadOnly blocks replacing the list, not adding or removing tab pages in it. The list is
-    ''' Nothing unless a constructor of this class creates it, and any call on it before that throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Private ReadOnly lstTabPages As List(Of TabPage)
-    Private ReadOnly b1, b2, b3, b4, b5, b6, b7, b8, b9, b10, b11 As Decimal
-    Private ReadOnly a1, a2, a3, a4, a5, a6, a7, a8, a9, a10, a11 As Decimal
-    Private ReadOnly e1, e2, e3, e4, e5, e6, e7, e8, e9, e10, e11 As Decimal
     Private f1, f2, f3, f4, f5, f6, f7, f8, f9, f10, f11 As String
     Private f12, f13, f14, f15, f16, f17, f18, f19, f20, f21, f22 As String
     Private f23, f24, f25, f26, f27, f28, f29, f30, f31, f32, f33 As String
@@ -263,7 +239,6 @@ Partial Public Class Hauptfenster
     ''' rather than as a compile error.
     ''' </summary>
     Private dgvAktiveZelle As Object
-    Private ReadOnly strTabellenNameAktuellesJahr As String
     Private strWertNegativ As String
     Private strWert As String
     Private tblBestandUmschlüsselungAbschluss As DataTable
