@@ -789,7 +789,7 @@ Public Class DruckCenter
 
         'Create a new shell execute info struct, the parameters in the
         ' file name must be escaped
-        Dim myProcess As Process = New Process
+        Dim myProcess As Process
         Dim myProcessInfo As New ProcessStartInfo _
                     ("mailto:" & _
                     tos & _
