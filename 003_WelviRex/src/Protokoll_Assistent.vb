@@ -35,7 +35,7 @@ Public Class Protokoll_Assistent
         With BtnSave
             .Location = New System.Drawing.Point(20, Tbx1.Location.Y + Tbx1.Height + 20)
             .Anchor = AnchorStyles.Bottom
-            .Anchor = .Anchor Or AnchorStyles.Right
+            .Anchor = AnchorStyles.Right
         End With
 
 

@@ -109,6 +109,10 @@ Public Class WerkzeugTests
         TestDb.Prepare()
         Dim pa As New Protokoll_Assistent
         pa.Show()
+        ' Ein vergrößertes Fenster zeigt die Speichern-Schaltfläche.
+        pa.WindowState = FormWindowState.Normal
+        pa.Size = New Drawing.Size(1580, 980)
+        Assert(pa.ClientRectangle.Contains(pa.BtnSave.Bounds), "Speichern im Fenster: " & pa.BtnSave.Bounds.ToString & " in " & pa.ClientSize.ToString)
         pa.Dtp.Value = New Date(2024, 3, 5)
         pa.Tbx1.Text = "Vorstandssitzung: Kasse geprüft"
         Rufe(pa, "BtnSave_Click")
